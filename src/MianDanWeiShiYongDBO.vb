@@ -1,0 +1,94 @@
+Imports System.Data.OleDb
+
+Public Class MianDanWeiShiYongDBO
+
+    Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
+        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+
+        ' Uses the same inclusive whole-day bounds as the issued-numbers query.
+        Dim specSql As String = "select * from MianDanWeiShiYong  where ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
+        ' This only names the DataTable inside the DataSet. The rows come from MianDanWeiShiYong.
+        Dim tableName As String = "MianDanLingYong"
+
+        Return GetDataTable(specSql, tableName, sqlconn)
+    End Function
+
+    Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
+        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+
+        ' Quotes are doubled to stay inside the literal. An empty name matches every non-null
+        ' name.
+        Dim specSql As String = "select * from MianDanWeiShiYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
+        Dim tableName As String = "MianDanLingYong"
+
+        Return GetDataTable(specSql, tableName, sqlconn)
+    End Function
+
+    ''' <summary>
+    ''' Shows a message box on error and returns an empty table instead of throwing.
+    ''' </summary>
+    Public Shared Function GetDataTable(sqlcmd As String, tablename As String, sqlConnection As OleDb.OleDbConnection) As DataTable
+        Dim da As New OleDb.OleDbDataAdapter()
+        Dim ds As New DataSet()
+        Dim tb As New DataTable()
+
+        Dim a As String = sqlcmd
+        Dim com As New OleDb.OleDbCommand(a, sqlConnection)
+
+        Try
+            da.SelectCommand = com
+
+            da.Fill(ds, tablename)
+
+            tb = ds.Tables(tablename)
+
+            Return tb
+
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            Return tb
+        End Try
+    End Function
+
+    Public Shared Function GetKeHuPiaoShu(kehuming As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Long
+
+        ' Errors here never reach the caller.
+        On Error Resume Next
+
+        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim Reader As OleDb.OleDbDataReader
+
+        Dim mysql As String = "select count(*) from MianDanWeiShiYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
+
+        Dim mycom As New OleDb.OleDbCommand(mysql, sqlconn)
+        Reader = mycom.ExecuteReader()
+
+        If Reader.Read Then
+
+            ' The single count(*) value is read as Int32 and widened to Long.
+            Dim num As Long = Reader.GetInt32(0)
+
+            Reader.Close()
+            Return num
+        Else
+            Reader.Close()
+            Return 0
+        End If
+
+
+    End Function
+
+
+    Public Shared Function DeleteOneData(danhao As String) As Boolean
+        Dim sql As String = "delete from MianDanLingYong where danhao = @DanHao;"
+
+        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim oleCom As New OleDb.OleDbCommand(sql, sqlconn)
+        ' Nothing becomes an empty string. The result is True when at least one row is deleted.
+        oleCom.Parameters.AddWithValue("@DanHao", If(danhao, ""))
+
+        Return (oleCom.ExecuteNonQuery > 0)
+    End Function
+
+
+End Class

@@ -1,0 +1,286 @@
+Imports System.Data.OleDb
+Public Class YunFeiJiSuanDBO
+
+    Public Shared Function GetOneVal(ByRef mystr As String(), ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As OleDbCommand
+        Dim sqlcmd As String
+        sqlcmd = "SELECT mudidi FROM yunfeijisuan WHERE (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) GROUP BY mudidi;"
+        mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
+        Dim myReader As OleDbDataReader = mycommand.ExecuteReader
+
+        Dim i As Long = -1
+        If myReader.HasRows Then
+            While myReader.Read
+                i = i + 1
+                ReDim Preserve mystr(i)
+                mystr(i) = myReader.GetValue(0)
+            End While
+            myReader.Close()
+            Return True
+        Else
+            myReader.Close()
+            Return False
+        End If
+    End Function
+
+    Public Shared Function GetOneVal(ByRef mystr As String(), ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As Boolean
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As OleDbCommand
+        Dim sqlcmd As String
+        sqlcmd = "SELECT mudidi FROM yunfeijisuan WHERE (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
+        mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
+        Dim myReader As OleDbDataReader = mycommand.ExecuteReader
+
+        Dim i As Long = -1
+        If myReader.HasRows Then
+            While myReader.Read
+                i = i + 1
+                ReDim Preserve mystr(i)
+                mystr(i) = myReader.GetValue(0)
+            End While
+            myReader.Close()
+            Return True
+        Else
+            myReader.Close()
+            Return False
+        End If
+    End Function
+
+    Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlcmd, tablename As String
+        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
+        tablename = "yunfeijisuan"
+        Return GetDataTable(sqlcmd, tablename, sqlConnection1)
+    End Function
+
+    Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As DataTable
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlcmd, tablename As String
+        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
+        tablename = "yunfeijisuan"
+        Return GetDataTable(sqlcmd, tablename, sqlConnection1)
+    End Function
+
+    Public Shared Function GetAllTableData_ojine(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlcmd, tablename As String
+        sqlcmd = "SELECT * FROM kehu_chuzhijilu WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
+        tablename = "yunfeijisuan"
+        Return GetDataTable(sqlcmd, tablename, sqlConnection1)
+    End Function
+
+    Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String, ByVal kehuming As String) As DataTable
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlcmd, tablename As String
+        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and luoqushijian >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
+        tablename = "yunfeijisuan"
+        Return GetDataTable(sqlcmd, tablename, sqlConnection1)
+    End Function
+
+    Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlcmd, tablename As String
+        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
+        tablename = "yunfeijisuan"
+        Return GetDataTable(sqlcmd, tablename, sqlConnection1)
+    End Function
+
+    Public Shared Function GetDataTable(ByVal sqlcmd As String, ByVal tablename As String, ByVal sqlConnection As OleDbConnection) As DataTable
+        Dim Da As OleDb.OleDbDataAdapter
+        Dim Ds As DataSet
+        Dim dt As DataTable
+        Dim mycommand As OleDbCommand
+
+        Da = New OleDbDataAdapter()
+        Ds = New DataSet
+        dt = New DataTable
+
+        Dim sqlcmd1 As String
+        sqlcmd1 = sqlcmd
+        mycommand = New OleDbCommand(sqlcmd1, sqlConnection)
+        Try
+            Da.SelectCommand = mycommand
+            Da.Fill(Ds, tablename)
+            dt = Ds.Tables(tablename)
+            Return dt
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            Return dt
+        End Try
+    End Function
+
+    Public Shared Function GetKeHuPiaoShu(ByVal kehuming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Long
+        On Error Resume Next
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As OleDbCommand
+        Dim sqlcmd As String
+        sqlcmd = "SELECT count(danhao) FROM yunfeijisuan WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
+        mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
+        Dim myReader As OleDbDataReader = mycommand.ExecuteReader
+        If myReader.Read Then
+            GetKeHuPiaoShu = myReader.GetInt32(0)
+            myReader.Close()
+        Else
+            GetKeHuPiaoShu = 0
+            myReader.Close()
+        End If
+    End Function
+
+    Public Shared Function GetKeHuPiaoShu_tiaojian(ByVal kehuming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As Long
+        On Error Resume Next
+        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As OleDbCommand
+        Dim sqlcmd As String
+        sqlcmd = "SELECT count(danhao) FROM yunfeijisuan WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#" & tiaojianstr
+        mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
+        Dim myReader As OleDbDataReader = mycommand.ExecuteReader
+        If myReader.Read Then
+            GetKeHuPiaoShu_tiaojian = myReader.GetInt32(0)
+            myReader.Close()
+        Else
+            GetKeHuPiaoShu_tiaojian = 0
+            myReader.Close()
+        End If
+    End Function
+
+    Public Shared Function Editonedata1(ByVal myshougong As ShouJianJiLu) As Boolean
+        Dim sqlcmd As String
+        sqlcmd = "update yunfeijisuan set riqi=?,danhao=?,mudidi=?,mudishengfen=?,zhongliang=?,jine=?,jineleixing=?,kehumingcheng=?,kehudianhua=?,kehudizhi=?,shoujianrenmingcheng=?,shoujianrendianhua=?,shoujianrendizhi=?,yewuyuanxingming=?,yewuyuangonghao=?,shifoushengchengzd=?,shengchengzdriqi=?,zhangdanhaoma=?,beizhu=? where xuhao=" & myshougong.xuhao & ""
+        Dim myparameter As OleDbParameter() = {
+            New OleDbParameter("riqi", SqlDbType.DateTime),
+            New OleDbParameter("danhao", SqlDbType.VarChar),
+            New OleDbParameter("mudidi", SqlDbType.VarChar),
+            New OleDbParameter("mudishengfen", SqlDbType.VarChar),
+            New OleDbParameter("zhongliang", SqlDbType.VarChar),
+            New OleDbParameter("jine", SqlDbType.VarChar),
+            New OleDbParameter("jineleixing", SqlDbType.VarChar),
+            New OleDbParameter("kehumingcheng", SqlDbType.VarChar),
+            New OleDbParameter("kehudianhua", SqlDbType.VarChar),
+            New OleDbParameter("kehudizhi", SqlDbType.VarChar),
+            New OleDbParameter("shoujianrenmingcheng", SqlDbType.VarChar),
+            New OleDbParameter("shoujianrendianhua", SqlDbType.VarChar),
+            New OleDbParameter("shoujianrendizhi", SqlDbType.VarChar),
+            New OleDbParameter("yewuyuanxingming", SqlDbType.VarChar),
+            New OleDbParameter("yewuyuangonghao", SqlDbType.VarChar),
+            New OleDbParameter("shifoushengchengzd", SqlDbType.VarChar),
+            New OleDbParameter("shengchengzdriqi", SqlDbType.DateTime),
+            New OleDbParameter("zhangdanhaoma", SqlDbType.VarChar),
+            New OleDbParameter("beizhu", SqlDbType.VarChar)
+        }
+        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
+        If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
+        myparameter(0).Value = myshougong.shoujianriqi
+        myparameter(1).Value = myshougong.danhao
+        myparameter(2).Value = myshougong.mudidi
+        myparameter(3).Value = myshougong.mudidishengfen
+        myparameter(4).Value = myshougong.zhongliang
+        myparameter(5).Value = myshougong.jine
+        myparameter(6).Value = myshougong.jineleixing
+        myparameter(7).Value = myshougong.kehumingcheng
+        myparameter(8).Value = myshougong.kehudianhua
+        myparameter(9).Value = myshougong.kehudizhi
+        myparameter(10).Value = myshougong.shoujianrenmingcheng
+        myparameter(11).Value = myshougong.shoujianrendianhua
+        myparameter(12).Value = myshougong.shoujianrendizhi
+        myparameter(13).Value = myshougong.yewuyuanxingming
+        myparameter(14).Value = myshougong.yewuyuangonghao
+        myparameter(15).Value = myshougong.shifoushengchengzd
+        myparameter(16).Value = myshougong.shengchengzdriqi
+        myparameter(17).Value = myshougong.zhangdanhaoma
+        myparameter(18).Value = myshougong.beizhu
+        Return mycommand.ExecuteNonQuery > 0
+    End Function
+
+    Public Shared Function Editonedata_mudishengfen(ByVal danhao As String, ByVal mudishengfen As String) As Boolean
+        Dim sqlcmd As String = "update yunfeijisuan set mudishengfen=? where danhao='" & Replace(danhao, "'", "''") & "';"
+        Dim myparameter As OleDbParameter() = {
+            New OleDbParameter("mudishengfen", SqlDbType.VarChar)
+        }
+        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
+        If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
+        myparameter(0).Value = mudishengfen
+        Return mycommand.ExecuteNonQuery > 0
+    End Function
+
+    Public Shared Function Editonedata_SetJinE(ByVal danhao As String, ByVal jine As String) As Boolean
+        Dim sqlcmd As String = "update yunfeijisuan set jine=? where danhao='" & Replace(danhao, "'", "''") & "';"
+        Dim myparameter As OleDbParameter() = {
+            New OleDbParameter("jine", SqlDbType.VarChar)
+        }
+        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
+        If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
+        myparameter(0).Value = jine
+        Return mycommand.ExecuteNonQuery > 0
+    End Function
+
+    Public Shared Function Editonedata_SetJinELeingXing(ByVal danhao As String, ByVal leixing As String) As Boolean
+        Dim sqlcmd As String = "update yunfeijisuan set jineleixing=? where danhao='" & Replace(danhao, "'", "''") & "';"
+        Dim myparameter As OleDbParameter() = {
+            New OleDbParameter("jineleixing", SqlDbType.VarChar)
+        }
+        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
+        If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
+        myparameter(0).Value = leixing
+        Return mycommand.ExecuteNonQuery > 0
+    End Function
+
+    Public Shared Function JiSuanFeiYong(ByVal kehuming As String, ByVal mudidi As String, ByVal zhongliang As String) As String
+        Dim x As String = "0"
+        Dim mykehuxinxi As New KeHuXinXi
+
+        '查询客户信息
+        mykehuxinxi = KeHuXinXiDBO.ChaXunOneKeHuXinXi(kehuming)
+
+        '检索重量是否属于措施区间，如果属于，就提取该措施区间的客户指定参数
+        If mykehuxinxi.zhongliangqujian <> "" Then
+            Dim myhshangzhongliangjijia As New anzhongliangjijia
+            myhshangzhongliangjijia = anzhongliangjijiaDBO.GetOneData(mykehuxinxi.zhongliangqujian, zhongliang)
+            If myhshangzhongliangjijia.kehuming <> "" Then
+                mykehuxinxi.jijialeixing = myhshangzhongliangjijia.jijialeixing
+                mykehuxinxi.jijiamoban = myhshangzhongliangjijia.jijiamoban
+            End If
+        End If
+
+        '如果有客户计价类型  且有计价模板，则开始计算实际费用
+        If mykehuxinxi.jijialeixing <> "" And mykehuxinxi.jijiamoban <> "" Then
+            Select Case mykehuxinxi.jijialeixing
+                Case mykehuxinxi.kehujijialeixingShiZhong '实重计价
+                    '如果是实重计价，则按照实重进行计费
+                    x = ShiZhongDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    If mykehuxinxi.youhuimoban <> "" Then
+                        x = YouHuiDBO.youhuijisuan_shizhong(x, mykehuxinxi.youhuimoban, mudidi, zhongliang, mykehuxinxi.jijiamoban)
+                    End If
+                Case mykehuxinxi.kehujijialeixingtongpiao '票数计价
+                    '如果是票数计价，则按照目的地进行计费
+                    x = TongPiaoDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    If mykehuxinxi.youhuimoban <> "" Then
+                        x = YouHuiDBO.youhuijisuan_piaoshu(x, mykehuxinxi.youhuimoban, mudidi, zhongliang)
+                    End If
+                Case mykehuxinxi.kehujijialeixingZiDingYi
+
+                    x = ZiDingYiDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    If mykehuxinxi.youhuimoban <> "" Then
+                        x = YouHuiDBO.youhuijisuan_zidingyi(x, mykehuxinxi.youhuimoban, mudidi, zhongliang)
+                    End If
+
+                Case mykehuxinxi.kehujijialeixingShouZhongXuZhong '首重续重计价
+                    x = ShouZhongXuZhongDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    If mykehuxinxi.youhuimoban <> "" Then
+                        x = YouHuiDBO.youhuijisuan_xuzhong(x, mykehuxinxi.youhuimoban, mudidi, zhongliang, mykehuxinxi.jijiamoban)
+                    End If
+                Case Else
+                    x = "0"
+            End Select
+        Else
+            Return "0"
+        End If
+        Return x
+    End Function
+
+End Class

@@ -1,0 +1,96 @@
+Imports System.Data.OleDb
+
+Public Class ZhangDanDaoChuDBO
+    ''' <summary>
+    ''' Fills mystr with the customer names that have waybills in the picker range. Returns False
+    ''' and leaves mystr unchanged when there are none.
+    ''' </summary>
+    Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
+        ' The bounds are sent as yyyy/MM/dd text from the pickers, so the time of day is dropped
+        ' and BETWEEN includes both ends.
+        Dim Access As String = "SELECT distinct 客户名 FROM YunDan GROUP BY 客户名, 日期 HAVING (日期 BETWEEN '" & Format(shijian1.Value, "yyyy/MM/dd") & "' AND '" & Format(shijian2.Value, "yyyy/MM/dd") & "')"
+        Dim objcmd As New OleDb.OleDbCommand(Access, sqlConnection)
+        Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
+        Dim i As Long = -1
+        If dr.HasRows Then      '  ''有数据
+            Do While dr.Read()        ''依次循环取出数据
+                i = i + 1
+                ReDim Preserve mystr(i)     ' 加１
+                mystr(i) = dr.GetValue(0)       ''把每行的第一个数据项取出，并放到数组mystr里。
+            Loop
+            dr.Close()          ' (关键，一定要有)
+            '   把所有的GetVal存入数组 mystr（）
+            Return True
+        Else
+            dr.Close()
+            Return False
+        End If
+
+    End Function
+    Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
+        Dim sqlcon As OleDb.OleDbConnection = sqlConnection
+        Dim sqlcmd As String
+        Dim tablename As String
+        sqlcmd = "SELECT * FROM YunDan where 日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
+        tablename = "YunDan"
+        Return GetDataTable(sqlcmd, tablename, sqlcon)
+    End Function
+    ''' <summary>
+    ''' Same range as above, but limited to one customer. Quotes in the name are doubled to keep it
+    ''' inside the literal.
+    ''' </summary>
+    Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
+        Dim sqlcon As OleDb.OleDbConnection = sqlConnection
+        Dim sqlcmd As String
+        Dim tablename As String
+        sqlcmd = "SELECT * FROM YunDan where 客户名 = '" & Replace(kehuming, "'", "''") & "'   and 日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
+        tablename = "YunDan"
+        Return GetDataTable(sqlcmd, tablename, sqlcon)
+    End Function
+
+    ''' <summary>
+    ''' If the fill throws, the error is shown in a message box and an empty table comes back
+    ''' instead of Nothing.
+    ''' </summary>
+    Public Shared Function GetDataTable(ByVal sqlcmd As String, ByVal tablename As String, ByVal sqlConnection As OleDb.OleDbConnection) As DataTable
+        Dim dtr As New OleDb.OleDbDataAdapter()
+        Dim dts As New DataSet()
+        Dim editTable As New DataTable()
+        Dim sq As String = sqlcmd
+        Dim sqlcmda As New OleDb.OleDbCommand(sq, sqlConnection)
+        Try
+            dtr.SelectCommand = sqlcmda
+            dtr.Fill(dts, tablename)
+            editTable = dts.Tables(tablename)
+
+            Return editTable
+        Catch Exa As Exception
+            MsgBox(Exa.ToString())
+            Return editTable
+        End Try
+    End Function
+
+    '总票数 
+    Public Shared Function GetKeHuPiaoShu(ByVal kehuming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Long
+        ' Execution moves past any failing line, so errors never reach the caller. The count then
+        ' stays at its default of 0 unless a read succeeded.
+        On Error Resume Next
+        Dim shuju As Long
+        Dim Access As String = "SELECT count(*) FROM YunDan where 客户名 = '" & Replace(kehuming, "'", "''") & "'  and  日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
+        Dim acon As OleDb.OleDbConnection = sqlConnection
+        Dim objcmd As New OleDb.OleDbCommand(Access, acon)
+        Dim mydb As OleDb.OleDbDataReader = objcmd.ExecuteReader()
+        If mydb.Read() Then        ''依次循环取出数据
+            ' count(*) comes back as a 32-bit integer and is widened to Long.
+            shuju = mydb.GetInt32(0)
+            mydb.Close()          ' (关键，一定要有)
+            Return shuju
+        Else
+            ' If no row is read, the count is 0.
+            shuju = 0
+            mydb.Close()
+            Return shuju
+        End If
+
+    End Function
+End Class

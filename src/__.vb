@@ -1,0 +1,67 @@
+Public Class 首页
+    Private Sub 首页_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ''关闭窗体
+    End Sub
+
+    Private Sub 首页_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        ' Every close request is cancelled, so this window can be closed neither by the user nor
+        ' by Close(), and the FormClosed handler above never runs.
+        e.Cancel = True    ' cancel the user's request to close the window
+
+    End Sub
+
+    Private Sub 首页_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        MyProgress1.Setobject(Me)
+        WebBrowser1.ScriptErrorsSuppressed = True
+        WebBrowser1.IsWebBrowserContextMenuEnabled = False
+        WebBrowser1.AllowWebBrowserDrop = False
+        WebBrowser1.ScrollBarsEnabled = False
+
+        MyProgress1.SetLeiXing = 0
+        MyProgress1.SetNeiRong = "页面加载中，请稍后......"
+
+        MyProgress1.GengXinWeiZhi()
+        MyProgress1.Visible = True
+
+        BackgroundWorker1.WorkerReportsProgress = True  ''报告工作进度
+        BackgroundWorker1.WorkerSupportsCancellation = True ''设置后台运行可中途中断
+        ' RunWorkerAsync throws if the worker is still running, so it is started only when idle,
+        ' and the polling timer starts with it.
+        If BackgroundWorker1.IsBusy <> True Then
+            BackgroundWorker1.RunWorkerAsync()
+            Timer1.Enabled = True
+        End If
+    End Sub
+
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+
+        WebBrowser1.Navigate("http://home.example/")
+        WebBrowser1.Refresh()
+    End Sub
+
+
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
+    ' This shows the page in place of the loading indicator; the timer does the same when it finds
+    ' document text.
+    MyProgress1.Visible = False
+    WebBrowser1.Visible = True
+    End Sub
+
+    Private Sub 首页_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        MyProgress1.GengXinWeiZhi()
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+
+        ' Once any document text is present, polling stops for good and the page replaces the
+        ' indicator.
+        If WebBrowser1.DocumentText.ToString <> "" Then
+            Timer1.Enabled = False
+            MyProgress1.Visible = False
+            WebBrowser1.Visible = True
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,29 @@
+Public Class 数据备份
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Try
+            jhdb.sqlConnection.Close()
+            If jhdb.Openjhdb() Then
+                ' Closed so the database file is not held open during the copy.
+                jhdb.sqlConnection.Close()
+                '复制数据
+                CopyFile(jhdb.GetDataPath(), Application.StartupPath & "\data.mdb")
+                jhdb.Openjhdb()
+                '提示复制数据成功
+                Dim tishi As New 提示("备份成功！", "√")
+                tishi.ShowDialog()
+            End If
+        Catch ex As Exception
+            Dim tishi As New 提示("备份失败！", "√")
+            tishi.ShowDialog()
+            ' Reopen so later queries still have a connection after a failure.
+            jhdb.Openjhdb()
+        End Try
+    End Sub
+
+
+    Private Sub 数据备份_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Month and day are not zero-padded, so month 1 day 11 and month 11 day 1 both end in 111.
+        TextBox1.Text = Application.StartupPath & "\备份数据" & Now.Year.ToString() & Now.Month.ToString() & Now.Day.ToString() & ".mdb"
+    End Sub
+End Class

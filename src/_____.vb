@@ -1,0 +1,80 @@
+Imports System.Data.OleDb
+Imports System.Data.OleDb.OleDbConnection
+
+Public Class 数据库设置
+
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+
+        If CheckBox1.Checked = True Then
+
+            TextBox1.ReadOnly = False
+            Button1.Enabled = True
+            ' "MdbEn" is inverted relative to the box: checked means a custom file, stored as
+            ' "Disable". The INI is written here as soon as the box changes, before any save.
+            IniFile.WriteINI("Database", "MdbEn", "Disable")
+        Else
+            TextBox1.ReadOnly = True
+            Button1.Enabled = False
+            IniFile.WriteINI("Database", "MdbEn", "Enable")
+            ' Unchecking replaces the custom path in the box. The stored MdbPath stays as it was,
+            ' because saving writes the path only when the box is checked.
+            TextBox1.Text = (Application.StartupPath + "/DataBase/mdb.mdb")
+        End If
+
+    End Sub
+
+    Private Sub 数据库设置_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim Psw As String = (IniFile.GetINI("Database", "Password", ""))
+        TextBox2.Text = Decrypt(Psw, "Password")
+        Dim MdbPhysicsAddress As String
+        Dim MdbState As String = (IniFile.GetINI("Database", "MdbEn", ""))
+        If MdbState = ("Enable") Then
+            MdbPhysicsAddress = (Application.StartupPath + "/DataBase/mdb.mdb")
+        Else
+            MdbPhysicsAddress = (IniFile.GetINI("Database", "MdbPath", ""))
+            ' Any value other than "Enable", including a missing key, counts as a custom file.
+            ' Checking the box here fires CheckedChanged, which writes "Disable" during load.
+            CheckBox1.Checked = True
+        End If
+        TextBox1.Text = (MdbPhysicsAddress)
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' StrTo16 with the "Password" key must stay matched with Decrypt on load.
+        IniFile.WriteINI("Database", "Password", StrTo16(TextBox2.Text, "Password"))
+
+        If CheckBox1.Checked = True Then
+            IniFile.WriteINI("Database", "MdbEn", "Disable")
+            IniFile.WriteINI("Database", "MdbPath", TextBox1.Text)
+        Else
+            IniFile.WriteINI("Database", "MdbEn", "Enable")
+        End If
+        Dim Pop As New 提示("数据库设置已更新", "提示")
+        Pop.ShowDialog()
+
+    End Sub
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Tests the unsaved text box values, not the ones in the settings file.
+        If DbOpener.IsOpen(TextBox1.Text, TextBox2.Text) = False Then
+            Dim Pop As New 提示("与本地数据库连接失败", "提示")
+            Pop.ShowDialog()
+            Form1.ToolStripStatusLabel2.Text = "本地数据库未连接..."
+        Else
+            Dim Pop As New 提示("已成功连接本地数据库", "提示")
+            Pop.ShowDialog()
+            Form1.ToolStripStatusLabel2.Text = "本地数据库已连接"
+        End If
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        On Error Resume Next
+        Dim FileDialog As New OpenFileDialog
+        FileDialog.Filter = "MDB文件|*.mdb"
+        FileDialog.FilterIndex = 2
+        FileDialog.RestoreDirectory = True
+        If FileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            TextBox1.Text = (FileDialog.FileName)
+        End If
+    End Sub
+
+End Class
