@@ -114,23 +114,23 @@ Public Class Form1
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
-            jhdb.sqlConnection.Close()
+            Db.sqlConnection.Close()
             ' Hiding first makes the window disappear while the backup copy runs.
             Me.Hide()
             '当程序关闭后再次打开访问数据库，把数据库文件从临时文件，更新到数据文件夹（数据损坏时使用）
 
-            If jhdb.Openjhdb Then
+            If Db.Openjhdb Then
                 ' The connection is closed again before copying, so the copy runs with no
                 ' connection held open by this form.
-                jhdb.sqlConnection.Close()
+                Db.sqlConnection.Close()
 
-                Dim str As String = jhdb.GetDataPath()
+                Dim str As String = Db.GetDataPath()
 
                 ' The backup name is the fixed file name, then year, month and day with no zero
                 ' padding, then ".mdb" again. Month 1 day 12 and month 11 day 2 both give "112"
                 ' after the year, so those two days map to the same name. Two closes on the same
                 ' day also target the same name.
-                CopyDataFile(str, Application.StartupPath & "\data\快递出账易数据库.mdb" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & ".mdb")
+                CopyFile(str, Application.StartupPath & "\data\快递出账易数据库.mdb" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & ".mdb")
 
             End If
 
@@ -192,7 +192,7 @@ Public Class Form1
         ' error is therefore reported as not connected.
         On Error Resume Next
         '数据库连接判断
-        Dim dbcx As Boolean = jhdb.Openjhdb()
+        Dim dbcx As Boolean = Db.Openjhdb()
         If dbcx Then
             dataconnect = True
         Else
@@ -264,7 +264,7 @@ Public Class Form1
 
         ' A missing or empty DB key falls back to the default database path. That path starts with
         ' a backslash and is passed to ISUPDATA unchanged.
-        Dim str As String = iniFile.GetINI("\更新数据库操作记录.ini", "DB", "")
+        Dim str As String = Ini.GetINI("\更新数据库操作记录.ini", "DB", "")
 
         If str = "" Then
             str = "\data\快递出账易数据库.mdb"
@@ -819,7 +819,7 @@ Public Class Form1
         ' Same one-shot pattern as Timer2: the timer is disabled before the modal dialog so the
         ' tick cannot re-enter.
         Timer4.Enabled = False
-        Dim str As String = iniFile.GetINI("\使用协议.ini", "SYXY", "")
+        Dim str As String = Ini.GetINI("\使用协议.ini", "SYXY", "")
 
         ' The agreement is shown only when SYXY is exactly "1". A missing key returns "" and skips
         ' it.

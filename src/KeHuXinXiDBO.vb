@@ -1,5 +1,5 @@
 ''' <summary>
-''' Every method uses the shared connection from ClsADO.MyADO, so that connection must already be
+''' Every method uses the shared connection CommonTools.Db.sqlConnection, so that connection must already be
 ''' open before any of them is called.
 ''' </summary>
 Public Class KeHuXinXiDBO
@@ -9,7 +9,7 @@ Public Class KeHuXinXiDBO
     ''' False and leaves mystr unchanged when the table is empty.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand("select distinct 客户名称 from 客户信息", sqlConnection)
         Dim dataReader As OleDb.OleDbDataReader = SqlCommand.ExecuteReader
         ' Starts at -1 so the first row goes to index 0. For example, three rows give indexes 0, 1
@@ -34,7 +34,7 @@ Public Class KeHuXinXiDBO
     ''' </summary>
     Public Shared Function GetOneKeHuXinXi(ByVal kehuming As String) As KeHuXinXi
         Dim nothing1 As New KeHuXinXi
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand("select * from 客户信息 where 客户名称=@客户名称", sqlConnection)
         ' A Nothing name is sent as an empty string, so the parameter always carries a value.
         SqlCommand.Parameters.AddWithValue("@客户名称", If(kehuming, ""))
@@ -80,7 +80,7 @@ Public Class KeHuXinXiDBO
     ''' </summary>
     Public Shared Function ChaXunOneKeHuXinXi(ByVal kehuming As String) As KeHuXinXi
         Dim nothing1 As New KeHuXinXi
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand("select * from 客户信息 where 客户名称=@客户名称 order by 序号 desc", sqlConnection)
         SqlCommand.Parameters.AddWithValue("@客户名称", If(kehuming, ""))
         Dim dataReader As OleDb.OleDbDataReader = SqlCommand.ExecuteReader
@@ -115,13 +115,13 @@ Public Class KeHuXinXiDBO
     End Function
 
     ''' <summary>
-    ''' Returns True when a matching row exists. kehubianma is compared against 员工编号, not 客户编码.
+    ''' Returns True when a row with this name and 客户编码 exists.
     ''' </summary>
     Public Shared Function Isnothing(ByVal kehuming As String, ByVal kehubianma As String) As Boolean
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
-        Dim SqlCommand As New OleDb.OleDbCommand("select * from 客户信息 where 客户名称=@客户名称 and 员工编号=@员工编号", sqlConnection)
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
+        Dim SqlCommand As New OleDb.OleDbCommand("select * from 客户信息 where 客户名称=@客户名称 and 客户编码=@客户编码", sqlConnection)
         SqlCommand.Parameters.AddWithValue("@客户名称", If(kehuming, ""))
-        SqlCommand.Parameters.AddWithValue("@员工编号", If(kehubianma, ""))
+        SqlCommand.Parameters.AddWithValue("@客户编码", If(kehubianma, ""))
         Dim dataReader As OleDb.OleDbDataReader = SqlCommand.ExecuteReader
         If (dataReader.Read) Then
             dataReader.Close()
@@ -136,7 +136,7 @@ Public Class KeHuXinXiDBO
     ''' Returns True when a row matches both the name and 客户编码.
     ''' </summary>
     Public Shared Function Isnothing1(ByVal kehuming As String, ByVal kehubianma As String) As Boolean
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand("select * from 客户信息 where 客户名称=@客户名称 and 客户编码=@客户编码", sqlConnection)
         SqlCommand.Parameters.AddWithValue("@客户名称", If(kehuming, ""))
         SqlCommand.Parameters.AddWithValue("@客户编码", If(kehubianma, ""))
@@ -172,7 +172,7 @@ Public Class KeHuXinXiDBO
             New OleDb.OleDbParameter("@优惠模板", SqlDbType.VarChar), _
             New OleDb.OleDbParameter("@重量区间", SqlDbType.VarChar)
         }
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand(commandText, sqlConnection)
         If (parameterArray IsNot Nothing) Then
             SqlCommand.Parameters.AddRange(parameterArray)
@@ -216,7 +216,7 @@ Public Class KeHuXinXiDBO
             New OleDb.OleDbParameter("@优惠模板", SqlDbType.VarChar), _
             New OleDb.OleDbParameter("@重量区间", SqlDbType.VarChar)
         }
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand(commandText, sqlConnection)
         If (parameterArray IsNot Nothing) Then
             SqlCommand.Parameters.AddRange(parameterArray)
@@ -248,7 +248,7 @@ Public Class KeHuXinXiDBO
     ''' </summary>
     Public Shared Function DeleteOneDanHao(ByVal kehuming As String, ByVal kehubianma As String) As Boolean
         Dim commandText As String = "delete * From 客户信息 where 客户名称=@客户名称 and 客户编码=@客户编码"
-        Dim sqlConnection As OleDb.OleDbConnection = ClsADO.MyADO.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand(commandText, sqlConnection)
         SqlCommand.Parameters.AddWithValue("@客户名称", If(kehuming, ""))
         SqlCommand.Parameters.AddWithValue("@客户编码", If(kehubianma, ""))

@@ -52,7 +52,7 @@ Public Class KeHuYueJieKuanChaXunDBO
 
     Public Shared Function GetOneVal1(ByRef mystr() As String, yuefen1 As String, yuefen2 As String, tiaojian As String) As Boolean
         '获取数据库数据
-        Dim sqlcon As OleDb.OleDbConnection = Global.DataAccess.ConnectionHolder.Current.sqlConnection
+        Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "select distinct 客户名称  from  yuejiekuanzhangdan" & _
         " where 账目月份 between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# " & tiaojian
 
@@ -77,7 +77,7 @@ Public Class KeHuYueJieKuanChaXunDBO
     End Function
     Public Shared Function GetOneVal1(ByRef mystr() As String, yuefen1 As String, yuefen2 As String, kehuming As String, tiaojian As String) As Boolean
         '获取数据库数据
-        Dim sqlcon As OleDb.OleDbConnection = Global.DataAccess.ConnectionHolder.Current.sqlConnection
+        Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "select distinct 客户名称 from  yuejiekuanzhangdan" & _
         " where 账目月份  between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# AND 客户名称='" & Replace(kehuming, "'", "''") & "'" & tiaojian
 
@@ -102,14 +102,14 @@ Public Class KeHuYueJieKuanChaXunDBO
     End Function
     Public Shared Function GetyuejiekuanTableData1(ByVal yuefen1 As String, ByVal yuefen2 As String, ByVal tiaojian As String) As System.Data.DataTable
         Dim yue As String = "yuejiekuanzhangdan"
-        Dim sqlcon As OleDb.OleDbConnection = Global.DataAccess.ConnectionHolder.Current.sqlConnection
+        Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlText As String = "select * from " & yue & " where 账目月份 between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# " & tiaojian
 
         Return GetDataTable(SqlText, "快递员", sqlcon)
     End Function
     Public Shared Function GetyuejiekuanTableData1(ByVal kehuming As String, yuefen1 As String, yuefen2 As String, tiaojian As String) As System.Data.DataTable
         Dim yue As String = "yuejiekuanzhangdan"
-        Dim sqlcon As OleDb.OleDbConnection = Global.DataAccess.ConnectionHolder.Current.sqlConnection
+        Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlText As String = "select * from " & yue & " where 账目月份 between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# AND 客户名称='" & Replace(kehuming, "'", "''") & "'" & tiaojian
 
         Return GetDataTable(SqlText, "快递员", sqlcon)

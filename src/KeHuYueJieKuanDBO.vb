@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 ''' <summary>
 ''' Data access for the ZhangDanYueJieKuan settlement table. Every method uses the shared
-''' ComInfo.sqlConnection as it is and never opens or closes it, so it must already be open.
+''' Db.sqlConnection as it is and never opens or closes it, so it must already be open.
 ''' </summary>
 Public Class KeHuYueJieKuanDBO
 
@@ -14,7 +14,7 @@ Public Class KeHuYueJieKuanDBO
         ' array rather than Nothing.
         ReDim mystr(0)
         mystr(0) = ""
-        Dim SQLConnection As OleDbConnection = ComInfo.sqlConnection
+        Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         ' [日期] is compared as text, which follows the calendar only because both sides use the
         ' fixed-width yyyyMMdd form.
@@ -50,7 +50,7 @@ Public Class KeHuYueJieKuanDBO
     ''' whatever the caller passed in.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal yuefen As String, ByVal kehuming As String) As Boolean
-        Dim SQLConnection As OleDbConnection = ComInfo.sqlConnection
+        Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from ZhangDanYueJieKuan where " & _
         "[账目月份] = '" & _
@@ -81,7 +81,7 @@ Public Class KeHuYueJieKuanDBO
     ''' likewise left untouched when nothing matches.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal yuefen As String) As Boolean
-        Dim SQLConnection As OleDbConnection = ComInfo.sqlConnection
+        Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from ZhangDanYueJieKuan where " & _
         "[账目月份] = '" & _
@@ -108,7 +108,7 @@ Public Class KeHuYueJieKuanDBO
     '获取账单表数据
     Public Shared Function GetzhangdanTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim nZDTable As String = "ZhangDanYueJieKuan"
-        Dim sqlConnection As OleDbConnection = ComInfo.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from " & nZDTable & " where " & _
         "[日期] >= '" & Format(shijian1.Value, "yyyyMMdd") & "' and [日期] <= '" & _
@@ -122,7 +122,7 @@ Public Class KeHuYueJieKuanDBO
     ''' </summary>
     Public Shared Function GetzhangdanTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuname As String) As DataTable
         Dim nZDTable As String = "ZhangDanYueJieKuan"
-        Dim sqlConnection As OleDbConnection = ComInfo.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from " & nZDTable & " where " & _
         "[日期] >= '" & Format(shijian1.Value, "yyyyMMdd") & "' and [日期] <= '" & _
@@ -161,7 +161,7 @@ Public Class KeHuYueJieKuanDBO
         ' Any error makes execution continue instead of raising, so a failed query gives 0 unless
         ' a count was already read.
         On Error Resume Next
-        Dim SQLConnection As OleDbConnection = ComInfo.sqlConnection
+        Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         ' This counts shipments in ZhangDanChuZhanYe, not settlement rows. The date range is
         ' inclusive at both ends.
@@ -185,7 +185,7 @@ Public Class KeHuYueJieKuanDBO
     ''' when none does.
     ''' </summary>
     Public Shared Function Isnothing(ByVal yuefen As String, ByVal kehuming As String) As Boolean
-        Dim SQLConnection As OleDbConnection = ComInfo.sqlConnection
+        Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from ZhangDanYueJieKuan where " & _
         "[账目月份] = '" & Replace(yuefen, "'", "''") & "' and [客户名称] = '" & _
@@ -255,7 +255,7 @@ Public Class KeHuYueJieKuanDBO
         Myparameters(16) = New OleDbParameter("[月份标识]", SqlDbType.VarChar)
         Myparameters(17) = New OleDbParameter("[月结款账单号码]", SqlDbType.VarChar)
 
-        sqlConnection = ComInfo.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim myCmd = New System.Data.OleDb.OleDbCommand(sqlcmd, sqlConnection)
 
         If (Myparameters IsNot Nothing) Then
@@ -372,7 +372,7 @@ Public Class KeHuYueJieKuanDBO
         Myparameters(16) = New OleDbParameter("[月份标识]", SqlDbType.VarChar)
         Myparameters(17) = New OleDbParameter("[月结款账单号码]", SqlDbType.VarChar)
 
-        sqlConnection = ComInfo.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim myCmd = New System.Data.OleDb.OleDbCommand(sqlcmd, sqlConnection)
 
         If (Myparameters IsNot Nothing) Then
@@ -426,7 +426,7 @@ Public Class KeHuYueJieKuanDBO
         Myparameters(1) = New OleDbParameter("[打印发票时间]", SqlDbType.DateTime)
         Myparameters(2) = New OleDbParameter("[月结款账单号码]", SqlDbType.VarChar)
 
-        sqlConnection = ComInfo.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim myCmd = New System.Data.OleDb.OleDbCommand(sqlcmd, sqlConnection)
 
         If (Myparameters IsNot Nothing) Then
@@ -450,7 +450,7 @@ Public Class KeHuYueJieKuanDBO
         Dim sqlConnection As OleDbConnection
         Dim sqlcmd As String
         Dim myjine As Double = 0.0
-        sqlConnection = ComInfo.sqlConnection
+        sqlConnection = Db.sqlConnection
         sqlcmd = "select [账面金额] from ZhangDanYueJieKuan where [月结款账单号码] = '" & Replace(zhangdanhaoma, "'", "''") & "'"
         Dim mycom = New System.Data.OleDb.OleDbCommand(sqlcmd, sqlConnection)
         Dim myReader As OleDb.OleDbDataReader
@@ -490,7 +490,7 @@ Public Class KeHuYueJieKuanDBO
         ' 客户支付金额.
         Myparameters(0) = New OleDbParameter("[账面金额]", SqlDbType.VarChar)
 
-        sqlConnection = ComInfo.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim myCmd = New System.Data.OleDb.OleDbCommand(sqlcmd, sqlConnection)
 
         If (Myparameters IsNot Nothing) Then

@@ -7,7 +7,7 @@ Public Class KeHuYueJieKuanHeDuiDBO
         ' Single quotes in the month are doubled so the value stays inside the SQL literal.
         Dim Access As String = "SELECT distinct 客户Id FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & Replace(yuefen, "'", "''") & "')"
 
-        Dim objcmd As New OleDb.OleDbCommand(Access, sqlConnection)
+        Dim objcmd As New OleDb.OleDbCommand(Access, Db.sqlConnection)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         Dim i As Long = -1
         If dr.HasRows Then      '  ''有数据
@@ -33,7 +33,7 @@ Public Class KeHuYueJieKuanHeDuiDBO
         Dim strfnm As String
         Dim sqlcon As OleDb.OleDbConnection
         Dim ziduan As String = "*"
-        sqlcon = sqlConnection
+        sqlcon = Db.sqlConnection
         stcmd = "SELECT " & ziduan & " FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & Replace(yuefen, "'", "''") & "') ORDER BY YueJieKuanTongJi.Id"
         strfnm = "KeHu"
         Return GetDataTable(stcmd, strfnm, sqlcon)
@@ -44,7 +44,7 @@ Public Class KeHuYueJieKuanHeDuiDBO
         Dim strfnm As String
         Dim sqlcon As OleDb.OleDbConnection
         Dim ziduan As String = "*"
-        sqlcon = sqlConnection
+        sqlcon = Db.sqlConnection
         stcmd = "SELECT " & ziduan & " FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & Replace(yuefen, "'", "''") & "') AND (KeHu.客户名 = '" & Replace(kehuming, "'", "''") & "') ORDER BY YueJieKuanTongJi.Id"
         strfnm = "KeHu"
         Return GetDataTable(stcmd, strfnm, sqlcon)

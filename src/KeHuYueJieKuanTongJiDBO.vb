@@ -4,7 +4,7 @@ Public Class KeHuYueJieKuanTongJiDBO
         Dim myyuejkshuju As New YueJieKuanTongJi
         Dim stcmd As String
         Dim sqlcon As OleDb.OleDbConnection
-        sqlcon = sqlConnection
+        sqlcon = Db.sqlConnection
         ' Each total is cast through Money, then float. The third sum adds 往来补欠合计 to 总金额, with a
         ' null 往来补欠合计 counted as 0.
         stcmd = "SELECT Sum(CAST(CAST(YueJieKuanTongJi.总金额 AS Money) AS float)) AS 总帐面总额, Sum(CAST(CAST(YueJieKuanTongJi.已核对总额 AS Money) AS float)) AS 已核对总额, sum((cast(CAST(总金额 AS Money) AS float)+cast(isnull(往来补欠合计,'0') as money))) as 已支付总额 FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & getshijian(yuefen1) & "')  and (YueJieKuanTongJi.月份 = '" & getshijian(yuefen2) & "') AND (KeHu.客户名 = '" & Replace(kehuming, "'", "''") & "') "
@@ -38,7 +38,7 @@ Public Class KeHuYueJieKuanTongJiDBO
     Public Shared Function GetTableWeiHeDuiZongJinE(ByVal kehuming As String, ByVal yuefen1 As String, ByVal yuefen2 As String) As String
         Dim stcmd As String
         Dim sqlcon As OleDb.OleDbConnection
-        sqlcon = sqlConnection
+        sqlcon = Db.sqlConnection
         ' Per row, the unreconciled amount is 总金额 − 已核对总额 + 往来补欠合计, with nulls as 0. For example,
         ' 500 − 300 + 20 gives 220.
         stcmd = "SELECT sum(cast(总金额 as Money)-cast(ISNULL(已核对总额,'0') as money)+cast(isnull(往来补欠合计,'0') as money)) FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & getshijian(yuefen1) & "')  and (YueJieKuanTongJi.月份 = '" & getshijian(yuefen2) & "') AND (KeHu.客户名 = '" & Replace(kehuming, "'", "''") & "')  "

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Public Class MianDanLingYongDBO
 
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
 
         ' Both bounds are whole days at midnight and BETWEEN includes them, so a row stamped later
         ' on the end day is left out.
@@ -14,7 +14,7 @@ Public Class MianDanLingYongDBO
     End Function
 
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
 
         ' Doubling single quotes keeps the name inside the SQL literal. LIKE with % on both sides
         ' matches any name containing the text, so an empty name matches every non-null name.
@@ -56,7 +56,7 @@ Public Class MianDanLingYongDBO
         ' Errors here never reach the caller.
         On Error Resume Next
 
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim Reader As OleDb.OleDbDataReader
 
         Dim mysql As String = "select count(*) from MianDanLingYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
@@ -85,7 +85,7 @@ Public Class MianDanLingYongDBO
     ''' Returns True when a row with this number exists, and False when none does.
     ''' </summary>
     Public Shared Function Isnothing(danhao As String) As Boolean
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim Reader As OleDb.OleDbDataReader
 
         Dim mysql As String = "select * from MianDanLingYong where danhao = @DanHao;"
@@ -119,7 +119,7 @@ Public Class MianDanLingYongDBO
              New OleDbParameter("@ShiFouShiYong", SqlDbType.VarChar) _
         }
 
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim oleCom As New OleDb.OleDbCommand(sql, sqlconn)
         If Not (args Is Nothing) Then
             oleCom.Parameters.AddRange(args)
@@ -153,7 +153,7 @@ Public Class MianDanLingYongDBO
              New OleDbParameter("@ShiFouShiYong", SqlDbType.VarChar) _
         }
 
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim oleCom As New OleDb.OleDbCommand(sql, sqlconn)
         If Not (args Is Nothing) Then
             oleCom.Parameters.AddRange(args)
@@ -175,7 +175,7 @@ Public Class MianDanLingYongDBO
     Public Shared Function DeleteOneData(myshougong As MianDanLingYong) As Boolean
         Dim sql As String = "delete from MianDanLingYong where danhao = @DanHao;"
 
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim oleCom As New OleDb.OleDbCommand(sql, sqlconn)
         ' Every row with this number is deleted, duplicates included.
         oleCom.Parameters.AddWithValue("@DanHao", If(myshougong.danhao, ""))
@@ -186,7 +186,7 @@ Public Class MianDanLingYongDBO
     Public Shared Function DeleteOneData(danhao As String) As Boolean
         Dim sql As String = "delete from MianDanLingYong where danhao = @DanHao;"
 
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim oleCom As New OleDb.OleDbCommand(sql, sqlconn)
         oleCom.Parameters.AddWithValue("@DanHao", If(danhao, ""))
 
@@ -195,7 +195,7 @@ Public Class MianDanLingYongDBO
 
 
     Public Shared Function GetKeHuName(danhao As String) As String
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim Reader As OleDb.OleDbDataReader
 
         Dim mysql As String = "select KeHuMingCheng from MianDanLingYong where danhao = @DanHao;"

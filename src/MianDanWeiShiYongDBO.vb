@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Public Class MianDanWeiShiYongDBO
 
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
 
         ' Uses the same inclusive whole-day bounds as the issued-numbers query.
         Dim specSql As String = "select * from MianDanWeiShiYong  where ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
@@ -14,7 +14,7 @@ Public Class MianDanWeiShiYongDBO
     End Function
 
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
 
         ' Quotes are doubled to stay inside the literal. An empty name matches every non-null
         ' name.
@@ -55,7 +55,7 @@ Public Class MianDanWeiShiYongDBO
         ' Errors here never reach the caller.
         On Error Resume Next
 
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim Reader As OleDb.OleDbDataReader
 
         Dim mysql As String = "select count(*) from MianDanWeiShiYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
@@ -82,7 +82,7 @@ Public Class MianDanWeiShiYongDBO
     Public Shared Function DeleteOneData(danhao As String) As Boolean
         Dim sql As String = "delete from MianDanLingYong where danhao = @DanHao;"
 
-        Dim sqlconn As OleDb.OleDbConnection = SQLOperate.sqlConnection
+        Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim oleCom As New OleDb.OleDbCommand(sql, sqlconn)
         ' Nothing becomes an empty string. The result is True when at least one row is deleted.
         oleCom.Parameters.AddWithValue("@DanHao", If(danhao, ""))

@@ -4,7 +4,7 @@ Public Class MianDanYiShiYongDBO
 
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         '获得数据库连接
-        Dim clsSqltemp As OleDbConnection = ConnectToDB.sqlConnection
+        Dim clsSqltemp As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
 
         '要执行的SQL语句
@@ -14,7 +14,7 @@ Public Class MianDanYiShiYongDBO
     End Function
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
         '获得数据库连接
-        Dim clsSqltemp As OleDbConnection = ConnectToDB.sqlConnection
+        Dim clsSqltemp As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
 
         '要执行的SQL语句
@@ -48,7 +48,7 @@ Public Class MianDanYiShiYongDBO
         ' Any error is skipped, so a failed query returns 0, the same as a customer with no uses.
         On Error Resume Next
         '获得数据库连接
-        Dim clsSqltemp As OleDbConnection = ConnectToDB.sqlConnection
+        Dim clsSqltemp As OleDbConnection = Db.sqlConnection
         Dim reader As OleDbDataReader
         Dim sqlcmd As String
         Dim mycommand As OleDbCommand
@@ -74,7 +74,7 @@ Public Class MianDanYiShiYongDBO
         Dim clsSqltemp As OleDbConnection
 
         strDeleteCommand = "DELETE FROM " & " 免单使用表 " & "WHERE " & "单号 = '" & Replace(danhao, "'", "''") & "';"
-        clsSqltemp = ConnectToDB.sqlConnection
+        clsSqltemp = Db.sqlConnection
         mycommand = New OleDbCommand(strDeleteCommand, clsSqltemp)
         ' The result is False when no record has this number.
         Return (mycommand.ExecuteNonQuery() > 0)
@@ -95,7 +95,7 @@ Public Class MianDanYiShiYongDBO
         myParams(1) = New OleDbParameter("@shifoushiyong", SqlDbType.VarChar)
         prams = myParams
 
-        clsSqltemp = ConnectToDB.sqlConnection
+        clsSqltemp = Db.sqlConnection
         mycommand = New OleDbCommand(strUpdateCommand, clsSqltemp)
         If Not prams Is Nothing Then mycommand.Parameters.AddRange(prams)
 

@@ -8,12 +8,12 @@ Public Class ShengFenDiQuDBO
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
         Dim myCommand As OleDbCommand
-        Dim sqlConnection As OleDbConnection = clsConnect.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim dr As OleDbDataReader
         Dim i As Long
         Dim strSql As String = GeneratePageSql1(12800)
         myCommand = New OleDbCommand(strSql, sqlConnection)
-        ' ExecuteReader needs an open connection, so clsConnect.sqlConnection must already be
+        ' ExecuteReader needs an open connection, so Db.sqlConnection must already be
         ' open. The same holds for every reader and ExecuteNonQuery call below.
         dr = myCommand.ExecuteReader
         ' Starts at -1 so the first row lands at index 0. After n rows the array has n elements.
@@ -32,13 +32,13 @@ Public Class ShengFenDiQuDBO
         End If
     End Function
     Public Shared Function GetAllTableData() As DataTable
-        Dim sqlConnection As OleDbConnection = clsConnect.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim strCmd = GeneratePageSql1(12864)
         Dim tableName = GeneratePageSql1(12934)
         Return GetDataTable(strCmd, tableName, sqlConnection)
     End Function
     Public Shared Function GetshengTableData1(ByVal shengfen As String) As DataTable
-        Dim sqlConnection As OleDbConnection = clsConnect.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Fills under the same table name as GetAllTableData, so both return a table with that
         ' name.
         Dim strCmd = GeneratePageSql1(12954) + Replace(shengfen, "'", "''") + GeneratePageSql1(10508)
@@ -64,7 +64,7 @@ Public Class ShengFenDiQuDBO
     End Function
     Public Shared Function Isnothing(ByVal shengfen As String, ByVal shiji As String, ByVal xianji As String) As Boolean
         Dim myCommand As OleDbCommand
-        Dim sqlConnection As OleDbConnection = clsConnect.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim dr As OleDbDataReader
         Dim strSql As String
         ' Single quotes are doubled before the values are put into the SQL text, so an apostrophe
@@ -84,7 +84,7 @@ Public Class ShengFenDiQuDBO
     End Function
     Public Shared Function GetMoHuSheng(ByVal shengfen As String) As String
         Dim myCommand As OleDbCommand
-        Dim sqlConnection As OleDbConnection = clsConnect.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim dr As OleDbDataReader
         ' Returns the first column of the first partial match, or "" when nothing matches.
         Dim strsql As String = GeneratePageSql1(13158) + Replace(shengfen, "'", "''") + GeneratePageSql1(11798)
@@ -112,7 +112,7 @@ Public Class ShengFenDiQuDBO
                                   New OleDbParameter(GeneratePageSql1(13356), SqlDbType.VarChar),
                                   New OleDbParameter(GeneratePageSql1(13364), SqlDbType.VarChar),
                                 New OleDbParameter(GeneratePageSql1(13372), SqlDbType.VarChar)}
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         myCommand = New OleDbCommand(strSql, sqlConnection)
         If Not (param Is Nothing) Then
             ' OLE DB binds parameters by position, not by name. The values below must stay in the
@@ -137,7 +137,7 @@ Public Class ShengFenDiQuDBO
                                   New OleDbParameter(GeneratePageSql1(13514), SqlDbType.VarChar),
                                   New OleDbParameter(GeneratePageSql1(13528), SqlDbType.VarChar),
                                 New OleDbParameter(GeneratePageSql1(13372), SqlDbType.VarChar)}
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         myCommand = New OleDbCommand(strsql1, sqlConnection)
         If Not (param Is Nothing) Then
             myCommand.Parameters.AddRange(param)
@@ -162,7 +162,7 @@ Public Class ShengFenDiQuDBO
                                   New OleDbParameter(GeneratePageSql1(13356), SqlDbType.VarChar),
                                   New OleDbParameter(GeneratePageSql1(13364), SqlDbType.VarChar),
                                 New OleDbParameter(GeneratePageSql1(13372), SqlDbType.VarChar)}
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         myCommand = New OleDbCommand(strsql1, sqlConnection)
         If Not (param Is Nothing) Then
             myCommand.Parameters.AddRange(param)
@@ -179,7 +179,7 @@ Public Class ShengFenDiQuDBO
         Dim strSql As String
         ' All three values must match for a row to be deleted. Returns False when no row matched.
         strSql = String.Concat(GeneratePageSql1(13656), Replace(shengfen, "'", "''"), GeneratePageSql1(13110), Replace(shiji, "'", "''"), GeneratePageSql1(13134), Replace(xianji, "'", "''"), GeneratePageSql1(10508))
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         myCommand = New OleDbCommand(strSql, sqlConnection)
         Return If(myCommand.ExecuteNonQuery > 0, True, False)
 
@@ -189,7 +189,7 @@ Public Class ShengFenDiQuDBO
         Dim sqlConnection As OleDbConnection
         Dim strSql As String
         strSql = GeneratePageSql1(13718)
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
 
 
         myCommand = New OleDbCommand(strSql, sqlConnection)
@@ -209,7 +209,7 @@ Public Class ShengFenDiQuDBO
         Dim myshougong As New ShengFenDiQu
 
 
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim strSql As String
         strSql = GeneratePageSql1(13760) + Replace(shengfen, "'", "''") + GeneratePageSql1(10508)
         myCommand = New OleDbCommand(strSql, sqlConnection)
@@ -234,7 +234,7 @@ Public Class ShengFenDiQuDBO
         Dim myshougong As New ShengFenDiQu
 
 
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim strSql As String
         strSql = GeneratePageSql1(13846) + Replace(shi, "'", "''") + GeneratePageSql1(10508)
         myCommand = New OleDbCommand(strSql, sqlConnection)
@@ -259,7 +259,7 @@ Public Class ShengFenDiQuDBO
         Dim myshougong As New ShengFenDiQu
 
 
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim strSql As String
         strSql = GeneratePageSql1(13932) + Replace(xian, "'", "''") + GeneratePageSql1(10508)
         myCommand = New OleDbCommand(strSql, sqlConnection)
@@ -283,7 +283,7 @@ Public Class ShengFenDiQuDBO
         Dim dr As OleDbDataReader
         Dim myshougong As New ShengFenDiQu
 
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim strSql As String
         strSql = GeneratePageSql1(14018) + Replace(shengfen, "'", "''") + GeneratePageSql1(11798)
         myCommand = New OleDbCommand(strSql, sqlConnection)
@@ -307,7 +307,7 @@ Public Class ShengFenDiQuDBO
         Dim dr As OleDbDataReader
         Dim myshougong As New ShengFenDiQu
 
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim strSql As String
         strSql = GeneratePageSql1(14114) + Replace(shi, "'", "''") + GeneratePageSql1(11798)
         myCommand = New OleDbCommand(strSql, sqlConnection)
@@ -331,7 +331,7 @@ Public Class ShengFenDiQuDBO
         Dim dr As OleDbDataReader
         Dim myshougong As New ShengFenDiQu
 
-        sqlConnection = clsConnect.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim strSql As String
         strSql = GeneratePageSql1(14210) + Replace(xian, "'", "''") + GeneratePageSql1(11798)
         myCommand = New OleDbCommand(strSql, sqlConnection)

@@ -4,7 +4,7 @@ Public Class ShiZhongDBO
 
     '获得所有符合条件的字符串数据
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand = New OleDbCommand("select 计费名称 from 时效分公司  ", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
         ' Starts at -1 so the first row goes to index 0. ReDim Preserve grows the array one slot
@@ -26,7 +26,7 @@ Public Class ShiZhongDBO
     End Function
     '从数据库中提取表信息，然后可以赋值到datagridview
     Public Shared Function GetTableData(ByVal kehuming As String) As DataTable
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Single quotes are doubled so a name containing an apostrophe stays inside the SQL string
         ' literal.
         Dim sqlcmd As String = "SELECT [客户名称] ,[目的地],[金额],[估定价] ,[最低收费]  from 时效件 where (客户名称='" + Replace(kehuming, "'", "''") + "') "
@@ -56,7 +56,7 @@ Public Class ShiZhongDBO
 
     '判断某个条目是否存在
     Public Shared Function Isnothing(ByVal kehuming As String, ByVal mudidi As String) As Boolean
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand = New OleDbCommand("select * from 时效件 where (客户名称='" + Replace(kehuming, "'", "''") + "'AND [目的地]='" + Replace(mudidi, "'", "''") + "') ", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
 
@@ -74,7 +74,7 @@ Public Class ShiZhongDBO
     ''' True when the customer has at least one rate row.
     ''' </summary>
     Public Shared Function Isnothing_kehuming(ByVal kehuming As String) As Boolean
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand = New OleDbCommand("select * from 时效件 where (客户名称='" + Replace(kehuming, "'", "''") + "') ", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
 
@@ -94,7 +94,7 @@ Public Class ShiZhongDBO
             New OleDbParameter("@金额", SqlDbType.VarChar),
             New OleDbParameter("@估定价", SqlDbType.VarChar),
             New OleDbParameter("@最低收费", SqlDbType.VarChar)}
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
 
         Dim sqlcmd As OleDbCommand = New OleDbCommand(insertstr, sqlConnection)
 
@@ -125,7 +125,7 @@ Public Class ShiZhongDBO
                                                                  New OleDbParameter("@金额", SqlDbType.VarChar),
                                                                  New OleDbParameter("@估定价", SqlDbType.VarChar),
                                                                  New OleDbParameter("@最低收费", SqlDbType.VarChar)}
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
 
         Dim sqlcmd As OleDbCommand = New OleDbCommand(updatastr, sqlConnection)
 
@@ -151,7 +151,7 @@ Public Class ShiZhongDBO
             New OleDbParameter("@金额", SqlDbType.VarChar),
             New OleDbParameter("@估定价", SqlDbType.VarChar),
             New OleDbParameter("@最低收费", SqlDbType.VarChar)}
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
 
         Dim sqlcmd As OleDbCommand = New OleDbCommand(updatastr, sqlConnection)
 
@@ -169,7 +169,7 @@ Public Class ShiZhongDBO
     End Function
     Public Shared Function DeleteOneDanHao(ByVal kehuming As String, ByVal mudidi As String) As Boolean
         Dim deletecmd As String = "delete from 时效件 where (客户名称='" + Replace(kehuming, "'", "''") + "'AND [目的地]='" + Replace(mudidi, "'", "''") + "') "
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
 
         Dim sqlcmd As OleDbCommand = New OleDbCommand(deletecmd, sqlConnection)
         Return sqlcmd.ExecuteNonQuery() > 0
@@ -177,7 +177,7 @@ Public Class ShiZhongDBO
     Public Shared Function Delete(ByVal kehuming As String) As Boolean
         ' Removes every destination row for this customer.
         Dim deletecmd As String = "delete from 时效件 where (客户名称='" + Replace(kehuming, "'", "''") + "') "
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
 
         Dim sqlcmd As OleDbCommand = New OleDbCommand(deletecmd, sqlConnection)
         Return sqlcmd.ExecuteNonQuery() > 0
@@ -185,7 +185,7 @@ Public Class ShiZhongDBO
 
 
     Public Shared Function ShengChengMoBan(ByVal kehuming As String) As Boolean
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand = New OleDbCommand("select [目的地],[金额],[估定价],[最低收费] from 目的地标准 order by ID ASC", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
         Dim i As Long = -1
@@ -238,7 +238,7 @@ Public Class ShiZhongDBO
     '2017.1.17
     '提取时效件数据
     Public Shared Function GetShiZhongData(ByVal jifeimingcheng As String, ByVal mudidi As String) As ShiZhong
-        Dim sqlConnection As OleDbConnection = G_sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand = New OleDbCommand("select [客户名称],[目的地],[金额],[估定价],[最低收费]  from 时效件 where (客户名称='" + Replace(jifeimingcheng, "'", "''") + "'AND [目的地]='" + Replace(mudidi, "'", "''") + "') ", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
         Dim myshizhong As New ShiZhong

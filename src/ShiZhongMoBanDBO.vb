@@ -10,7 +10,7 @@ Public Class ShiZhongMoBanDBO
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
         ' Uses the shared connection, which must already be open. The reader is closed on both
         ' paths so later commands on that connection can run.
-        Dim myConnection As OleDbConnection = Form1.sqlConnection
+        Dim myConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from 石重模板"
         Dim myData As OleDbCommand = New OleDbCommand(sqlcmd, myConnection)
@@ -44,7 +44,7 @@ Public Class ShiZhongMoBanDBO
     Public Shared Function GetAllTableData() As DataTable
         Dim myconnection As OleDbConnection
         Dim mysqlcmd, mytablename As String
-        myconnection = Form1.sqlConnection
+        myconnection = Db.sqlConnection
         mysqlcmd = "select * from 石重模板"
         mytablename = "ShiZhongMoBan"
         Return GetDataTable(mysqlcmd, mytablename, myconnection)
@@ -72,7 +72,7 @@ Public Class ShiZhongMoBanDBO
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
-        Dim myConnection As OleDbConnection = Form1.sqlConnection
+        Dim myConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "select * from 石重模板 where 目的地 = @目的地"
         Dim myData As OleDbCommand = New OleDbCommand(sqlcmd, myConnection)
         myData.Parameters.Add(New OleDbParameter("@目的地", OleDbType.VarWChar)).Value = If(mudidi, "")
@@ -102,7 +102,7 @@ Public Class ShiZhongMoBanDBO
         myparameters(1) = New OleDbParameter("@金额", SqlDbType.VarChar)
         myparameters(2) = New OleDbParameter("@固定节", SqlDbType.VarChar)
         myparameters(3) = New OleDbParameter("@最大手费", SqlDbType.VarChar)
-        Dim myConnection As OleDbConnection = Form1.sqlConnection
+        Dim myConnection As OleDbConnection = Db.sqlConnection
         ' OleDb binds parameters by position, not by name, so the array order must match the
         ' placeholder order in the SQL.
         Dim myData As OleDbCommand = New OleDbCommand(mysqlcmd, myConnection)
@@ -132,7 +132,7 @@ Public Class ShiZhongMoBanDBO
         myparameters(1) = New OleDbParameter("@金额", SqlDbType.VarChar)
         myparameters(2) = New OleDbParameter("@固定节", SqlDbType.VarChar)
         myparameters(3) = New OleDbParameter("@最大手费", SqlDbType.VarChar)
-        Dim myConnection As OleDbConnection = Form1.sqlConnection
+        Dim myConnection As OleDbConnection = Db.sqlConnection
         Dim myData As OleDbCommand = New OleDbCommand(mysqlcmd, myConnection)
         If (myparameters IsNot Nothing) Then
             myData.Parameters.AddRange(myparameters)
@@ -151,7 +151,7 @@ Public Class ShiZhongMoBanDBO
     ''' <remarks></remarks>
     Public Overloads Shared Function DeleteOneDanHao(ByVal mudidi As String) As Boolean
         Dim mysqlcmd As String = "delete from 石重模板 where 目的地 = @目的地"
-        Dim myConnection As OleDbConnection = Form1.sqlConnection
+        Dim myConnection As OleDbConnection = Db.sqlConnection
         Dim myData As OleDbCommand = New OleDbCommand(mysqlcmd, myConnection)
         myData.Parameters.Add(New OleDbParameter("@目的地", OleDbType.VarWChar)).Value = If(mudidi, "")
         ' Removes every row with this destination. Returns False when none matched.

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.Data.OleDb
 ''' <summary>
-''' Data access for the ShouJianJilu parcel log. Every method uses the shared DBModule.Current
+''' Data access for the ShouJianJilu parcel log. Every method uses the shared CommonTools.Db
 ''' connection.
 ''' </summary>
 Public Class ShouJianJiLuDBO
@@ -9,7 +9,7 @@ Public Class ShouJianJiLuDBO
     ''' Returns the parcels whose shoujianriqi falls within the dates chosen in the two pickers.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As OleDbConnection = DBModule.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         ' Dates are written month first without leading zeros, and BETWEEN includes both end days.
         sqlcmd = "select * from ShouJianJilu where shoujianriqi between '" & Format(shijian1.Value, "M/d/yyyy") & "' and '" & Format(shijian2.Value, "M/d/yyyy") & "'"
@@ -44,7 +44,7 @@ Public Class ShouJianJiLuDBO
     ''' Returns True when at least one row has this danhao. The connection must already be open.
     ''' </summary>
     Public Shared Function Isnothing(ByVal danhao As String) As Boolean
-        Dim sqlConnection As OleDbConnection = DBModule.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim com As OleDbCommand
         Dim dr As OleDbDataReader
         Dim sqlcmd As String
@@ -98,7 +98,7 @@ Public Class ShouJianJiLuDBO
                                            New OleDbParameter("@shengchengyjkriqi", SqlDbType.DateTime), _
                                            New OleDbParameter("@yjkzhangdanhaoma", SqlDbType.VarChar)}
         Params = ParamCustom
-        Dim sqlConnection As OleDbConnection = DBModule.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim com As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
         If (Params IsNot Nothing) Then com.Parameters.AddRange(Params)
         ' Values are assigned after AddRange, which works because these are the same parameter
@@ -163,7 +163,7 @@ Public Class ShouJianJiLuDBO
                                            New OleDbParameter("@zhangdanhaoma", SqlDbType.VarChar), _
                                            New OleDbParameter("@beizhu", SqlDbType.VarChar)}
         Params = ParamCustom
-        Dim sqlConnection As OleDbConnection = DBModule.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim com As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
         If (Params IsNot Nothing) Then com.Parameters.AddRange(Params)
         ' This is added after AddRange so it binds to the final placeholder. It uses the same
@@ -201,7 +201,7 @@ Public Class ShouJianJiLuDBO
         Dim Rn As Integer
         Dim sqlcmd As String
         sqlcmd = "delete from shoujianjilu where danhao=?"
-        Dim sqlConnection As OleDbConnection = DBModule.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim com As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
         com.Parameters.AddWithValue("@danhao", If(danhao, ""))
         Rn = com.ExecuteNonQuery()

@@ -8,7 +8,7 @@ Public Class ShouZhongXuZhongDBO
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
         ' The shared connection is not opened here, so it must already be open before
         ' ExecuteReader.
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim str As String = "select 快递名称 from ShouZhongXuZhongBiao group by 快递名称"
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim sqlReader As OleDbDataReader = sqlComm.ExecuteReader()
@@ -26,7 +26,7 @@ Public Class ShouZhongXuZhongDBO
         Return False
     End Function
     Public Shared Function GetTableData(ByVal kehuming As String) As DataTable
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         ' Single quotes are doubled so that a name containing an apostrophe still matches.
         Dim sql As String = "select * from ShouZhongXuZhongBiao where 快递名称='" + Replace(kehuming, "'", "''") + "'"
         Dim tablename As String = "ShouZhongXuZhongBiao"
@@ -57,7 +57,7 @@ Public Class ShouZhongXuZhongDBO
     ''' Returns True when a row for this carrier and destination exists.
     ''' </summary>
     Public Shared Function Isnothing(ByVal kehuming As String, ByVal mudidi As String) As Boolean
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim str As String = "select * from ShouZhongXuZhongBiao where 快递名称='" + Replace(kehuming, "'", "''") + "' and 目的地='" + Replace(mudidi, "'", "''") + "'"
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim sqlReader As OleDbDataReader = sqlComm.ExecuteReader()
@@ -72,7 +72,7 @@ Public Class ShouZhongXuZhongDBO
     ''' Returns "0" when no row matches the carrier and destination.
     ''' </summary>
     Public Shared Function GetShouZhong(ByVal kehuming As String, ByVal mudidi As String) As String
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim str As String = "select 首重 from ShouZhongXuZhongBiao where 快递名称='" + Replace(kehuming, "'", "''") + "' and 目的地='" + Replace(mudidi, "'", "''") + "'"
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim sqlReader As OleDbDataReader = sqlComm.ExecuteReader()
@@ -86,7 +86,7 @@ Public Class ShouZhongXuZhongDBO
         Return GetShouZhong
     End Function
     Public Shared Function Isnothing_kehuming(ByVal kehuming As String) As Boolean
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim str As String = "select * from ShouZhongXuZhongBiao where 快递名称='" + Replace(kehuming, "'", "''") + "'"
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim sqlReader As OleDbDataReader = sqlComm.ExecuteReader()
@@ -113,7 +113,7 @@ Public Class ShouZhongXuZhongDBO
                    New OleDbParameter("?", SqlDbType.VarChar),
                    New OleDbParameter("?", SqlDbType.VarChar)
                }
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         If (Not paras Is Nothing) Then sqlComm.Parameters.AddRange(paras)
         paras(0).Value = myshougong.kehuming
@@ -144,7 +144,7 @@ Public Class ShouZhongXuZhongDBO
                    New OleDbParameter("?", SqlDbType.VarChar),
                    New OleDbParameter("?", SqlDbType.VarChar)
                 }
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         If (Not paras Is Nothing) Then sqlComm.Parameters.AddRange(paras)
         paras(0).Value = myshougong.kehuming
@@ -173,7 +173,7 @@ Public Class ShouZhongXuZhongDBO
                    New OleDbParameter("?", SqlDbType.VarChar),
                    New OleDbParameter("?", SqlDbType.VarChar)
                 }
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         If (Not paras Is Nothing) Then sqlComm.Parameters.AddRange(paras)
         paras(0).Value = myshougong.kehuming
@@ -193,7 +193,7 @@ Public Class ShouZhongXuZhongDBO
     ''' </summary>
     Public Shared Function DeleteOneDanHao(ByVal kehuming As String, ByVal mudidi As String) As Boolean
         Dim str As String = "delete * from ShouZhongXuZhongBiao where 快递名称='" + Replace(kehuming, "'", "''") + "' and 目的地='" + Replace(mudidi, "'", "''") + "'"
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim mycount As Integer = sqlComm.ExecuteNonQuery()
         Return mycount > 0
@@ -203,7 +203,7 @@ Public Class ShouZhongXuZhongDBO
     ''' </summary>
     Public Shared Function Delete(ByVal kehuming As String) As Boolean
         Dim str As String = "delete * from ShouZhongXuZhongBiao where 快递名称='" + Replace(kehuming, "'", "''") + "'"
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim mycount As Integer = sqlComm.ExecuteNonQuery()
         Return mycount > 0
@@ -216,7 +216,7 @@ Public Class ShouZhongXuZhongDBO
     ''' add or edit is ignored. Returns False, with nothing changed, when the template is empty.
     ''' </summary>
     Public Shared Function ShengChengMoBan(ByVal kehuming As String) As Boolean
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim str As String = "select 目的地,首重,续重,首重价,续重价,续费重量,续费价  from 归档首重续重价"
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim sqlReader As OleDbDataReader = sqlComm.ExecuteReader()
@@ -250,7 +250,7 @@ Public Class ShouZhongXuZhongDBO
     ''' </summary>
     Public Shared Function GetShouZhongXuZhongData(ByVal jifeimingcheng As String, ByVal mudidi As String) As ShouZhongXuZhong
         Dim mytiaokuan As New ShouZhongXuZhong
-        Dim conn As OleDbConnection = DBHelper.sqlConnection
+        Dim conn As OleDbConnection = Db.sqlConnection
         Dim str As String = "select  快递名称,目的地,首重,续重,首重价,续重价,续费重量,续费价  from ShouZhongXuZhongBiao where 快递名称='" + Replace(jifeimingcheng, "'", "''") + "' and 目的地='" + Replace(mudidi, "'", "''") + "'"
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim sqlReader As OleDbDataReader = sqlComm.ExecuteReader()

@@ -7,7 +7,7 @@ Public Class ShouZhongXuZhongMoBanDBO
         Dim x As Long
         Dim sqlstr As String
         Dim shuju As OleDbCommand
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         sqlstr = "select 目的地 from 首重续重模板"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
@@ -25,7 +25,7 @@ Public Class ShouZhongXuZhongMoBanDBO
         Return False
     End Function
     Public Shared Function GetAllTableData() As DataTable
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "select 目的地,首重,续重,首重运费,续重运费,系数重量kg,系数金额 from 首重续重模板"
         tablename = "首重续重模板"
@@ -52,7 +52,7 @@ Public Class ShouZhongXuZhongMoBanDBO
         Dim sqlstr As String
         Dim yvdr As OleDbDataReader
         Dim shuju As OleDbCommand
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         sqlstr = "select 目的地 from 首重续重模板 where 目的地 = '" + Replace(mudidi, "'", "''") + "'"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
@@ -76,7 +76,7 @@ Public Class ShouZhongXuZhongMoBanDBO
             New OleDb.OleDbParameter("系数重量kg", SqlDbType.VarChar),
             New OleDb.OleDbParameter("系数金额", SqlDbType.VarChar)
         }
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         If (Not sp Is Nothing) Then cmd.Parameters.AddRange(sp)
         sp(0).Value = myshougong.mudidi
@@ -101,7 +101,7 @@ Public Class ShouZhongXuZhongMoBanDBO
             New OleDb.OleDbParameter("系数重量kg", SqlDbType.VarChar),
             New OleDb.OleDbParameter("系数金额", SqlDbType.VarChar)
         }
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         If (Not sp Is Nothing) Then cmd.Parameters.AddRange(sp)
         sp(0).Value = myshougong.mudidi
@@ -117,7 +117,7 @@ Public Class ShouZhongXuZhongMoBanDBO
     Public Shared Function DeleteOneDanHao(ByVal mudidi As String) As Boolean
         Dim numRowAffected As Integer
         Dim sqlstr As String = "delete from 首重续重模板 where 目的地 = '" + Replace(mudidi, "'", "''") + "'"
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         numRowAffected = cmd.ExecuteNonQuery()
         Return If(numRowAffected > 0, True, False)

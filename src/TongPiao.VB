@@ -22,7 +22,7 @@ Public Class TongPiaoDBO
         Dim x As Long
         Dim sqlstr As String
         Dim shuju As OleDbCommand
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         sqlstr = "select 客户名 from 统票码单价"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
@@ -40,7 +40,7 @@ Public Class TongPiaoDBO
         Return False
     End Function
     Public Shared Function GetTableData(ByVal kehuming As String) As DataTable
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "select 目的地,[000根6则收费3镑] from 统票码单价 where 客户名 = '" & Replace(kehuming, "'", "''") & "'"
         tablename = "统票码单价"
@@ -67,7 +67,7 @@ Public Class TongPiaoDBO
         Dim sqlstr As String
         Dim yvdr As OleDbDataReader
         Dim shuju As OleDbCommand
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         sqlstr = "select 客户名 from 统票码单价 where 客户名 = '" + Replace(kehuming, "'", "''") + "' and 目的地 = '" + Replace(mudidi, "'", "''") + "'"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
@@ -83,7 +83,7 @@ Public Class TongPiaoDBO
         Dim sqlstr As String
         Dim yvdr As OleDbDataReader
         Dim shuju As OleDbCommand
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         sqlstr = "select 客户名 from 统票码单价 where 客户名 = '" + Replace(kehuming, "'", "''") + "'"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
@@ -103,7 +103,7 @@ Public Class TongPiaoDBO
             New OleDb.OleDbParameter("目的地", SqlDbType.VarChar),
             New OleDb.OleDbParameter("000根6则收费3镑", SqlDbType.VarChar)
         }
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         If (Not sp Is Nothing) Then cmd.Parameters.AddRange(sp)
         sp(0).Value = myshougong.kehuming
@@ -120,7 +120,7 @@ Public Class TongPiaoDBO
             New OleDb.OleDbParameter("目的地", SqlDbType.VarChar),
             New OleDb.OleDbParameter("000根6则收费3镑", SqlDbType.VarChar)
         }
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         If (Not sp Is Nothing) Then cmd.Parameters.AddRange(sp)
         sp(0).Value = myshougong.kehuming
@@ -137,7 +137,7 @@ Public Class TongPiaoDBO
             New OleDb.OleDbParameter("目的地", SqlDbType.VarChar),
             New OleDb.OleDbParameter("000根6则收费3镑", SqlDbType.VarChar)
         }
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         If (Not sp Is Nothing) Then cmd.Parameters.AddRange(sp)
         sp(0).Value = myshougong.kehuming
@@ -149,7 +149,7 @@ Public Class TongPiaoDBO
     Public Shared Function DeleteOneDanHao(ByVal kehuming As String, ByVal mudidi As String) As Boolean
         Dim numRowAffected As Integer
         Dim sqlstr As String = "delete from 统票码单价 where 客户名 = '" + Replace(kehuming, "'", "''") + "' and 目的地 = '" + Replace(mudidi, "'", "''") + "'"
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         numRowAffected = cmd.ExecuteNonQuery()
         Return If(numRowAffected > 0, True, False)
@@ -157,13 +157,13 @@ Public Class TongPiaoDBO
     Public Shared Function Delete(ByVal kehuming As String) As Boolean
         Dim NumRowAffected As Integer
         Dim sqlstr As String = "delete from 统票码单价 where 客户名 = '" + Replace(kehuming, "'", "''") + "'"
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim cmd As OleDbCommand = New OleDbCommand(sqlstr, sqlConnection)
         NumRowAffected = cmd.ExecuteNonQuery()
         Delete = If(NumRowAffected > 0, True, False)
     End Function
     Public Shared Function ShengChengMoBan(ByVal kehuming As String) As Boolean
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlstr As String
         Dim shuju As OleDbCommand
         Dim yvdr As OleDbDataReader
@@ -196,7 +196,7 @@ Public Class TongPiaoDBO
         Dim sqlstr As String
         Dim shuju As OleDbCommand
         Dim yvdr As OleDbDataReader
-        Dim sqlConnection As OleDbConnection = DataAccess.DbGlobals.Current.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         sqlstr = "select * from 统票码单价 where 客户名 = '" + Replace(jifeimingcheng, "'", "''") + "' and 目的地 = '" + Replace(mudidi, "'", "''") + "'"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()

@@ -6,7 +6,7 @@ Public Class TongPiaoMoBanDBO
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr As String()) As Boolean
         Dim sqlCon As OleDbConnection
-        sqlCon = AcMdbLib.AccessMDBParent.sqlConnection
+        sqlCon = Db.sqlConnection
         Dim myReader As OleDbDataReader
         Dim sqlcmd As String
         sqlcmd = ConFun.LoadLang(37940, "select * from 通票模板信息 where 模板名称='自定义模板'")
@@ -34,7 +34,7 @@ Public Class TongPiaoMoBanDBO
 
     Public Shared Function GetAllTableData() As DataTable
         Dim sqlConnection As OleDbConnection
-        sqlConnection = AcMdbLib.AccessMDBParent.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim sqlcmd As String
         Dim tablename As String
         sqlcmd = ConFun.LoadLang(38008, "select * from 通票模板信息 order by 序号 asc")
@@ -71,7 +71,7 @@ Public Class TongPiaoMoBanDBO
     ''' </summary>
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
         Dim sqlCon As OleDbConnection
-        sqlCon = AcMdbLib.AccessMDBParent.sqlConnection
+        sqlCon = Db.sqlConnection
         Dim myReader As OleDbDataReader
         Dim sqlcmd As String
         ' Doubling single quotes keeps the name inside the SQL string literal.
@@ -97,7 +97,7 @@ Public Class TongPiaoMoBanDBO
         paras(0) = New OleDbParameter(ConFun.LoadLang(28944, "使用说明"), SqlDbType.VarChar)
         paras(1) = New OleDbParameter(ConFun.LoadLang(33888, "时间"), SqlDbType.VarChar)
         Dim sqlConnection As OleDbConnection
-        sqlConnection = AcMdbLib.AccessMDBParent.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim cmdinsert As New OleDbCommand(sqlcmd, sqlConnection)
 
         If paras IsNot Nothing Then
@@ -117,7 +117,7 @@ Public Class TongPiaoMoBanDBO
         paras(0) = New OleDbParameter(ConFun.LoadLang(28944, "使用说明"), SqlDbType.VarChar)
         paras(1) = New OleDbParameter(ConFun.LoadLang(33888, "时间"), SqlDbType.VarChar)
         Dim sqlConnection As OleDbConnection
-        sqlConnection = AcMdbLib.AccessMDBParent.sqlConnection
+        sqlConnection = Db.sqlConnection
         Dim cmdinsert As New OleDbCommand(sqlcmd, sqlConnection)
 
         If paras IsNot Nothing Then
@@ -133,7 +133,7 @@ Public Class TongPiaoMoBanDBO
         ' Removes every row with this name; True when at least one was deleted.
         sqlcmd = ConFun.LoadLang(38350, "delete from 通票模板信息 where 模板名称='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
         Dim sqlConnection As OleDbConnection
-        sqlConnection = AcMdbLib.AccessMDBParent.sqlConnection
+        sqlConnection = Db.sqlConnection
 
         Dim cmdinsert As New OleDbCommand(sqlcmd, sqlConnection)
 

@@ -1,7 +1,7 @@
 Public Class YouHuiDBO
     '获取客户名称
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
-        Dim sqlConnection As OleDb.OleDbConnection = Form1.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim objCommand As New OleDb.OleDbCommand("select 客户名称 from 优惠表", sqlConnection)
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
         Dim i As Long = -1
@@ -20,7 +20,7 @@ Public Class YouHuiDBO
     End Function
 
     Public Shared Function GetTableData(ByVal kehuming As String) As DataTable
-        Dim sqlConnection As OleDb.OleDbConnection = Form1.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
 
         Dim sqlcmd As String = "select * from 优惠表 where 客户名称='" & Replace(kehuming, "'", "''") & "'"
         Dim tablename As String = "优惠表"
@@ -28,7 +28,7 @@ Public Class YouHuiDBO
     End Function
 
     Public Shared Function GetTableData(ByVal kehuming As String, ByVal mudi As String) As DataTable
-        Dim sqlConnection As OleDb.OleDbConnection = Form1.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "select * from 优惠表 where 客户名称='" & Replace(kehuming, "'", "''") & "' and  目的地='" & Replace(mudi, "'", "''") & "'"
         Dim tablename As String = "优惠表"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
@@ -54,7 +54,7 @@ Public Class YouHuiDBO
 
     '判断此记录是否已经存在
     Public Shared Function Isnothing(ByVal kehuming As String, ByVal mudidi As String, ByVal xiabiao As String, ByVal shangbiao As String) As Boolean
-        Dim sqlConnection As OleDb.OleDbConnection = Form1.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim objCommand As New OleDb.OleDbCommand("select * from 优惠表 where 客户名称='" & Replace(kehuming, "'", "''") & "' and 目的地='" & Replace(mudidi, "'", "''") & "' and 下标='" & Replace(xiabiao, "'", "''") & "' and 上标='" & Replace(shangbiao, "'", "''") & "'", sqlConnection)
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
         If LResultReader.Read Then  '按行读取
@@ -67,7 +67,7 @@ Public Class YouHuiDBO
     End Function
     '判断此记录是否已经存在
     Public Shared Function Isnothing_kehuming(ByVal kehuming As String) As Boolean
-        Dim sqlConnection As OleDb.OleDbConnection = Form1.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim objCommand As New OleDb.OleDbCommand("select * from 优惠表 where 客户名称='" & Replace(kehuming, "'", "''") & "'", sqlConnection)
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
         If LResultReader.Read Then  '按行读取
@@ -93,7 +93,7 @@ Public Class YouHuiDBO
         myprameters(3) = New OleDb.OleDbParameter("上标", SqlDbType.VarChar)
         myprameters(4) = New OleDb.OleDbParameter("优惠类型", SqlDbType.VarChar)
         myprameters(5) = New OleDb.OleDbParameter("优惠值", SqlDbType.VarChar)
-        sqlConnection = Form1.sqlConnection
+        sqlConnection = Db.sqlConnection
         mycom = New OleDb.OleDbCommand(Mystr, sqlConnection)
 
         If Not myprameters Is Nothing Then
@@ -125,7 +125,7 @@ Public Class YouHuiDBO
         myprameters(3) = New OleDb.OleDbParameter("上标", SqlDbType.VarChar)
         myprameters(4) = New OleDb.OleDbParameter("优惠类型", SqlDbType.VarChar)
         myprameters(5) = New OleDb.OleDbParameter("优惠值", SqlDbType.VarChar)
-        sqlConnection = Form1.sqlConnection
+        sqlConnection = Db.sqlConnection
         mycom = New OleDb.OleDbCommand(Mystr, sqlConnection)
 
         If Not myprameters Is Nothing Then
@@ -159,7 +159,7 @@ Public Class YouHuiDBO
         myprameters(3) = New OleDb.OleDbParameter("上标", SqlDbType.VarChar)
         myprameters(4) = New OleDb.OleDbParameter("优惠类型", SqlDbType.VarChar)
         myprameters(5) = New OleDb.OleDbParameter("优惠值", SqlDbType.VarChar)
-        sqlConnection = Form1.sqlConnection
+        sqlConnection = Db.sqlConnection
         mycom = New OleDb.OleDbCommand(Mystr, sqlConnection)
 
         If Not myprameters Is Nothing Then
@@ -185,7 +185,7 @@ Public Class YouHuiDBO
         Dim mycom As OleDb.OleDbCommand
         Dim sqlConnection As OleDb.OleDbConnection
         Mystr = "delete from 优惠表 where 客户名称='" + Replace(kehuming, "'", "''") + "' and 目的地='" & Replace(mudidi, "'", "''") & "'"
-        sqlConnection = Form1.sqlConnection
+        sqlConnection = Db.sqlConnection
         mycom = New OleDb.OleDbCommand(Mystr, sqlConnection)
         If mycom.ExecuteNonQuery() > 0 Then
             DeleteOneDanHao = True
@@ -196,7 +196,7 @@ Public Class YouHuiDBO
 
 
     Public Shared Function ShengChengMoBan(ByVal kehuming As String, ByVal youhuileixing As String) As Boolean
-        Dim sqlConnection As OleDb.OleDbConnection = Form1.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim objCommand As New OleDb.OleDbCommand("select 目的地, 下标,上标 from ECS_邮件业务 GROUP BY 目的地, 下标,上标", sqlConnection)
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
         Dim i As Long = -1
@@ -232,7 +232,7 @@ Public Class YouHuiDBO
     '根据客户名称和目的地，从优惠表中提取其信息
     Public Shared Function GetYouHuiData(ByVal jifeimingcheng As String, ByVal mudidi As String, ByVal zhongliang As String) As YouHui
         Dim myyouhui As New YouHui
-        Dim sqlConnection As OleDb.OleDbConnection = Form1.sqlConnection
+        Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim myselectstr As String = "select * from 优惠表 where (>='" & Replace(zhongliang, "'", "''") & "' and 下标<='" & Replace(zhongliang, "'", "''") & "' or (客户名称='" & Replace(jifeimingcheng, "'", "''") & "' and  目的地='" & Replace(mudidi, "'", "''") & "'"
 
         Dim objCommand As New OleDb.OleDbCommand(myselectstr, sqlConnection)

@@ -7,7 +7,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class YouHuiMoBanDBO
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
-        Dim sqlConnection As OleDbConnection = 登入.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim Cmd = New OleDbCommand("SELECT * FROM [优惠劵]", sqlConnection)
         Dim Reader As OleDbDataReader = Cmd.ExecuteReader
         ' Starts at -1 so the first row lands at index 0. The array grows by one per row, copying
@@ -27,7 +27,7 @@ Public Class YouHuiMoBanDBO
         Return False
     End Function
     Public Shared Function GetAllTableData() As DataTable
-        Dim sqlConnection As OleDbConnection = 登入.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "SELECT * FROM [优惠劵]"
         Dim tablename = "优惠劵"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
@@ -51,7 +51,7 @@ Public Class YouHuiMoBanDBO
 
     End Function
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
-        Dim sqlConnection As OleDbConnection = 登入.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim Cmd = New OleDbCommand("SELECT * FROM [优惠劵] where 手工单号=@手工单号", sqlConnection)
         Cmd.Parameters.AddWithValue("@手工单号", If(mudidi, ""))
         Dim Reader As OleDbDataReader = Cmd.ExecuteReader
@@ -75,7 +75,7 @@ Public Class YouHuiMoBanDBO
                                                   New OleDb.OleDbParameter("@优惠券类型", SqlDbType.VarChar), _
                                                   New OleDb.OleDbParameter("@优惠券值", SqlDbType.VarChar)}
 
-        Dim sqlConnection As OleDbConnection = 登入.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlCommand As OleDbCommand = New OleDbCommand(sqlInsertCommand, sqlConnection)
         If myParameter IsNot Nothing Then
             sqlCommand.Parameters.AddRange(myParameter)
@@ -100,7 +100,7 @@ Public Class YouHuiMoBanDBO
                                                   New OleDb.OleDbParameter("@优惠券类型", SqlDbType.VarChar), _
                                                   New OleDb.OleDbParameter("@优惠券值", SqlDbType.VarChar)}
 
-        Dim sqlConnection As OleDbConnection = 登入.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlCommand As OleDbCommand = New OleDbCommand(sqlInsertCommand, sqlConnection)
         If myParameter IsNot Nothing Then
             sqlCommand.Parameters.AddRange(myParameter)
@@ -124,7 +124,7 @@ Public Class YouHuiMoBanDBO
 
         ' Removes every row with this order number and returns True if at least one was deleted.
         Dim sqlDeleteCommand As String = "Delete from [优惠劵] where 手工单号=@手工单号"
-        Dim sqlConnection As OleDbConnection = 登入.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlCommand As OleDbCommand = New OleDbCommand(sqlDeleteCommand, sqlConnection)
         sqlCommand.Parameters.AddWithValue("@手工单号", If(mudidi, ""))
 

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Public Class YunFeiJiSuanDBO
 
     Public Shared Function GetOneVal(ByRef mystr As String(), ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
         sqlcmd = "SELECT mudidi FROM yunfeijisuan WHERE (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) GROUP BY mudidi;"
@@ -25,7 +25,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function GetOneVal(ByRef mystr As String(), ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As Boolean
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
         sqlcmd = "SELECT mudidi FROM yunfeijisuan WHERE (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
@@ -48,7 +48,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
         tablename = "yunfeijisuan"
@@ -56,7 +56,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As DataTable
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
         tablename = "yunfeijisuan"
@@ -64,7 +64,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function GetAllTableData_ojine(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "SELECT * FROM kehu_chuzhijilu WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
         tablename = "yunfeijisuan"
@@ -72,7 +72,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String, ByVal kehuming As String) As DataTable
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and luoqushijian >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
         tablename = "yunfeijisuan"
@@ -80,7 +80,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
         tablename = "yunfeijisuan"
@@ -113,7 +113,7 @@ Public Class YunFeiJiSuanDBO
 
     Public Shared Function GetKeHuPiaoShu(ByVal kehuming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Long
         On Error Resume Next
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
         sqlcmd = "SELECT count(danhao) FROM yunfeijisuan WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
@@ -130,7 +130,7 @@ Public Class YunFeiJiSuanDBO
 
     Public Shared Function GetKeHuPiaoShu_tiaojian(ByVal kehuming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As Long
         On Error Resume Next
-        Dim sqlConnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
         sqlcmd = "SELECT count(danhao) FROM yunfeijisuan WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#" & tiaojianstr
@@ -169,7 +169,7 @@ Public Class YunFeiJiSuanDBO
             New OleDbParameter("zhangdanhaoma", SqlDbType.VarChar),
             New OleDbParameter("beizhu", SqlDbType.VarChar)
         }
-        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlconnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
         If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
         myparameter(0).Value = myshougong.shoujianriqi
@@ -199,7 +199,7 @@ Public Class YunFeiJiSuanDBO
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("mudishengfen", SqlDbType.VarChar)
         }
-        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlconnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
         If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
         myparameter(0).Value = mudishengfen
@@ -211,7 +211,7 @@ Public Class YunFeiJiSuanDBO
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("jine", SqlDbType.VarChar)
         }
-        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlconnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
         If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
         myparameter(0).Value = jine
@@ -223,7 +223,7 @@ Public Class YunFeiJiSuanDBO
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("jineleixing", SqlDbType.VarChar)
         }
-        Dim sqlconnection1 As OleDbConnection = ShuJuKu.LianJieGuanLi.DangQianLianJie.sqlConnection
+        Dim sqlconnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As New OleDbCommand(sqlcmd, sqlconnection1)
         If myparameter IsNot Nothing Then mycommand.Parameters.AddRange(myparameter)
         myparameter(0).Value = leixing

@@ -9,7 +9,7 @@ Public Class ZhangDanDaoChuDBO
         ' The bounds are sent as yyyy/MM/dd text from the pickers, so the time of day is dropped
         ' and BETWEEN includes both ends.
         Dim Access As String = "SELECT distinct 客户名 FROM YunDan GROUP BY 客户名, 日期 HAVING (日期 BETWEEN '" & Format(shijian1.Value, "yyyy/MM/dd") & "' AND '" & Format(shijian2.Value, "yyyy/MM/dd") & "')"
-        Dim objcmd As New OleDb.OleDbCommand(Access, sqlConnection)
+        Dim objcmd As New OleDb.OleDbCommand(Access, Db.sqlConnection)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         Dim i As Long = -1
         If dr.HasRows Then      '  ''有数据
@@ -28,7 +28,7 @@ Public Class ZhangDanDaoChuDBO
 
     End Function
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlcon As OleDb.OleDbConnection = sqlConnection
+        Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         Dim tablename As String
         sqlcmd = "SELECT * FROM YunDan where 日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
@@ -40,7 +40,7 @@ Public Class ZhangDanDaoChuDBO
     ''' inside the literal.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
-        Dim sqlcon As OleDb.OleDbConnection = sqlConnection
+        Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         Dim tablename As String
         sqlcmd = "SELECT * FROM YunDan where 客户名 = '" & Replace(kehuming, "'", "''") & "'   and 日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
@@ -77,7 +77,7 @@ Public Class ZhangDanDaoChuDBO
         On Error Resume Next
         Dim shuju As Long
         Dim Access As String = "SELECT count(*) FROM YunDan where 客户名 = '" & Replace(kehuming, "'", "''") & "'  and  日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
-        Dim acon As OleDb.OleDbConnection = sqlConnection
+        Dim acon As OleDb.OleDbConnection = Db.sqlConnection
         Dim objcmd As New OleDb.OleDbCommand(Access, acon)
         Dim mydb As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         If mydb.Read() Then        ''依次循环取出数据

@@ -8,7 +8,7 @@ Imports CreatingData_kdczy.CZY
 Public Class ZhangDanHeDuiDBO
 
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim Command As OleDbCommand
         Dim DataReader As OleDbDataReader
         Dim Rec As Long
@@ -33,7 +33,7 @@ Public Class ZhangDanHeDuiDBO
     End Function
 
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As Boolean
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim Command As OleDbCommand
         Dim DataReader As OleDbDataReader
         Dim Rec As Long
@@ -57,7 +57,7 @@ Public Class ZhangDanHeDuiDBO
     End Function
 
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mysql, tablename As String
 
         mysql = CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT3 + Format(shijian1.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT4 + Format(shijian2.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT2
@@ -66,7 +66,7 @@ Public Class ZhangDanHeDuiDBO
     End Function
 
     Public Shared Function GetAllTableData_danhao(ByVal danhao As String) As DataTable
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mysql, tablename As String
 
         mysql = CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT5 + Replace(danhao, "'", "''") + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT6
@@ -77,7 +77,7 @@ Public Class ZhangDanHeDuiDBO
     End Function
 
     Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As DataTable
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mysql, tablename As String
 
         mysql = CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT31 + Format(shijian1.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT4 + Format(shijian2.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT2 + tiaojianstr
@@ -88,7 +88,7 @@ Public Class ZhangDanHeDuiDBO
 
     '带条件查询基本模式
     Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String, ByVal kehuming As String) As DataTable
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mysql, tablename As String
 
         mysql = CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECTtiaojian1 + Replace(kehuming, "'", "''") + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECTtiaojian2 + Format(shijian1.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT4 + Format(shijian2.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT32 + tiaojianstr
@@ -99,7 +99,7 @@ Public Class ZhangDanHeDuiDBO
 
 
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mysql, tablename As String
 
         mysql = CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT_4 + Replace(kehuming, "'", "''") + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT_5 + Format(shijian1.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT4 + Format(shijian2.Value, CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT1) + CreatingData_kdczy.My.Resources.ZhangDanHeDu_SELECT2
@@ -129,7 +129,7 @@ Public Class ZhangDanHeDuiDBO
     ''亲友店铺的客户部分
     Public Shared Function GetKeHuPiaoShu(ByVal kehuming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Long
         On Error Resume Next
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim Command As OleDbCommand
         Dim DataReader As OleDbDataReader
 
@@ -149,7 +149,7 @@ Public Class ZhangDanHeDuiDBO
 
     Public Shared Function GetKeHuPiaoShu_tiaojian(ByVal kehuming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As Long
         On Error Resume Next
-        Dim sqlConnection1 As OleDbConnection = sqlLjk.sqlConnection
+        Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim Command As OleDbCommand
         Dim DataReader As OleDbDataReader
 

@@ -3,7 +3,7 @@ Imports System.Data
 Imports System.Data.SqlClient
 Public Class ZhangDanShengChengDBO
     Public Shared Function GetOneVal(ByRef mystr() As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Boolean
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Both bounds carry only the date in Jet's #...# literal form, so they compare at midnight
         ' of each picked day. The shared connection must already be open, or ExecuteReader throws.
         Dim sqlcmd As String = "SELECT  distinct 客户名 FROM 物流单录入 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and 客户名 is not null"
@@ -34,7 +34,7 @@ Public Class ZhangDanShengChengDBO
     ''' This is the same as GetOneVal, but it reads 最近批量生成的账单Temp.
     ''' </summary>
     Public Shared Function GetOneVal_zdysc(ByRef mystr() As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Boolean
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "SELECT  distinct 客户名 FROM 最近批量生成的账单Temp where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and 客户名 is not null"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -58,7 +58,7 @@ Public Class ZhangDanShengChengDBO
     ''' This is the same as GetOneVal, but it reads 最近批量生成的账单.
     ''' </summary>
     Public Shared Function GetOneVal_zdwsc(ByRef mystr() As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Boolean
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "SELECT  distinct 客户名 FROM 最近批量生成的账单 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and 客户名 is not null"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -79,13 +79,13 @@ Public Class ZhangDanShengChengDBO
 
     End Function
     Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd1 As String = "select * from 物流单录入 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_zdysc(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd1 As String = "select * from 最近批量生成的账单Temp where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         ' This is only the name given to the DataTable inside the DataSet. The rows still come
         ' from the table in the query, and callers see this name.
@@ -93,26 +93,26 @@ Public Class ZhangDanShengChengDBO
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_zdwsc(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd1 As String = "select * from 最近批量生成的账单 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Doubling single quotes keeps a customer name like O'Neil inside the SQL literal.
         Dim sqlcmd1 As String = "select * from 物流单录入 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_zdysc(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd1 As String = "select * from 最近批量生成的账单Temp where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_zdwsc(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd1 As String = "select * from 最近批量生成的账单 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
@@ -138,7 +138,7 @@ Public Class ZhangDanShengChengDBO
         ' Any error is skipped. The Long result starts at 0 and stays 0 unless the assignment
         ' below succeeds.
         On Error Resume Next
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "SELECT COUNT(*) FROM 物流单录入 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -153,7 +153,7 @@ Public Class ZhangDanShengChengDBO
     End Function
     Shared Function GetKeHuPiaoShu_zdysc(ByVal kehuming As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Long
         On Error Resume Next
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "SELECT COUNT(*) FROM 最近批量生成的账单Temp where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -167,7 +167,7 @@ Public Class ZhangDanShengChengDBO
     End Function
     Shared Function GetKeHuPiaoShu_zdwsc(ByVal kehuming As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Long
         On Error Resume Next
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "SELECT COUNT(*) FROM 最近批量生成的账单 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
@@ -189,7 +189,7 @@ Public Class ZhangDanShengChengDBO
                 New OleDbParameter("账单号码", SqlDbType.VarChar)
             }
 
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As OleDbCommand = New OleDbCommand(sqlcmdtext, sqlConnection)
         If (Not paras Is Nothing) Then
             sqlcmd.Parameters.AddRange(paras)
@@ -202,7 +202,7 @@ Public Class ZhangDanShengChengDBO
         Return sqlcmd.ExecuteNonQuery > 0
     End Function
     Shared Function Isnothing(ByVal danhao As String) As Boolean
-        Dim sqlConnection As OleDbConnection = 队员登陆.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String = "select * from 最近批量生成的账单 where 状态='" & Replace(danhao, "'", "''") & "' "
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()

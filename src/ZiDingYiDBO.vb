@@ -8,7 +8,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim i As Long
 
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
         cmdst = cmdchaxunziding
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         myreader = mycmd.ExecuteReader
@@ -33,7 +33,7 @@ Public Class ZiDingYiDBO
         Dim mysqlconnection As OleDbConnection
         Dim cmdst As String
         Dim tablename As String
-        mysqlconnection = OleDbDB.sqlConnection
+        mysqlconnection = Db.sqlConnection
         cmdst = cmdchaxunbykehuming + kehuming + cmdwhere1
         tablename = "tempTable"
         GetTableData = GetDataTable(cmdst, tablename, mysqlconnection)
@@ -43,7 +43,7 @@ Public Class ZiDingYiDBO
         Dim mysqlconnection As OleDbConnection
         Dim cmdst As String
         Dim tablename As String
-        mysqlconnection = OleDbDB.sqlConnection
+        mysqlconnection = Db.sqlConnection
         cmdst = cmdchaxunbykehuming + kehuming + cmdand1 + mudidi + cmdwhere1
         tablename = "tempTable"
         GetTableData_mudi = GetDataTable(cmdst, tablename, mysqlconnection)
@@ -76,7 +76,7 @@ Public Class ZiDingYiDBO
         Dim myreader As OleDbDataReader
         Dim cmdst As String
 
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
         cmdst = cmdchaxunone + kehuming + "" + mudidi + "" + xiabiao + "" + shangbiao + ""
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         myreader = mycmd.ExecuteReader
@@ -97,7 +97,7 @@ Public Class ZiDingYiDBO
         Dim myreader As OleDbDataReader
         Dim cmdst As String
 
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
         cmdst = cmdchaxunone + kehuming + cmdwhere1
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         myreader = mycmd.ExecuteReader
@@ -130,7 +130,7 @@ Public Class ZiDingYiDBO
                     New OleDbParameter("@递增价格", SqlDbType.VarChar),
                     New OleDbParameter("@附加单价", SqlDbType.VarChar)
                     }
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         If Not params Is Nothing Then
@@ -177,7 +177,7 @@ Public Class ZiDingYiDBO
                     New OleDbParameter("@递增价格", SqlDbType.VarChar),
                     New OleDbParameter("@附加单价", SqlDbType.VarChar)
                     }
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         If Not params Is Nothing Then
@@ -223,7 +223,7 @@ Public Class ZiDingYiDBO
                     New OleDbParameter("@递增价格", SqlDbType.VarChar),
                     New OleDbParameter("@附加单价", SqlDbType.VarChar)
                     }
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         If Not params Is Nothing Then
@@ -258,7 +258,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
 
         cmdst = cmddeletonedanhao + kehuming + "" + mudidi + "" + xiabiao + "" + shangbiao + ""
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
 
@@ -277,7 +277,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
 
         cmdst = cmddeletonedanhao + kehuming + cmdwhere1
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
 
@@ -297,7 +297,7 @@ Public Class ZiDingYiDBO
         Dim myreader As OleDbDataReader
         Dim m As Long
 
-        mysqlConnection = OleDbDB.sqlConnection
+        mysqlConnection = Db.sqlConnection
         cmdst = cmdshengchengmoban
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         myreader = mycmd.ExecuteReader
@@ -339,7 +339,7 @@ Public Class ZiDingYiDBO
         Dim myreader As OleDbDataReader
         Dim mysqlconnection As OleDbConnection
 
-        mysqlconnection = OleDbDB.sqlConnection
+        mysqlconnection = Db.sqlConnection
         sqlcmd = cmdchaxunbyzhongliang + zhongliang + cmdand2 + zhongliang + cmdand3 + jifeimingcheng + cmdand1 + mudidi + cmdwhere1
         Dim mycmd As New OleDbCommand(sqlcmd, mysqlconnection)
         myreader = mycmd.ExecuteReader

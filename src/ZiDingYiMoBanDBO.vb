@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 ''' <summary>
 ''' Data access for the custom fee templates in kd_shoufei_ziding. Every method uses the shared
-''' ACCESSConnectInit.sqlConnection and never opens or closes it, so it must already be open before
+''' Db.sqlConnection and never opens or closes it, so it must already be open before
 ''' a reader or non-query runs.
 ''' </summary>
 Public Class ZiDingYiMoBanDBO
@@ -11,7 +11,7 @@ Public Class ZiDingYiMoBanDBO
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr As String()) As Boolean
         Dim sqlComm As OleDbCommand
-        Dim sqlConnection As OleDbConnection = ACCESSConnectInit.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlDataReader As OleDbDataReader
         Dim getVal_cmd As String = "select xuhao from kd_shoufei_ziding where kd_shoufei_ziding.biangengliuchengbiao ='自定义' and kd_shoufei_ziding.jsr = '示例用户'"
         sqlComm = New OleDbCommand(getVal_cmd, sqlConnection)
@@ -33,7 +33,7 @@ Public Class ZiDingYiMoBanDBO
         End If
     End Function
     Public Shared Function GetAllTableData() As Data.DataTable
-        Dim sqlConnection As OleDbConnection = ACCESSConnectInit.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Newest records come first, by descending xuhao.
         Dim getconstcommand As String = "select * from kd_shoufei_ziding where kd_shoufei_ziding.biangengliuchengbiao ='自定义' and kd_shoufei_ziding.jsr = '示例用户' order by kd_shoufei_ziding.xuhao desc"
         Dim tablename As String = "kd_shoufei_ziding"
@@ -60,7 +60,7 @@ Public Class ZiDingYiMoBanDBO
     '判断表中是否有
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
 
-        Dim sqlConnection As OleDbConnection = ACCESSConnectInit.sqlConnection
+        Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim IsinOko_cmd As String = "select xuhao from kd_shoufei_ziding where biangengliuchengbiao = '自定义' and kd_shoufei_ziding.mudidi " & _
         "=?"
 
@@ -91,7 +91,7 @@ Public Class ZiDingYiMoBanDBO
         StuParams(6) = New OleDbParameter("@dizengjiage", SqlDbType.VarChar)
         StuParams(7) = New OleDbParameter("@fujiadanjia", SqlDbType.VarChar)
 
-        Dim stuConnection = ACCESSConnectInit.sqlConnection
+        Dim stuConnection = Db.sqlConnection
         Dim OleDbCommand As New OleDbCommand(sqlcmd, stuConnection)
         If Not StuParams Is Nothing Then
 
@@ -122,7 +122,7 @@ Public Class ZiDingYiMoBanDBO
         StuParams(6) = New OleDbParameter("@dizengjiage", SqlDbType.VarChar)
         StuParams(7) = New OleDbParameter("@fujiadanjia", SqlDbType.VarChar)
 
-        Dim stuConnection = ACCESSConnectInit.sqlConnection
+        Dim stuConnection = Db.sqlConnection
         Dim OleDbCommand As New OleDbCommand(sqlcmd, stuConnection)
         If Not StuParams Is Nothing Then
 
@@ -149,7 +149,7 @@ Public Class ZiDingYiMoBanDBO
     Public Shared Function DeleteOneDanHao(ByVal mudidi As String) As Boolean
         Dim sqlcmd As String
         sqlcmd = "delete from kd_shoufei_ziding where kd_shoufei_ziding.mudidi =?"
-        Dim stuConnection = ACCESSConnectInit.sqlConnection
+        Dim stuConnection = Db.sqlConnection
         Dim OleDbCommand As New OleDbCommand(sqlcmd, stuConnection)
         OleDbCommand.Parameters.AddWithValue("@mudidi", If(mudidi, String.Empty))
 

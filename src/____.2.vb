@@ -2,13 +2,13 @@ Public Class 数据备份
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            jhdb.sqlConnection.Close()
-            If jhdb.Openjhdb() Then
+            Db.sqlConnection.Close()
+            If Db.Openjhdb() Then
                 ' Closed so the database file is not held open during the copy.
-                jhdb.sqlConnection.Close()
+                Db.sqlConnection.Close()
                 '复制数据
-                CopyFile(jhdb.GetDataPath(), Application.StartupPath & "\data.mdb")
-                jhdb.Openjhdb()
+                CopyFile(Db.GetDataPath(), Application.StartupPath & "\data.mdb")
+                Db.Openjhdb()
                 '提示复制数据成功
                 Dim tishi As New 提示("备份成功！", "√")
                 tishi.ShowDialog()
@@ -17,7 +17,7 @@ Public Class 数据备份
             Dim tishi As New 提示("备份失败！", "√")
             tishi.ShowDialog()
             ' Reopen so later queries still have a connection after a failure.
-            jhdb.Openjhdb()
+            Db.Openjhdb()
         End Try
     End Sub
 

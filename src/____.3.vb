@@ -12,10 +12,10 @@ Public Class 检查更新
   Dim Version As String
   Dim UpdateVal As String
   Private Sub 检查更新_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-    Label2.Text = "当前版本：" & INIClass.GetINI("参数设置", "程序版本", "")
+    Label2.Text = "当前版本：" & Ini.GetINI("参数设置", "程序版本", "")
     DirectoryUpdate = Application.StartupPath & "\"
     UpdateXMLFilePath = DirectoryUpdate & "ServerUpdateInfo.Xml"
-    Version = INIClass.GetINI("参数设置", "程序版本", "")
+    Version = Ini.GetINI("参数设置", "程序版本", "")
   End Sub
   Sub New()
     XmlHttp = New XmlDocument
@@ -90,7 +90,7 @@ Public Class 检查更新
     End Try
   End Sub
   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-    Version = INIClass.GetINI("参数设置", "程序版本", "")
+    Version = Ini.GetINI("参数设置", "程序版本", "")
     If Val(UpdateVal) > Val(Version) Then
       RunThread()
     Else

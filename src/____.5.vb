@@ -11,7 +11,7 @@ Imports System.Windows.Forms.Control
 Public Class 账单生成
 
     Private Sub 账单生成_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        MDI_Main.Form1.zhangdanshengcheng_mdi = False
+        Form1.zhangdanshengcheng_mdi = False
     End Sub
 
     Private Sub 账单生成_Load(sender As Object, e As EventArgs) Handles MyBase.Load

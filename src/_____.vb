@@ -11,11 +11,11 @@ Public Class 数据库设置
             Button1.Enabled = True
             ' "MdbEn" is inverted relative to the box: checked means a custom file, stored as
             ' "Disable". The INI is written here as soon as the box changes, before any save.
-            IniFile.WriteINI("Database", "MdbEn", "Disable")
+            Ini.WriteINI("Database", "MdbEn", "Disable")
         Else
             TextBox1.ReadOnly = True
             Button1.Enabled = False
-            IniFile.WriteINI("Database", "MdbEn", "Enable")
+            Ini.WriteINI("Database", "MdbEn", "Enable")
             ' Unchecking replaces the custom path in the box. The stored MdbPath stays as it was,
             ' because saving writes the path only when the box is checked.
             TextBox1.Text = (Application.StartupPath + "/DataBase/mdb.mdb")
@@ -24,14 +24,14 @@ Public Class 数据库设置
     End Sub
 
     Private Sub 数据库设置_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Psw As String = (IniFile.GetINI("Database", "Password", ""))
+        Dim Psw As String = (Ini.GetINI("Database", "Password", ""))
         TextBox2.Text = Decrypt(Psw, "Password")
         Dim MdbPhysicsAddress As String
-        Dim MdbState As String = (IniFile.GetINI("Database", "MdbEn", ""))
+        Dim MdbState As String = (Ini.GetINI("Database", "MdbEn", ""))
         If MdbState = ("Enable") Then
             MdbPhysicsAddress = (Application.StartupPath + "/DataBase/mdb.mdb")
         Else
-            MdbPhysicsAddress = (IniFile.GetINI("Database", "MdbPath", ""))
+            MdbPhysicsAddress = (Ini.GetINI("Database", "MdbPath", ""))
             ' Any value other than "Enable", including a missing key, counts as a custom file.
             ' Checking the box here fires CheckedChanged, which writes "Disable" during load.
             CheckBox1.Checked = True
@@ -41,13 +41,13 @@ Public Class 数据库设置
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' StrTo16 with the "Password" key must stay matched with Decrypt on load.
-        IniFile.WriteINI("Database", "Password", StrTo16(TextBox2.Text, "Password"))
+        Ini.WriteINI("Database", "Password", StrTo16(TextBox2.Text, "Password"))
 
         If CheckBox1.Checked = True Then
-            IniFile.WriteINI("Database", "MdbEn", "Disable")
-            IniFile.WriteINI("Database", "MdbPath", TextBox1.Text)
+            Ini.WriteINI("Database", "MdbEn", "Disable")
+            Ini.WriteINI("Database", "MdbPath", TextBox1.Text)
         Else
-            IniFile.WriteINI("Database", "MdbEn", "Enable")
+            Ini.WriteINI("Database", "MdbEn", "Enable")
         End If
         Dim Pop As New 提示("数据库设置已更新", "提示")
         Pop.ShowDialog()
@@ -55,7 +55,7 @@ Public Class 数据库设置
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Tests the unsaved text box values, not the ones in the settings file.
-        If DbOpener.IsOpen(TextBox1.Text, TextBox2.Text) = False Then
+        If New myjhDBO().IsOpen(TextBox1.Text, TextBox2.Text) = False Then
             Dim Pop As New 提示("与本地数据库连接失败", "提示")
             Pop.ShowDialog()
             Form1.ToolStripStatusLabel2.Text = "本地数据库未连接..."

@@ -68,7 +68,7 @@ Public Class 面单未使用明细
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        DaoChuExcel(DataGridView1, "快递出账单")
+        myExcel.DaoChuExcel(DataGridView1, "快递出账单")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

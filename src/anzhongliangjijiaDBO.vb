@@ -7,7 +7,7 @@ Public Class anzhongliangjijiaDBO
     ''' array as it was.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
-        Dim ModularConnection As OleDbConnection = DataBaseCreate.sqlConnection
+        Dim ModularConnection As OleDbConnection = Db.sqlConnection
         ' Starting at -1 makes the first ReDim create one slot at index 0.
         Dim a As Long = -1
         Dim sqlcmd As String = "select distinct 重量 from 按重量计价"
@@ -29,7 +29,7 @@ Public Class anzhongliangjijiaDBO
         End If
     End Function
     Public Shared Function GetTableData(kehuming As String) As DataTable
-        Dim m_conditions As OleDbConnection = DataBaseCreate.sqlConnection
+        Dim m_conditions As OleDbConnection = Db.sqlConnection
         ' Doubling single quotes keeps a name containing ' inside the SQL string literal.
         Dim cl As String = "select * from [按重量计价] where 规则名称=" & "'" & Replace(kehuming, "'", "''") & "'"
         Dim mytablename As String = "按重量计价"
@@ -61,7 +61,7 @@ Public Class anzhongliangjijiaDBO
     ''' Returns True when a band with this rule name and these exact bounds already exists.
     ''' </summary>
     Public Shared Function Isnothing(ByVal mydata As anzhongliangjijia) As Boolean
-        Dim ModularConnection As OleDbConnection = DataBaseCreate.sqlConnection
+        Dim ModularConnection As OleDbConnection = Db.sqlConnection
         Dim str As String = "select * from 按重量计价 where 规则名称=? and 下表=? and 上表=?"
         Dim ModularCommand As OleDbCommand = New OleDbCommand(str, ModularConnection)
         ' OLE DB matches ? placeholders by position, not by name, so these three calls must stay
@@ -83,7 +83,7 @@ Public Class anzhongliangjijiaDBO
         Dim sqlcmd As String = "insert into 按重量计价(规则名称,下表,上表,计价类型,计价模板)" & " " & "values (?,?,?,?,?)"
         ' The parameter order must match the column list in the INSERT.
         Dim pwdParams As OleDbParameter() = New OleDbParameter(4) {New OleDbParameter("规则名称", SqlDbType.VarChar), New OleDbParameter("下表", SqlDbType.VarChar), New OleDbParameter("上表", SqlDbType.VarChar), New OleDbParameter("计价类型", SqlDbType.VarChar), New OleDbParameter("计价模板", SqlDbType.VarChar)}
-        Dim pwdSqlConnection As OleDbConnection = DataBaseCreate.sqlConnection
+        Dim pwdSqlConnection As OleDbConnection = Db.sqlConnection
         Dim pwdOleDbCommand As OleDbCommand = New OleDbCommand(sqlcmd, pwdSqlConnection)
         If pwdParams IsNot Nothing Then
             pwdOleDbCommand.Parameters.AddRange(pwdParams)
@@ -100,7 +100,7 @@ Public Class anzhongliangjijiaDBO
         ' that number.
         Dim sqlcmd As String = "update 按重量计价 set 规则名称=?,下表=?,上表=?,计价类型=?,计价模板=? where 序号=" & myshougong.xuhao & ""
         Dim pwdParams As OleDbParameter() = New OleDbParameter(4) {New OleDbParameter("规则名称", SqlDbType.VarChar), New OleDbParameter("下表", SqlDbType.VarChar), New OleDbParameter("上表", SqlDbType.VarChar), New OleDbParameter("计价类型", SqlDbType.VarChar), New OleDbParameter("计价模板", SqlDbType.VarChar)}
-        Dim pwdSqlConnection As OleDbConnection = DataBaseCreate.sqlConnection
+        Dim pwdSqlConnection As OleDbConnection = Db.sqlConnection
         Dim pwdOleDbCommand As OleDbCommand = New OleDbCommand(sqlcmd, pwdSqlConnection)
         If pwdParams IsNot Nothing Then
             pwdOleDbCommand.Parameters.AddRange(pwdParams)
@@ -119,7 +119,7 @@ Public Class anzhongliangjijiaDBO
     ''' </summary>
     Public Shared Function DeleteOneDanHao(ByVal mydata As anzhongliangjijia) As Boolean
         Dim pwdSqlCommand As String = "delete from 按重量计价 where 规则名称=? and 下表=? and 上表=?"
-        Dim pwdSqlConnection As OleDbConnection = DataBaseCreate.sqlConnection
+        Dim pwdSqlConnection As OleDbConnection = Db.sqlConnection
         Dim pwdOleDbCommand As OleDbCommand = New OleDbCommand(pwdSqlCommand, pwdSqlConnection)
         pwdOleDbCommand.Parameters.AddWithValue("规则名称", If(mydata.kehuming, ""))
         pwdOleDbCommand.Parameters.AddWithValue("下表", If(mydata.xiabiao, ""))
@@ -128,7 +128,7 @@ Public Class anzhongliangjijiaDBO
     End Function
     Public Shared Function GetOneData(fanganming As String, zhongliang As String) As anzhongliangjijia
         Dim myanzhongliangjijia As New anzhongliangjijia
-        Dim pwdSqlConnection As OleDbConnection = DataBaseCreate.sqlConnection
+        Dim pwdSqlConnection As OleDbConnection = Db.sqlConnection
 
         ' A band covers lower <= weight < upper, so a band of 1 to 3 matches 1 and 2.5 but not 3.
         ' If bands overlap, only the first row read is used.

@@ -3,8 +3,8 @@ Imports System.Data.OleDb
 Imports CreatingData_kdczy
 Public Class myjhDBO
 
-    Private lujing1 As String
-    Private jhDBO As String
+    Private lujing1 As String = "\data\快递出账易数据库.mdb"
+    Private jhDBO As String = "Password"
 
     Private table As Long
 
@@ -22,15 +22,15 @@ Public Class myjhDBO
     Private DataInipath As String
     Public Sub New()
         '初始化时候执行
-        datapath = clsINI.GetINI("数据库", "datapath", "")
-        systemini = clsINI.GetINI("数据库", "systemini", "")
-        DataInipath = clsINI.GetINI("数据库", "DataInipath", "")
-        ' When DataInipath holds this fixed value, the database path is built from the application
-        ' folder instead of the datapath setting.
-        If DataInipath = "eEhgeyY" Then
+        datapath = Ini.GetINI("Database", "MdbPath", "")
+        systemini = Ini.GetINI("Database", "Password", "")
+        DataInipath = Ini.GetINI("Database", "MdbEn", "")
+        ' When MdbEn is "Enable" (数据库设置 left on the default), the database path is built from the
+        ' application folder instead of the MdbPath setting.
+        If DataInipath = "Enable" Then
             datapath = Application.StartupPath & lujing1
         End If
-        systemini = JieMi(systemini, jhDBO)
+        systemini = Decrypt(systemini, jhDBO)
         ' The ACE 12.0 OLE DB provider must be installed for this connection string to open.
         connectjhdb = "Provider=Microsoft.Ace.OleDb.12.0;Persist Security Info=False;" & "Data Source=" & datapath & ";Jet OLEDB:Database Password=" & systemini & ";"
     End Sub
@@ -39,9 +39,9 @@ Public Class myjhDBO
     ''' 数据库路径
     ''' </summary>
     Public Function GetDataPath() As String
-        datapath = clsINI.GetINI("数据库", "datapath", "")
-        DataInipath = clsINI.GetINI("数据库", "DataInipath", "")
-        If DataInipath = "eEhgeyY" Then
+        datapath = Ini.GetINI("Database", "MdbPath", "")
+        DataInipath = Ini.GetINI("Database", "MdbEn", "")
+        If DataInipath = "Enable" Then
             datapath = Application.StartupPath & lujing1
         End If
         Return datapath

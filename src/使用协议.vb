@@ -1,0 +1,3 @@
+Public Class 使用协议
+
+End Class

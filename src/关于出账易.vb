@@ -1,0 +1,3 @@
+Public Class 关于出账易
+
+End Class
