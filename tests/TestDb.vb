@@ -51,6 +51,16 @@ Public Module TestDb
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 
+    ''' <summary>On the UI thread: pumps messages (workers' completion, timers) until done() or 10 s.</summary>
+    Public Sub WaitFor(ByVal done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        While Not done() AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(done())
+    End Sub
+
     Private answerTimer As Timer
     Private answerResult As DialogResult
     Public Answered As New List(Of String)
