@@ -291,28 +291,28 @@ Partial Class Form1
         Me.首重续重计价表按续重ToolStripMenuItem.Image = My.Resources.Resources.地址库
         Me.首重续重计价表按续重ToolStripMenuItem.Name = "首重续重计价表按续重ToolStripMenuItem"
         Me.首重续重计价表按续重ToolStripMenuItem.Size = New System.Drawing.Size(216, 22)
-        Me.首重续重计价表按续重ToolStripMenuItem.Text = "按重量区间计价方式"
+        Me.首重续重计价表按续重ToolStripMenuItem.Text = "首重续重计价表按续重"
         '
         '自定义计价表按重量范围ToolStripMenuItem
         '
         Me.自定义计价表按重量范围ToolStripMenuItem.Image = My.Resources.Resources.地址库
         Me.自定义计价表按重量范围ToolStripMenuItem.Name = "自定义计价表按重量范围ToolStripMenuItem"
         Me.自定义计价表按重量范围ToolStripMenuItem.Size = New System.Drawing.Size(216, 22)
-        Me.自定义计价表按重量范围ToolStripMenuItem.Text = "按重量区间计价方式"
+        Me.自定义计价表按重量范围ToolStripMenuItem.Text = "自定义计价表按重量范围"
         '
         '通票计价表按票数ToolStripMenuItem
         '
         Me.通票计价表按票数ToolStripMenuItem.Image = My.Resources.Resources.地址库
         Me.通票计价表按票数ToolStripMenuItem.Name = "通票计价表按票数ToolStripMenuItem"
         Me.通票计价表按票数ToolStripMenuItem.Size = New System.Drawing.Size(216, 22)
-        Me.通票计价表按票数ToolStripMenuItem.Text = "按重量区间计价方式"
+        Me.通票计价表按票数ToolStripMenuItem.Text = "通票计价表按票数"
         '
         '按实重计价表按重量ToolStripMenuItem
         '
         Me.按实重计价表按重量ToolStripMenuItem.Image = My.Resources.Resources.地址库
         Me.按实重计价表按重量ToolStripMenuItem.Name = "按实重计价表按重量ToolStripMenuItem"
         Me.按实重计价表按重量ToolStripMenuItem.Size = New System.Drawing.Size(216, 22)
-        Me.按实重计价表按重量ToolStripMenuItem.Text = "按重量区间计价方式"
+        Me.按实重计价表按重量ToolStripMenuItem.Text = "按实重计价表按重量"
         '
         'ToolStripSeparator14
         '
