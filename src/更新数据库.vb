@@ -39,6 +39,7 @@ Public Class 更新数据库
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If GengXin(Db.GetDataPath()) Then
+            Form1.ToolStripStatusLabel2.Text = "数据库已连接"
             Dim Pop As New 提示("数据库更新完成", "提示")
             Pop.ShowDialog()
             Me.Close()
