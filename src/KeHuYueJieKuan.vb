@@ -53,8 +53,8 @@ Public Class KeHuYueJieKuanChaXunDBO
     Public Shared Function GetOneVal1(ByRef mystr() As String, yuefen1 As String, yuefen2 As String, tiaojian As String) As Boolean
         '获取数据库数据
         Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "select distinct 客户名称  from  yuejiekuanzhangdan" & _
-        " where 账目月份 between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# " & tiaojian
+        Dim sqlcmd As String = "select distinct 客户名称  from  ZhangDanYueJieKuan" & _
+        " where 月份标识 between '" & getshijian(yuefen1) & "' And '" & getshijian(yuefen2) & "' " & tiaojian
 
         Dim sqlComm As OleDb.OleDbCommand
         sqlComm = New OleDb.OleDbCommand(sqlcmd, sqlcon)
@@ -78,8 +78,8 @@ Public Class KeHuYueJieKuanChaXunDBO
     Public Shared Function GetOneVal1(ByRef mystr() As String, yuefen1 As String, yuefen2 As String, kehuming As String, tiaojian As String) As Boolean
         '获取数据库数据
         Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "select distinct 客户名称 from  yuejiekuanzhangdan" & _
-        " where 账目月份  between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# AND 客户名称='" & Replace(kehuming, "'", "''") & "'" & tiaojian
+        Dim sqlcmd As String = "select distinct 客户名称 from  ZhangDanYueJieKuan" & _
+        " where 月份标识  between '" & getshijian(yuefen1) & "' And '" & getshijian(yuefen2) & "' AND 客户名称='" & Replace(kehuming, "'", "''") & "'" & tiaojian
 
         Dim sqlComm As OleDb.OleDbCommand
         sqlComm = New OleDb.OleDbCommand(sqlcmd, sqlcon)
@@ -101,16 +101,16 @@ Public Class KeHuYueJieKuanChaXunDBO
         End If
     End Function
     Public Shared Function GetyuejiekuanTableData1(ByVal yuefen1 As String, ByVal yuefen2 As String, ByVal tiaojian As String) As System.Data.DataTable
-        Dim yue As String = "yuejiekuanzhangdan"
+        Dim yue As String = "ZhangDanYueJieKuan"
         Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
-        Dim SqlText As String = "select * from " & yue & " where 账目月份 between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# " & tiaojian
+        Dim SqlText As String = "select * from " & yue & " where 月份标识 between '" & getshijian(yuefen1) & "' And '" & getshijian(yuefen2) & "' " & tiaojian
 
         Return GetDataTable(SqlText, "快递员", sqlcon)
     End Function
     Public Shared Function GetyuejiekuanTableData1(ByVal kehuming As String, yuefen1 As String, yuefen2 As String, tiaojian As String) As System.Data.DataTable
-        Dim yue As String = "yuejiekuanzhangdan"
+        Dim yue As String = "ZhangDanYueJieKuan"
         Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
-        Dim SqlText As String = "select * from " & yue & " where 账目月份 between #" & getshijian(yuefen1) & "# And #" & getshijian(yuefen2) & "# AND 客户名称='" & Replace(kehuming, "'", "''") & "'" & tiaojian
+        Dim SqlText As String = "select * from " & yue & " where 月份标识 between '" & getshijian(yuefen1) & "' And '" & getshijian(yuefen2) & "' AND 客户名称='" & Replace(kehuming, "'", "''") & "'" & tiaojian
 
         Return GetDataTable(SqlText, "快递员", sqlcon)
     End Function

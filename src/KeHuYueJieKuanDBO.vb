@@ -6,8 +6,7 @@ Imports System.Data.OleDb
 Public Class KeHuYueJieKuanDBO
 
     ''' <summary>
-    ''' Returns the distinct customer names with records in the inclusive date range, skipping rows
-    ''' whose 流水号 is not above zero.
+    ''' Returns the distinct customers with receipts in the inclusive date range not yet in a settlement.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
         ' The array starts as one empty entry, so on False the caller still gets a one-element
@@ -16,13 +15,7 @@ Public Class KeHuYueJieKuanDBO
         mystr(0) = ""
         Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
-        ' [日期] is compared as text, which follows the calendar only because both sides use the
-        ' fixed-width yyyyMMdd form.
-        sqlcmd = "select DISTINCT [客户名称] from ZhangDanYueJieKuan where " & _
-        "[流水号] > 0 and [日期] >= '" & _
-        Format(shijian1.Value, "yyyyMMdd") & "' and [日期] <= '" & _
-        Format(shijian2.Value, "yyyyMMdd") & _
-        "'"
+        sqlcmd = "select DISTINCT kehumingcheng from ShouJianJilu where shifoushengchengyjk <> '是' and " & RiQi(shijian1, shijian2)
         Dim mycom = New System.Data.OleDb.OleDbCommand(sqlcmd, SQLConnection)
         Dim myReader As OleDb.OleDbDataReader
         myReader = mycom.ExecuteReader()
@@ -107,12 +100,10 @@ Public Class KeHuYueJieKuanDBO
 
     '获取账单表数据
     Public Shared Function GetzhangdanTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim nZDTable As String = "ZhangDanYueJieKuan"
+        Dim nZDTable As String = "ShouJianJilu"
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
-        sqlcmd = "select * from " & nZDTable & " where " & _
-        "[日期] >= '" & Format(shijian1.Value, "yyyyMMdd") & "' and [日期] <= '" & _
-        Format(shijian2.Value, "yyyyMMdd") & "'"
+        sqlcmd = "select * from " & nZDTable & " where shifoushengchengyjk <> '是' and " & RiQi(shijian1, shijian2)
         Dim mytablename As String = "zhangdantable"
         Return GetDataTable(sqlcmd, mytablename, sqlConnection)
     End Function
@@ -121,12 +112,10 @@ Public Class KeHuYueJieKuanDBO
     ''' Same range filter as above, narrowed to one customer name.
     ''' </summary>
     Public Shared Function GetzhangdanTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuname As String) As DataTable
-        Dim nZDTable As String = "ZhangDanYueJieKuan"
+        Dim nZDTable As String = "ShouJianJilu"
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
-        sqlcmd = "select * from " & nZDTable & " where " & _
-        "[日期] >= '" & Format(shijian1.Value, "yyyyMMdd") & "' and [日期] <= '" & _
-        Format(shijian2.Value, "yyyyMMdd") & "' and [客户名称] = '" & _
+        sqlcmd = "select * from " & nZDTable & " where shifoushengchengyjk <> '是' and " & RiQi(shijian1, shijian2) & " and kehumingcheng = '" & _
         Replace(kehuname, "'", "''") & "'"
         Dim mytablename As String = "zhangdantable"
         Return GetDataTable(sqlcmd, mytablename, sqlConnection)
@@ -163,12 +152,8 @@ Public Class KeHuYueJieKuanDBO
         On Error Resume Next
         Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
-        ' This counts shipments in ZhangDanChuZhanYe, not settlement rows. The date range is
-        ' inclusive at both ends.
-        sqlcmd = "select Count(*) from ZhangDanChuZhanYe" & _
-        " where " & "[客户名称] = '" & Replace(kehuming, "'", "''") & "' and [日期] >= '" & _
-        Format(shijian1.Value, "yyyyMMdd") & "' and [日期] <= '" & _
-        Format(shijian2.Value, "yyyyMMdd") & "'"
+        sqlcmd = "select Count(*) from ShouJianJilu" & _
+        " where " & "kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and shifoushengchengyjk <> '是' and " & RiQi(shijian1, shijian2)
         Dim mycom = New System.Data.OleDb.OleDbCommand(sqlcmd, SQLConnection)
         Dim myReader As OleDbDataReader
         myReader = mycom.ExecuteReader()
@@ -307,6 +292,10 @@ Public Class KeHuYueJieKuanDBO
         Return myyear & mymonth
     End Function
 
+    Private Shared Function RiQi(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As String
+        Return "shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi < #" & Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") & "#"
+    End Function
+
     '添加
     Public Shared Function Addonedata(ByVal myshougong As KeHuYueJieKuan) As Boolean
         Dim myziduan As String = "[账目月份], " & _
@@ -407,24 +396,22 @@ Public Class KeHuYueJieKuanDBO
         End If
     End Function
 
-    '生成月结款账单时，根据账单号码修改月结款数据的账单生成日期和账单号码
+    '生成月结款账单时，根据单号修改收件记录的月结款生成日期和账单号码
     Public Shared Function Editonedata_ShengChengZD(ByVal danhao As String, ByVal shengchengriqi As Date, ByVal zhangdanhaoma As String) As Boolean
         Dim sqlConnection As OleDbConnection
         Dim sqlcmd As String
         Dim Myparameters() As OleDbParameter
 
-        ' The new number is written into the same column the WHERE reads, so a second call with
-        ' the old danhao matches nothing.
-        sqlcmd = "Update ZhangDanYueJieKuan set " & _
-                            "[支付类型] = ?, " & _
-                            "[打印发票时间] = ?, " & _
-                            "[月结款账单号码] = ? " & _
-                            "where [月结款账单号码] = '" & Replace(danhao, "'", "''") & "'"
+        sqlcmd = "Update ShouJianJilu set " & _
+                            "shifoushengchengyjk = ?, " & _
+                            "shengchengyjkriqi = ?, " & _
+                            "yjkzhangdanhaoma = ? " & _
+                            "where danhao = '" & Replace(danhao, "'", "''") & "'"
 
         ReDim Myparameters(2)
-        Myparameters(0) = New OleDbParameter("[支付类型]", SqlDbType.VarChar)
-        Myparameters(1) = New OleDbParameter("[打印发票时间]", SqlDbType.DateTime)
-        Myparameters(2) = New OleDbParameter("[月结款账单号码]", SqlDbType.VarChar)
+        Myparameters(0) = New OleDbParameter("shifoushengchengyjk", SqlDbType.VarChar)
+        Myparameters(1) = New OleDbParameter("shengchengyjkriqi", SqlDbType.DateTime)
+        Myparameters(2) = New OleDbParameter("yjkzhangdanhaoma", SqlDbType.VarChar)
 
         sqlConnection = Db.sqlConnection
         Dim myCmd = New System.Data.OleDb.OleDbCommand(sqlcmd, sqlConnection)
@@ -433,9 +420,8 @@ Public Class KeHuYueJieKuanDBO
             myCmd.Parameters.AddRange(Myparameters)
         End If
 
-        Myparameters(0).Value = "月结款"
-        ' The date is stored as yyyyMMdd text, the same form the range queries compare against.
-        Myparameters(1).Value = Format(shengchengriqi, "yyyyMMdd")
+        Myparameters(0).Value = "是"
+        Myparameters(1).Value = shengchengriqi
         Myparameters(2).Value = zhangdanhaoma
 
         If myCmd.ExecuteNonQuery() > 0 Then
@@ -482,12 +468,10 @@ Public Class KeHuYueJieKuanDBO
         ' pair.
         yuanshijine = GetYuanShiJinE(zhangdanhaoma)
         sqlcmd = "Update ZhangDanYueJieKuan set " & _
-                            "[客户支付金额] = ? " & _
+                            "[账面金额] = ? " & _
                             "where [月结款账单号码] = '" & Replace(zhangdanhaoma, "'", "''") & "'"
 
         ReDim Myparameters(0)
-        ' The name given here is not used for binding; this parameter fills the single ? of
-        ' 客户支付金额.
         Myparameters(0) = New OleDbParameter("[账面金额]", SqlDbType.VarChar)
 
         sqlConnection = Db.sqlConnection

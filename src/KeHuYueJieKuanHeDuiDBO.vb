@@ -1,11 +1,11 @@
 Public Class KeHuYueJieKuanHeDuiDBO
     ''' <summary>
-    ''' Fills mystr with the distinct customer ids that have settlement rows for the given month.
+    ''' Fills mystr with the distinct customer names that have settlement rows for the given month.
     ''' Returns False and leaves mystr untouched when there are none.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal yuefen As String) As Boolean
         ' Single quotes in the month are doubled so the value stays inside the SQL literal.
-        Dim Access As String = "SELECT distinct 客户Id FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & Replace(yuefen, "'", "''") & "')"
+        Dim Access As String = "SELECT distinct 客户名称 FROM ZhangDanYueJieKuan WHERE (月份标识 = '" & Replace(yuefen, "'", "''") & "')"
 
         Dim objcmd As New OleDb.OleDbCommand(Access, Db.sqlConnection)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
@@ -34,7 +34,7 @@ Public Class KeHuYueJieKuanHeDuiDBO
         Dim sqlcon As OleDb.OleDbConnection
         Dim ziduan As String = "*"
         sqlcon = Db.sqlConnection
-        stcmd = "SELECT " & ziduan & " FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & Replace(yuefen, "'", "''") & "') ORDER BY YueJieKuanTongJi.Id"
+        stcmd = "SELECT " & ziduan & " FROM ZhangDanYueJieKuan WHERE (月份标识 = '" & Replace(yuefen, "'", "''") & "') ORDER BY 序号"
         strfnm = "KeHu"
         Return GetDataTable(stcmd, strfnm, sqlcon)
 
@@ -45,7 +45,7 @@ Public Class KeHuYueJieKuanHeDuiDBO
         Dim sqlcon As OleDb.OleDbConnection
         Dim ziduan As String = "*"
         sqlcon = Db.sqlConnection
-        stcmd = "SELECT " & ziduan & " FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & Replace(yuefen, "'", "''") & "') AND (KeHu.客户名 = '" & Replace(kehuming, "'", "''") & "') ORDER BY YueJieKuanTongJi.Id"
+        stcmd = "SELECT " & ziduan & " FROM ZhangDanYueJieKuan WHERE (月份标识 = '" & Replace(yuefen, "'", "''") & "') AND (客户名称 = '" & Replace(kehuming, "'", "''") & "') ORDER BY 序号"
         strfnm = "KeHu"
         Return GetDataTable(stcmd, strfnm, sqlcon)
 

@@ -5,9 +5,7 @@ Public Class KeHuYueJieKuanTongJiDBO
         Dim stcmd As String
         Dim sqlcon As OleDb.OleDbConnection
         sqlcon = Db.sqlConnection
-        ' Each total is cast through Money, then float. The third sum adds 往来补欠合计 to 总金额, with a
-        ' null 往来补欠合计 counted as 0.
-        stcmd = "SELECT Sum(CAST(CAST(YueJieKuanTongJi.总金额 AS Money) AS float)) AS 总帐面总额, Sum(CAST(CAST(YueJieKuanTongJi.已核对总额 AS Money) AS float)) AS 已核对总额, sum((cast(CAST(总金额 AS Money) AS float)+cast(isnull(往来补欠合计,'0') as money))) as 已支付总额 FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & getshijian(yuefen1) & "')  and (YueJieKuanTongJi.月份 = '" & getshijian(yuefen2) & "') AND (KeHu.客户名 = '" & Replace(kehuming, "'", "''") & "') "
+        stcmd = "SELECT Sum(账面金额) AS 总帐面总额, Sum(核对金额) AS 已核对总额, Sum(客户支付金额) as 已支付总额 FROM ZhangDanYueJieKuan WHERE (月份标识 >= '" & getshijian(yuefen1) & "')  and (月份标识 <= '" & getshijian(yuefen2) & "') AND (客户名称 = '" & Replace(kehuming, "'", "''") & "') "
         Dim objcmd As New OleDb.OleDbCommand(stcmd, sqlcon)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         ' Each column is read on its own, so one that cannot be assigned becomes "0" without
@@ -39,9 +37,7 @@ Public Class KeHuYueJieKuanTongJiDBO
         Dim stcmd As String
         Dim sqlcon As OleDb.OleDbConnection
         sqlcon = Db.sqlConnection
-        ' Per row, the unreconciled amount is 总金额 − 已核对总额 + 往来补欠合计, with nulls as 0. For example,
-        ' 500 − 300 + 20 gives 220.
-        stcmd = "SELECT sum(cast(总金额 as Money)-cast(ISNULL(已核对总额,'0') as money)+cast(isnull(往来补欠合计,'0') as money)) FROM KeHu INNER JOIN YueJieKuanTongJi ON KeHu.客户Id = YueJieKuanTongJi.KeHuYueJieKuanId WHERE (YueJieKuanTongJi.月份 = '" & getshijian(yuefen1) & "')  and (YueJieKuanTongJi.月份 = '" & getshijian(yuefen2) & "') AND (KeHu.客户名 = '" & Replace(kehuming, "'", "''") & "')  "
+        stcmd = "SELECT Sum(账面金额) - Sum(客户支付金额) FROM ZhangDanYueJieKuan WHERE (月份标识 >= '" & getshijian(yuefen1) & "')  and (月份标识 <= '" & getshijian(yuefen2) & "') AND (客户名称 = '" & Replace(kehuming, "'", "''") & "')  "
         Dim objcmd As New OleDb.OleDbCommand(stcmd, sqlcon)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         Dim zhongjine As String

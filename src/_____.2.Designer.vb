@@ -169,7 +169,7 @@ Partial Class 客户月结款修改
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(65, 12)
         Me.Label14.TabIndex = 174
-        Me.Label14.Text = "是否完结"
+        Me.Label14.Text = "负责业务员"
         '
         'TextBox10
         '
@@ -186,7 +186,7 @@ Partial Class 客户月结款修改
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(53, 12)
         Me.Label12.TabIndex = 172
-        Me.Label12.Text = "已收金额"
+        Me.Label12.Text = "是否完结"
         '
         'Label11
         '
@@ -275,7 +275,7 @@ Partial Class 客户月结款修改
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(53, 12)
         Me.Label5.TabIndex = 179
-        Me.Label5.Text = "账面金额"
+        Me.Label5.Text = "核对金额"
         '
         'TextBox3
         '
@@ -293,7 +293,7 @@ Partial Class 客户月结款修改
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(53, 12)
         Me.Label4.TabIndex = 180
-        Me.Label4.Text = "客户名称"
+        Me.Label4.Text = "账面金额"
         '
         'TextBox1
         '
@@ -319,7 +319,7 @@ Partial Class 客户月结款修改
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(53, 12)
         Me.Label15.TabIndex = 183
-        Me.Label15.Text = "账期截至"
+        Me.Label15.Text = "账目月份"
         '
         'Label2
         '
@@ -328,7 +328,7 @@ Partial Class 客户月结款修改
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(53, 12)
         Me.Label2.TabIndex = 184
-        Me.Label2.Text = "账期起始"
+        Me.Label2.Text = "客户名称"
         '
         'Label13
         '
@@ -337,7 +337,7 @@ Partial Class 客户月结款修改
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(77, 12)
         Me.Label13.TabIndex = 185
-        Me.Label13.Text = "账面月份合计"
+        Me.Label13.Text = "账期起始"
         '
         'Label3
         '
@@ -346,7 +346,7 @@ Partial Class 客户月结款修改
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(77, 12)
         Me.Label3.TabIndex = 186
-        Me.Label3.Text = "计费截至时间"
+        Me.Label3.Text = "账期截至"
         '
         'Label1
         '

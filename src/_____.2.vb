@@ -28,28 +28,24 @@ Public Class 客户月结款修改
         数据显示()
 
 
-        ' Only 1 and 3 retitle the dialog, while 0, 2 and other values keep the designer text. The
-        ' same value picks the button action.
         Me.xuanze = leixing
         Select Case leixing
             Case 0
                 Exit Sub
             Case 1
-                Me.Text = "添加"
-                Button1.Text = "添加"
+                Me.Text = "修改"
+                Button1.Text = "修改"
             Case 2
                 Exit Sub
             Case 3
-                Me.Text = "修改"
-                Button1.Text = "修改"
+                Me.Text = "详细信息"
+                Button1.Text = "关闭"
         End Select
 
     End Sub
     '针对当前修改完毕的 对象 进行赋值
     Private Sub shujuzhuanhua()
 
-        ' This fills the one shared data instance. mydata is never written here, so the record
-        ' passed in stays as loaded.
         data.xuhao = TextBox1.Text
         data.zhangmuyuefen = TextBox2.Text
         data.kuhumingcheng = TextBox3.Text
@@ -73,6 +69,7 @@ Public Class 客户月结款修改
         ' form.
         data.caozuogonghao = mydata.caozuogonghao
         data.caozuoshijian = mydata.caozuoshijian
+        data.yuejiekuanzhangdanhaoma = mydata.yuejiekuanzhangdanhaoma
 
     End Sub
 
@@ -109,7 +106,7 @@ Public Class 客户月结款修改
                 ' Saving goes on only when Isnothing returns True for the account month and
                 ' customer name.
                 If Not KeHuYueJieKuanDBO.Isnothing(data.zhangmuyuefen, data.kuhumingcheng) Then
-                    Dim b As New 提示("非空项未填写", "关闭")
+                    Dim b As New 提示("该月结款记录不存在", "关闭")
                     b.ShowDialog()
                     Return
                 End If
@@ -154,6 +151,7 @@ Public Class 客户月结款修改
         weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(14).Value = mydata.shifouwanjie
 
         weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(15).Value = mydata.beizhu
+        weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(16).Value = mydata.fuzeyewuyuan
 
     End Sub
 

@@ -62,8 +62,8 @@ Public Class 月结款核对
         MyProgress1.Setobject(Panel3)
         Dim _dt As New Date
         _dt = Now
-        Me.ComboBox1.Text = _dt.Year & "年"
-        Me.ComboBox2.Text = _dt.Month & "月"
+        Me.ComboBox1.Text = _dt.Year
+        Me.ComboBox2.Text = _dt.ToString("MM")
         cx = ComboBox1.Text + ComboBox2.Text
         DataGridView1.Columns.Clear()
         DataGridView1.DataSource = Nothing
@@ -107,7 +107,7 @@ Public Class 月结款核对
         MyProgress1.Visible = False
     End Sub
 
-    Private Sub ComboBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox2.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             Button1.PerformClick()
         End If
@@ -122,7 +122,7 @@ Public Class 月结款核对
 
     End Sub
     ''' <summary>
-    ''' Copies cells 0 to 15 by position, so the table's column order and count must match these
+    ''' Copies cells 0 to 16 and 18 by position, so the table's column order and count must match these
     ''' fields.
     ''' </summary>
     Private Function GongOneBiao(ByVal id As Long) As KeHuYueJieKuan
@@ -144,6 +144,8 @@ Public Class 月结款核对
         _yield.kehuzhifushijian = DataGridView1.Rows(id).Cells(13).Value
         _yield.shifouwanjie = DataGridView1.Rows(id).Cells(14).Value
         _yield.beizhu = DataGridView1.Rows(id).Cells(15).Value
+        _yield.fuzeyewuyuan = DataGridView1.Rows(id).Cells(16).Value
+        _yield.yuejiekuanzhangdanhaoma = DataGridView1.Rows(id).Cells(18).Value
         Return _yield
     End Function
     Private Sub 修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 修改ToolStripMenuItem.Click
