@@ -30,7 +30,7 @@ Public Class 月结款核对
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ' The query in the argument runs on the worker thread before Invoke; only the grid binding
         ' is marshalled to the UI thread, where controls must be touched.
-        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanHeDuiDBO.GetyuejiekuanTableData(cx)})
+        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanHeDuiDBO.GetyuejiekuanTableData(cx), EventArgs.Empty})
         ' Read in RunWorkerCompleted: the customer list is rebuilt only when this is true,
         ' otherwise it keeps its previous items.
         _chazhao = KeHuYueJieKuanHeDuiDBO.GetOneVal(yf, cx)
@@ -100,7 +100,7 @@ Public Class 月结款核对
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanHeDuiDBO.GetyuejiekuanTableData(cx, _over)})
+        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanHeDuiDBO.GetyuejiekuanTableData(cx, _over), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
