@@ -130,6 +130,7 @@ Partial Class 月结款生成
         '
         'DateTimePicker2
         '
+        Me.DateTimePicker2.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateTimePicker2.Location = New System.Drawing.Point(215, 15)
         Me.DateTimePicker2.Name = "DateTimePicker2"
         Me.DateTimePicker2.Size = New System.Drawing.Size(115, 21)
@@ -145,6 +146,7 @@ Partial Class 月结款生成
         '
         'DateTimePicker3
         '
+        Me.DateTimePicker3.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateTimePicker3.Location = New System.Drawing.Point(355, 15)
         Me.DateTimePicker3.Name = "DateTimePicker3"
         Me.DateTimePicker3.Size = New System.Drawing.Size(115, 21)
