@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Public Class KeHuYueJieKuanDBO
 
     ''' <summary>
-    ''' Returns the distinct named customers with receipts in the inclusive date range not yet in a settlement.
+    ''' Returns the distinct customers with receipts in the inclusive date range not yet in a settlement.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
         ' The array starts as one empty entry, so on False the caller still gets a one-element
@@ -15,7 +15,7 @@ Public Class KeHuYueJieKuanDBO
         mystr(0) = ""
         Dim SQLConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
-        sqlcmd = "select DISTINCT kehumingcheng from ShouJianJilu where kehumingcheng <> '' and shifoushengchengyjk <> '是' and " & RiQi(shijian1, shijian2)
+        sqlcmd = "select DISTINCT kehumingcheng from ShouJianJilu where shifoushengchengyjk <> '是' and " & RiQi(shijian1, shijian2)
         Dim mycom = New System.Data.OleDb.OleDbCommand(sqlcmd, SQLConnection)
         Dim myReader As OleDb.OleDbDataReader
         myReader = mycom.ExecuteReader()

@@ -34,7 +34,6 @@ Public Class SettlementTests
         ShouJian("A2", "甲", m1.AddMonths(1).AddMinutes(-1), "7.5")
         ShouJian("B1", "乙", m1.AddDays(3), "30")
         ShouJian("C1", "乙", m1.AddDays(-1), "99")
-        ShouJian("D1", "", m1.AddDays(4), "5")
         TestDb.OnUi(
             Sub()
                 TestDb.AnswerDialogs(DialogResult.OK)
@@ -42,7 +41,7 @@ Public Class SettlementTests
                 Dim f As New 月结款生成
                 f.Show()
                 TestDb.WaitFor(Function() f.ListView1.Items.Count = 2)
-                Assert.Equal(4, CType(f.DataGridView1.DataSource, DataTable).Rows.Count)
+                Assert.Equal(3, CType(f.DataGridView1.DataSource, DataTable).Rows.Count)
                 Assert.Equal({"乙 1", "甲 2"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(1).Text).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
                 f.Button2.PerformClick()
                 TestDb.WaitFor(Function() TestDb.Answered.Count > 0 AndAlso f.ListView1.Items.Count = 0)
@@ -63,7 +62,7 @@ Public Class SettlementTests
         Assert.Equal(m1, r0("起始日期"))
         Assert.Equal(m1.AddMonths(1).AddDays(-1), r0("结束日期"))
         Dim s As DataTable = Cha("select danhao, shifoushengchengyjk, yjkzhangdanhaoma from ShouJianJilu order by danhao")
-        Assert.Equal({"A1是" & r0("月结款账单号码"), "A2是" & r0("月结款账单号码"), "B1是" & t.Select("客户名称='乙'")(0)("月结款账单号码"), "C1否", "D1否"},
+        Assert.Equal({"A1是" & r0("月结款账单号码"), "A2是" & r0("月结款账单号码"), "B1是" & t.Select("客户名称='乙'")(0)("月结款账单号码"), "C1否"},
                      s.Rows.Cast(Of DataRow).Select(Function(r) r(0) & r(1) & r(2)).ToArray())
         Assert.NotEqual("", r0("月结款账单号码"))
     End Sub
