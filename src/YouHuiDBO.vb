@@ -2,7 +2,7 @@ Public Class YouHuiDBO
     '获取客户名称
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
         Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
-        Dim objCommand As New OleDb.OleDbCommand("select 客户名称 from 优惠表", sqlConnection)
+        Dim objCommand As New OleDb.OleDbCommand("select 客户名称 from 优惠表 group by 客户名称", sqlConnection)
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
         Dim i As Long = -1
         If LResultReader.HasRows = True Then
@@ -85,7 +85,7 @@ Public Class YouHuiDBO
         Dim mycom As OleDb.OleDbCommand
         Dim sqlConnection As OleDb.OleDbConnection
         Dim myprameters() As OleDb.OleDbParameter
-        Mystr = "insert into 优惠表(客户名称, 目的地, 下标,上标, 优惠类型,  优惠值,剩余优惠值) values(?,?,?,?,?,?,?)"
+        Mystr = "insert into 优惠表(客户名称, 目的地, 下标,上标, 优惠类型,  优惠值) values(?,?,?,?,?,?)"
         ReDim myprameters(5)
         myprameters(0) = New OleDb.OleDbParameter("客户名称", SqlDbType.VarChar)
         myprameters(1) = New OleDb.OleDbParameter("目的地", SqlDbType.VarChar)
@@ -117,7 +117,7 @@ Public Class YouHuiDBO
         Dim mycom As OleDb.OleDbCommand
         Dim sqlConnection As OleDb.OleDbConnection
         Dim myprameters() As OleDb.OleDbParameter
-        Mystr = "update 优惠表 set  客户名称='" + Replace(myshougong.kehuming, "'", "''") + "' and  目的地='" + Replace(myshougong.mudidi, "'", "''") + "'"
+        Mystr = "update 优惠表 set 客户名称=?,目的地=?,下标=?,上标=?,优惠类型=?,优惠值=? where 客户名称='" + Replace(myshougong.kehuming, "'", "''") + "' and  目的地='" + Replace(myshougong.mudidi, "'", "''") + "' and 下标='" + Replace(myshougong.xiabiao, "'", "''") + "' and 上标='" + Replace(myshougong.shangbiao, "'", "''") + "'"
         ReDim myprameters(5)
         myprameters(0) = New OleDb.OleDbParameter("客户名称", SqlDbType.VarChar)
         myprameters(1) = New OleDb.OleDbParameter("目的地", SqlDbType.VarChar)
@@ -151,7 +151,7 @@ Public Class YouHuiDBO
         Dim mycom As OleDb.OleDbCommand
         Dim sqlConnection As OleDb.OleDbConnection
         Dim myprameters() As OleDb.OleDbParameter
-        Mystr = "update 优惠表 set " & myshougong.xuhao & ""
+        Mystr = "update 优惠表 set 客户名称=?,目的地=?,下标=?,上标=?,优惠类型=?,优惠值=? where 序号=" & myshougong.xuhao
         ReDim myprameters(5)
         myprameters(0) = New OleDb.OleDbParameter("客户名称", SqlDbType.VarChar)
         myprameters(1) = New OleDb.OleDbParameter("目的地", SqlDbType.VarChar)
@@ -197,7 +197,7 @@ Public Class YouHuiDBO
 
     Public Shared Function ShengChengMoBan(ByVal kehuming As String, ByVal youhuileixing As String) As Boolean
         Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
-        Dim objCommand As New OleDb.OleDbCommand("select 目的地, 下标,上标 from ECS_邮件业务 GROUP BY 目的地, 下标,上标", sqlConnection)
+        Dim objCommand As New OleDb.OleDbCommand("select 手工单号,下标,商标,优惠券类型,优惠券值 from [优惠劵]", sqlConnection)
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
         Dim i As Long = -1
         If LResultReader.HasRows = True Then
@@ -233,7 +233,7 @@ Public Class YouHuiDBO
     Public Shared Function GetYouHuiData(ByVal jifeimingcheng As String, ByVal mudidi As String, ByVal zhongliang As String) As YouHui
         Dim myyouhui As New YouHui
         Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
-        Dim myselectstr As String = "select * from 优惠表 where (>='" & Replace(zhongliang, "'", "''") & "' and 下标<='" & Replace(zhongliang, "'", "''") & "' or (客户名称='" & Replace(jifeimingcheng, "'", "''") & "' and  目的地='" & Replace(mudidi, "'", "''") & "'"
+        Dim myselectstr As String = "select * from 优惠表 where 上标>='" & Replace(zhongliang, "'", "''") & "' and 下标<='" & Replace(zhongliang, "'", "''") & "' and 客户名称='" & Replace(jifeimingcheng, "'", "''") & "' and  目的地='" & Replace(mudidi, "'", "''") & "'"
 
         Dim objCommand As New OleDb.OleDbCommand(myselectstr, sqlConnection)
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
@@ -257,7 +257,7 @@ Public Class YouHuiDBO
         Dim Str1 As String = zongjine
         Dim myyouhui As New YouHui
         myyouhui = YouHuiDBO.GetYouHuiData(youhuiming, mudidi, zhongliang)
-        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" Or myyouhui.shangbiao <> "无") Then
+        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" And myyouhui.shangbiao <> "无") Then
             If myyouhui.youhuileixing = "金额" Then
                 Str1 = Val(zongjine) - Val(myyouhui.youhuizhi)
             ElseIf myyouhui.youhuileixing = "首重续重" Then
@@ -276,7 +276,7 @@ Public Class YouHuiDBO
         Dim Str1 As String = zongjine
         Dim myyouhui As New YouHui
         myyouhui = YouHuiDBO.GetYouHuiData(youhuiming, mudidi, zhongliang)
-        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" Or myyouhui.shangbiao <> "无") Then
+        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" And myyouhui.shangbiao <> "无") Then
             If myyouhui.youhuileixing = "金额" Then
                 Str1 = Val(zongjine) - Val(myyouhui.youhuizhi)
             ElseIf myyouhui.youhuileixing = "首重续重" Then
@@ -292,7 +292,7 @@ Public Class YouHuiDBO
         Dim Str1 As String = zongjine
         Dim myyouhui As New YouHui
         myyouhui = YouHuiDBO.GetYouHuiData(youhuiming, mudidi, zhongliang)
-        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" Or myyouhui.shangbiao <> "无") Then
+        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" And myyouhui.shangbiao <> "无") Then
             If myyouhui.youhuileixing = "金额" Then
                 Str1 = Val(zongjine) - Val(myyouhui.youhuizhi)
             ElseIf myyouhui.youhuileixing = "首重续重" Then
@@ -308,7 +308,7 @@ Public Class YouHuiDBO
         Dim Str1 As String = zongjine
         Dim myyouhui As New YouHui
         myyouhui = YouHuiDBO.GetYouHuiData(youhuiming, mudidi, zhongliang)
-        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" Or myyouhui.shangbiao <> "无") Then
+        If myyouhui.kehuming <> "" And (myyouhui.shangbiao <> "" And myyouhui.shangbiao <> "无") Then
             If myyouhui.youhuileixing = "金额" Then
                 Str1 = Val(zongjine) - Val(myyouhui.youhuizhi)
             ElseIf myyouhui.youhuileixing = "首重续重" Then

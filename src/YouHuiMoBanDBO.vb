@@ -66,9 +66,7 @@ Public Class YouHuiMoBanDBO
     End Function
 
     Public Shared Function Addonedata(ByVal myshougong As YouHui) As Boolean
-        ' No column list is given, so the values fill the table's columns by position and their
-        ' order must match the table.
-        Dim sqlInsertCommand As String = "insert into [优惠劵] values (@手工单号,@下标,@商标,@优惠券类型,@优惠券值)"
+        Dim sqlInsertCommand As String = "insert into [优惠劵] (手工单号,下标,商标,优惠券类型,优惠券值) values (@手工单号,@下标,@商标,@优惠券类型,@优惠券值)"
         Dim myParameter() As OleDb.OleDbParameter = {New OleDb.OleDbParameter("@手工单号", SqlDbType.VarChar), _
                                                   New OleDb.OleDbParameter("@下标", SqlDbType.VarChar), _
                                                   New OleDb.OleDbParameter("@商标", SqlDbType.VarChar), _

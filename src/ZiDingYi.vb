@@ -1,9 +1,6 @@
 Public Class ZiDingYi
 
     Public kehuming, xuhao, mudidi, shangbiao, xiabiao, shoufei, dizengdian, dizengliang, dizengjiage, fujiadanjia As String
-    ''' <summary>
-    ''' dizengdian defaults to 深圳 instead of empty. Every other field starts as an empty string.
-    ''' </summary>
     Sub IntLoad()
         kehuming = ""
         xuhao = ""
@@ -11,7 +8,7 @@ Public Class ZiDingYi
         shangbiao = ""
         xiabiao = ""
         shoufei = ""
-        dizengdian = "深圳"
+        dizengdian = ""
         dizengliang = ""
         dizengjiage = ""
         fujiadanjia = ""

@@ -77,7 +77,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
 
         mysqlConnection = Db.sqlConnection
-        cmdst = cmdchaxunone + kehuming + "" + mudidi + "" + xiabiao + "" + shangbiao + ""
+        cmdst = cmdchaxunone + kehuming + cmdand1 + mudidi + cmdand4 + xiabiao + cmdand5 + shangbiao + cmdwhere1
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
         myreader = mycmd.ExecuteReader
 
@@ -165,7 +165,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim params As OleDbParameter()
 
-        cmdst = "" + myshougong.kehuming + cmdand1 + myshougong.mudidi + "" + myshougong.xiabiao + "" + myshougong.shangbiao + ""
+        cmdst = cmdxiugai + myshougong.kehuming + cmdand1 + myshougong.mudidi + cmdand4 + myshougong.xiabiao + cmdand5 + myshougong.shangbiao + cmdwhere1
         params = New OleDbParameter(8) {
                     New OleDbParameter("@客户名称", SqlDbType.VarChar),
                     New OleDbParameter("@目的地", SqlDbType.VarChar),
@@ -211,7 +211,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim params As OleDbParameter()
 
-        cmdst = cmdchaxunbyxuhao + myshougong.xuhao + ""
+        cmdst = cmdchaxunbyxuhao + myshougong.xuhao + cmdwhere1
         params = New OleDbParameter(8) {
                     New OleDbParameter("@客户名称", SqlDbType.VarChar),
                     New OleDbParameter("@目的地", SqlDbType.VarChar),
@@ -257,7 +257,7 @@ Public Class ZiDingYiDBO
         Dim mycmd As OleDbCommand
         Dim cmdst As String
 
-        cmdst = cmddeletonedanhao + kehuming + "" + mudidi + "" + xiabiao + "" + shangbiao + ""
+        cmdst = cmddeletonedanhao + kehuming + cmdand1 + mudidi + cmdand4 + xiabiao + cmdand5 + shangbiao + cmdwhere1
         mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
@@ -367,7 +367,7 @@ Public Class ZiDingYiDBO
         Dim myzi As New ZiDingYi
         myzi = GetZiDingYiData(jifeimingcheng, mudidi, zhongliang)
         Dim yushu As Long
-        If myzi.dizengdian = "" Then
+        If myzi.dizengdian <> "" Then
             '有递增点
             yushu = Fix((Val(zhongliang) - Val(myzi.xiabiao)) / Val(myzi.dizengliang))
             If (Val(zhongliang) - Val(myzi.xiabiao)) Mod Val(myzi.dizengliang) <> 0 Then

@@ -13,7 +13,7 @@ Public Class ZiDingYiMoBanDBO
         Dim sqlComm As OleDbCommand
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlDataReader As OleDbDataReader
-        Dim getVal_cmd As String = "select xuhao from kd_shoufei_ziding where kd_shoufei_ziding.biangengliuchengbiao ='自定义' and kd_shoufei_ziding.jsr = '示例用户'"
+        Dim getVal_cmd As String = "select mudidi from kd_shoufei_ziding group by mudidi"
         sqlComm = New OleDbCommand(getVal_cmd, sqlConnection)
         sqlDataReader = sqlComm.ExecuteReader
 
@@ -35,7 +35,7 @@ Public Class ZiDingYiMoBanDBO
     Public Shared Function GetAllTableData() As Data.DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Newest records come first, by descending xuhao.
-        Dim getconstcommand As String = "select * from kd_shoufei_ziding where kd_shoufei_ziding.biangengliuchengbiao ='自定义' and kd_shoufei_ziding.jsr = '示例用户' order by kd_shoufei_ziding.xuhao desc"
+        Dim getconstcommand As String = "select * from kd_shoufei_ziding order by kd_shoufei_ziding.xuhao desc"
         Dim tablename As String = "kd_shoufei_ziding"
         Return GetDataTable(getconstcommand, tablename, sqlConnection)
     End Function
@@ -61,8 +61,7 @@ Public Class ZiDingYiMoBanDBO
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
 
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim IsinOko_cmd As String = "select xuhao from kd_shoufei_ziding where biangengliuchengbiao = '自定义' and kd_shoufei_ziding.mudidi " & _
-        "=?"
+        Dim IsinOko_cmd As String = "select xuhao from kd_shoufei_ziding where kd_shoufei_ziding.mudidi =?"
 
         Dim OleDbCommand As New OleDbCommand(IsinOko_cmd, sqlConnection)
         OleDbCommand.Parameters.AddWithValue("@mudidi", If(mudidi, String.Empty))
@@ -143,8 +142,7 @@ Public Class ZiDingYiMoBanDBO
         Return (OleDbCommand.ExecuteNonQuery > 0)
     End Function
     ''' <summary>
-    ''' Removes every row with this destination, whatever its biangengliuchengbiao value. It returns
-    ''' True if at least one row was deleted.
+    ''' Removes every row with this destination. It returns True if at least one row was deleted.
     ''' </summary>
     Public Shared Function DeleteOneDanHao(ByVal mudidi As String) As Boolean
         Dim sqlcmd As String

@@ -159,9 +159,7 @@ CREATE TABLE kd_shoufei_ziding (
     dizengdian TEXT(255),
     dizengliang DOUBLE,
     dizengjiage DOUBLE,
-    fujiadanjia DOUBLE,
-    biangengliuchengbiao TEXT(255),
-    jsr TEXT(255)
+    fujiadanjia DOUBLE
 );
 
 -- 优惠 rates: written by YouHuiDBO (insert order, select * read 0-5).
@@ -172,11 +170,10 @@ CREATE TABLE 优惠表 (
     上标 DOUBLE,
     优惠类型 TEXT(255),
     优惠值 DOUBLE,
-    剩余优惠值 DOUBLE,
     序号 COUNTER PRIMARY KEY
 );
 
--- 优惠 template: written by YouHuiMoBanDBO (VALUES order of its insert, 序号 after).
+-- 优惠 template: written by YouHuiMoBanDBO (its insert order, 序号 after; GetOneVal reads column 0).
 CREATE TABLE 优惠劵 (
     手工单号 TEXT(255),
     下标 DOUBLE,
