@@ -180,11 +180,11 @@ Public Class YouHuiDBO
         End If
     End Function
 
-    Public Shared Function DeleteOneDanHao(ByVal kehuming As String, ByVal mudidi As String) As Boolean
+    Public Shared Function DeleteOneDanHao(ByVal kehuming As String, ByVal mudidi As String, ByVal xiabiao As String, ByVal shangbiao As String) As Boolean
         Dim Mystr As String
         Dim mycom As OleDb.OleDbCommand
         Dim sqlConnection As OleDb.OleDbConnection
-        Mystr = "delete from 优惠表 where 客户名称='" + Replace(kehuming, "'", "''") + "' and 目的地='" & Replace(mudidi, "'", "''") & "'"
+        Mystr = "delete from 优惠表 where 客户名称='" + Replace(kehuming, "'", "''") + "' and 目的地='" & Replace(mudidi, "'", "''") & "' and 下标='" & Replace(xiabiao, "'", "''") & "' and 上标='" & Replace(shangbiao, "'", "''") & "'"
         sqlConnection = Db.sqlConnection
         mycom = New OleDb.OleDbCommand(Mystr, sqlConnection)
         If mycom.ExecuteNonQuery() > 0 Then
