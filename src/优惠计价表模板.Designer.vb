@@ -36,10 +36,10 @@ Partial Class 优惠计价表模板
             End Sub
         Dim lab As Action(Of Integer, Integer, String) = Sub(x, y, t) put(New Label With {.AutoSize = True}, x, y + 3, 0, t)
         lab(10, 12, "目的地") : put(Me.TextBox2, 69, 12, 140, Nothing)
-        lab(370, 12, "下标") : put(Me.TextBox3, 405, 12, 50, Nothing)
-        lab(462, 12, "上标") : put(Me.TextBox4, 497, 12, 50, Nothing)
-        lab(555, 12, "优惠类型") : put(Me.ComboBox1, 614, 12, 70, Nothing)
-        lab(690, 12, "优惠值") : put(Me.TextBox5, 730, 12, 45, Nothing)
+        lab(215, 12, "下标") : put(Me.TextBox3, 250, 12, 50, Nothing)
+        lab(307, 12, "上标") : put(Me.TextBox4, 342, 12, 50, Nothing)
+        lab(400, 12, "优惠类型") : put(Me.ComboBox1, 459, 12, 70, Nothing)
+        lab(535, 12, "优惠值") : put(Me.TextBox5, 575, 12, 45, Nothing)
         lab(10, 50, "序  号：") : put(Me.TextBox6, 69, 50, 140, Nothing)
         put(Me.Button3, 315, 48, 75, "编辑") : put(Me.Button2, 400, 48, 75, "增加") : put(Me.Button4, 485, 48, 75, "删除")
         Me.Label4 = New Label With {.Location = New Point(3, 6), .Size = New Size(143, 25), .Text = "0", .TextAlign = ContentAlignment.MiddleLeft}

@@ -183,10 +183,15 @@ Public Class Pricing2Tests
                     Put(boxes, "优惠甲", "", "", "", "续重折扣")
                     f.Button1.PerformClick()
                     TestDb.WaitFor(Function() Not f.BackgroundWorker3.IsBusy AndAlso f.DataGridView1.RowCount = 3)
+                    Assert.Equal("续重折扣", YouHuiDBO.GetYouHuiData("优惠甲", "华北", "20").youhuileixing)
+                    f.ComboBox1.Text = "金额"
+                    f.Button1.PerformClick()
+                    TestDb.WaitFor(Function() Not f.BackgroundWorker3.IsBusy AndAlso Not f.BackgroundWorker2.IsBusy)
                 End Using
             End Sub)
         Dim y As YouHui = YouHuiDBO.GetYouHuiData("优惠甲", "华北", "20")
-        Assert.Equal({"续重折扣", "3"}, {y.youhuileixing, y.youhuizhi})
+        Assert.Equal({"金额", "3"}, {y.youhuileixing, y.youhuizhi})
+        Assert.Equal(3, YouHuiDBO.GetTableData("优惠甲").Rows.Count)
     End Sub
 
     <Fact>
