@@ -7,6 +7,13 @@ Namespace My
             CommonTools.InitObjects()
         End Sub
 
+        ''' <summary>操作中未处理的错误：提示后程序继续运行。</summary>
+        Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            e.ExitApplication = False
+            Dim Pop As New 提示(e.Exception.Message, "错误")
+            Pop.ShowDialog()
+        End Sub
+
     End Class
 
 End Namespace
