@@ -126,11 +126,9 @@ Public Class Form1
 
                 Dim str As String = Db.GetDataPath()
 
-                ' The backup name is the fixed file name, then year, month and day with no zero
-                ' padding, then ".mdb" again. Month 1 day 12 and month 11 day 2 both give "112"
-                ' after the year, so those two days map to the same name. Two closes on the same
-                ' day also target the same name.
-                CopyFile(str, Application.StartupPath & "\data\快递出账易数据库.mdb" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & ".mdb")
+                ' The backup name is the fixed file name, then the date, then ".mdb" again. Two
+                ' closes on the same day target the same name.
+                CopyFile(str, Application.StartupPath & "\data\快递出账易数据库.mdb" & Now.ToString("yyyyMMdd") & ".mdb")
 
             End If
 
@@ -821,9 +819,8 @@ Public Class Form1
         Timer4.Enabled = False
         Dim str As String = Ini.GetINI("\使用协议.ini", "SYXY", "")
 
-        ' The agreement is shown only when SYXY is exactly "1". A missing key returns "" and skips
-        ' it.
-        If str = "1" Then
+        ' 使用协议 writes SYXY=1 once accepted; until then it is shown at start.
+        If str <> "1" Then
 
             使用协议.ShowDialog()
         End If

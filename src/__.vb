@@ -24,20 +24,10 @@ Public Class 首页
         MyProgress1.GengXinWeiZhi()
         MyProgress1.Visible = True
 
-        BackgroundWorker1.WorkerReportsProgress = True  ''报告工作进度
-        BackgroundWorker1.WorkerSupportsCancellation = True ''设置后台运行可中途中断
-        ' RunWorkerAsync throws if the worker is still running, so it is started only when idle,
-        ' and the polling timer starts with it.
-        If BackgroundWorker1.IsBusy <> True Then
-            BackgroundWorker1.RunWorkerAsync()
-            Timer1.Enabled = True
-        End If
-    End Sub
-
-    Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-
+        ' The browser control belongs to the UI thread, so the page is loaded from here; the polling
+        ' timer starts with it.
         WebBrowser1.Navigate("http://home.example/")
-        WebBrowser1.Refresh()
+        Timer1.Enabled = True
     End Sub
 
 
@@ -54,9 +44,9 @@ Public Class 首页
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        ' Once any document text is present, polling stops for good and the page replaces the
-        ' indicator.
-        If WebBrowser1.DocumentText.ToString <> "" Then
+        ' Once the browser is no longer loading (page shown, failed, or no browser engine), polling
+        ' stops for good and the page replaces the indicator.
+        If WebBrowser1.ReadyState <> WebBrowserReadyState.Loading Then
             Timer1.Enabled = False
             MyProgress1.Visible = False
             WebBrowser1.Visible = True

@@ -7,14 +7,14 @@ Public Class 数据备份
                 ' Closed so the database file is not held open during the copy.
                 Db.sqlConnection.Close()
                 '复制数据
-                CopyFile(Db.GetDataPath(), Application.StartupPath & "\data.mdb")
+                CopyFile(Db.GetDataPath(), TextBox1.Text)
                 Db.Openjhdb()
                 '提示复制数据成功
                 Dim tishi As New 提示("备份成功！", "√")
                 tishi.ShowDialog()
             End If
         Catch ex As Exception
-            Dim tishi As New 提示("备份失败！", "√")
+            Dim tishi As New 提示("备份失败！", "错误")
             tishi.ShowDialog()
             ' Reopen so later queries still have a connection after a failure.
             Db.Openjhdb()
@@ -23,7 +23,6 @@ Public Class 数据备份
 
 
     Private Sub 数据备份_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Month and day are not zero-padded, so month 1 day 11 and month 11 day 1 both end in 111.
-        TextBox1.Text = Application.StartupPath & "\备份数据" & Now.Year.ToString() & Now.Month.ToString() & Now.Day.ToString() & ".mdb"
+        TextBox1.Text = Application.StartupPath & "\备份数据" & Now.ToString("yyyyMMdd") & ".mdb"
     End Sub
 End Class

@@ -80,7 +80,7 @@ Partial Class 检查更新
     Me.Button1.Name = "Button1"
     Me.Button1.Size = New System.Drawing.Size(80, 36)
     Me.Button1.TabIndex = 15
-    Me.Button1.Text = "马开"
+    Me.Button1.Text = "开始更新"
     Me.Button1.UseVisualStyleBackColor = True
     '
     'ProgressBar1
@@ -93,7 +93,7 @@ Partial Class 检查更新
     'ListView1
     '
     Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3})
-    Me.ListView1.Font = New System.Drawing.Font("隶玝的", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+    Me.ListView1.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
     Me.ListView1.Location = New System.Drawing.Point(15, 12)
     Me.ListView1.Name = "ListView1"
     Me.ListView1.Size = New System.Drawing.Size(344, 166)

@@ -24,7 +24,7 @@ Public Class 检查更新
     InitializeComponent()
   End Sub
   Private Sub CHECK()
-    UpdatePath = Environment.GetEnvironmentVariable("TEMP").ToString & "\Update\"
+    UpdatePath = System.IO.Path.GetTempPath() & "Update\"
     If FileTrue(UpdatePath & "ServerUpdateInfo.xml") Then
       Kill(UpdatePath & "ServerUpdateInfo.xml")
     End If
@@ -103,7 +103,7 @@ Public Class 检查更新
     For Counter = 0 To XmlHttp.SelectNodes("/UpdateInfo/File").Count - 1
       ProgressBarFile(XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value, Counter)
     Next
-    Me.Invoke(New EventHandler(AddressOf UpdateComplete))
+    Me.Invoke(New EventHandler(AddressOf UpdateComplete), Me, EventArgs.Empty)
     GC.Collect()
     Dim psi As System.Diagnostics.Process = System.Diagnostics.Process.GetCurrentProcess
     psi.MinWorkingSet = New IntPtr(5)
@@ -122,19 +122,17 @@ Public Class 检查更新
     Dim dl As Long = 0
     Try
       If Not IsInsideFolder(UpdatePath, UpdatePath & StrFlies.Replace("/", "\")) Then Exit Sub
-      StrFlies = StrFlies.Replace("\", "/")
-      If Microsoft.VisualBasic.Right(UCase(StrFlies), 4) = ".EXE" Then StrFlies = StrFlies.ToUpper.Replace(".EXE", ".UPX")
-      If Microsoft.VisualBasic.Right(UCase(StrFlies), 4) = ".DLL" Then StrFlies = StrFlies.ToUpper.Replace(".DLL", ".DLA")
+      StrFlies = UpName(StrFlies.Replace("\", "/"))
       Dim request As WebRequest = WebRequest.Create(ServersURL + StrFlies)
       Dim response As WebResponse = request.GetResponse()
       dl = response.ContentLength '得到文件大小
       If dl <= 0 Then '列表
-        Me.Invoke(New EventHandler(AddressOf ListViewRef), ListNumber & "|文件不存在！")
+        Me.Invoke(New EventHandler(AddressOf ListViewRef), ListNumber & "|文件不存在！", EventArgs.Empty)
         Exit Sub
       End If
       Dim totalDownloadedByte As Double = 0
-      Me.Invoke(New EventHandler(AddressOf ProgressBarRef), 0)
-      Me.Invoke(New EventHandler(AddressOf ProgressBarMax), CInt(dl)) '更新文件大小
+      Me.Invoke(New EventHandler(AddressOf ProgressBarRef), 0, EventArgs.Empty)
+      Me.Invoke(New EventHandler(AddressOf ProgressBarMax), CInt(dl), EventArgs.Empty) '更新文件大小
 
       Dim stream As Stream = response.GetResponseStream()
       Dim streamReader As New StreamReader(stream)
@@ -150,14 +148,14 @@ Public Class 检查更新
         pos += bytesDownload
         bytesSize -= bytesDownload
         totalDownloadedByte += bytesDownload
-        Me.Invoke(New EventHandler(AddressOf ProgressBarRef), totalDownloadedByte) ' 当前文件已经下载大小
+        Me.Invoke(New EventHandler(AddressOf ProgressBarRef), totalDownloadedByte, EventArgs.Empty) ' 当前文件已经下载大小
         Dim MPosInt As Integer
         Dim MPosfloat As Single
         Dim MTmp As Single
         MPosfloat = pos / 1024
         MTmp = buffer.Length / 1024
         MPosInt = Convert.ToInt32(MPosfloat / MTmp * 100)
-        Me.Invoke(New EventHandler(AddressOf ListViewRef), ListNumber & "|" & MPosInt.ToString & "%")
+        Me.Invoke(New EventHandler(AddressOf ListViewRef), ListNumber & "|" & MPosInt.ToString & "%", EventArgs.Empty)
       End While
       StrFlies = StrFlies.Replace("/", "\")
       CreateDirectory(UpdatePath & StrFlies)
@@ -170,13 +168,18 @@ Public Class 检查更新
 
     End Try
   End Sub
+  Private Function UpName(ByVal StrFlies As String) As String '服务器上 .EXE/.DLL 存为 .UPX/.DLA
+    If Microsoft.VisualBasic.Right(UCase(StrFlies), 4) = ".EXE" Then StrFlies = StrFlies.ToUpper.Replace(".EXE", ".UPX")
+    If Microsoft.VisualBasic.Right(UCase(StrFlies), 4) = ".DLL" Then StrFlies = StrFlies.ToUpper.Replace(".DLL", ".DLA")
+    Return StrFlies
+  End Function
   Public Sub UpdateComplete(ByVal sender As System.Object, ByVal e As System.EventArgs)
     Me.Cursor = Cursors.Default
     Dim FilePath As String = ""
     Dim Counter As Integer = 0
     For Counter = 0 To XmlHttp.SelectNodes("/UpdateInfo/File").Count - 1
-      FilePath = Me.DirectoryUpdate & XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value
-      Dim SourceFile As String = UpdatePath & XmlHttp.SelectNodes("/UpdateInfo/File")(Counter).Attributes("Path").Value
+      FilePath = Me.DirectoryUpdate & UpName(XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value)
+      Dim SourceFile As String = UpdatePath & UpName(XmlHttp.SelectNodes("/UpdateInfo/File")(Counter).Attributes("Path").Value)
       If Not IsInsideFolder(Me.DirectoryUpdate, FilePath) OrElse Not IsInsideFolder(UpdatePath, SourceFile) Then Continue For
       CopyFile(SourceFile, FilePath)
     Next
@@ -191,7 +194,7 @@ Public Class 检查更新
     Run()
   End Sub
   Public Sub CopyFile(ByVal sourcePath As String, ByVal objPath As String)
-    If Microsoft.VisualBasic.Right(UCase(objPath), 3) = ".UPX" Then objPath = objPath.Replace(".UPX", ".EXE")
+    If Microsoft.VisualBasic.Right(UCase(objPath), 4) = ".UPX" Then objPath = objPath.Replace(".UPX", ".EXE")
     If Microsoft.VisualBasic.Right(UCase(objPath), 4) = ".DLA" Then objPath = objPath.Replace(".DLA", ".DLL")
     If Not FileTrue(sourcePath) Then
       Exit Sub
@@ -231,7 +234,7 @@ Public Class 检查更新
   End Sub
   Private Sub Run()
     Try
-      System.Diagnostics.Process.Start(Application.StartupPath + "\快递王升级器.exe")
+      System.Diagnostics.Process.Start(System.IO.Path.Combine(Application.StartupPath, "快递王升级器.exe"))
       End
     Catch es As Exception
       Label1.Text = "启动程序失败！"

@@ -591,7 +591,7 @@ Partial Class 功能导航
         Me.DoubleBuffered = True
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Hunter"
-        Me.Text = "Hunter"
+        Me.Text = "功能导航"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

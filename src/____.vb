@@ -1,6 +1,5 @@
 ''' <summary>
-''' Start screen where each icon panel passes its click on to a Form1 method. The panels' Name
-''' values repeat (Panel1 and Panel12 are both "面单录入"), so match handlers by field name, not Name.
+''' Start screen where each icon panel passes its click on to the Form1 method of its caption.
 ''' </summary>
 Public Class 功能导航
     Private Sub 功能导航_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) _
@@ -11,11 +10,11 @@ Public Class 功能导航
     End Sub
 
     Private Sub Panel1_Click(sender As Object, e As EventArgs) Handles Panel1.Click
-        Form1.shoujianjiludaoru()
+        Form1.shoujianjiluluru()
     End Sub
 
     Private Sub Panel2_Click(sender As Object, e As EventArgs) Handles Panel2.Click
-        Form1.shoujianjiluluru()
+        Form1.shoujianjiludaoru()
     End Sub
 
     Private Sub Panel3_Click(sender As Object, e As EventArgs) Handles Panel3.Click
@@ -35,7 +34,7 @@ Public Class 功能导航
     End Sub
 
     Private Sub Panel7_Click(sender As Object, e As EventArgs) Handles Panel7.Click
-        Form1.yuejiekuanchaxun()
+        Form1.yuejiekuanshengcheng()
     End Sub
 
     Private Sub Panel8_Click(sender As Object, e As EventArgs) Handles Panel8.Click
@@ -43,7 +42,7 @@ Public Class 功能导航
     End Sub
 
     Private Sub Panel9_Click(sender As Object, e As EventArgs) Handles Panel9.Click
-        Form1.yuejiekuanshengcheng()
+        Form1.yuejiekuanchaxun()
     End Sub
 
     Private Sub Panel10_Click(sender As Object, e As EventArgs) Handles Panel10.Click

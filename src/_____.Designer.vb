@@ -50,7 +50,7 @@ Partial Class 数据库设置
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(71, 31)
         Me.Button3.TabIndex = 20
-        Me.Button3.Text = "取消"
+        Me.Button3.Text = "保存"
         Me.Button3.UseVisualStyleBackColor = True
         '
         'Button2

@@ -9,16 +9,12 @@ Public Class 数据库设置
 
             TextBox1.ReadOnly = False
             Button1.Enabled = True
-            ' "MdbEn" is inverted relative to the box: checked means a custom file, stored as
-            ' "Disable". The INI is written here as soon as the box changes, before any save.
-            Ini.WriteINI("Database", "MdbEn", "Disable")
         Else
             TextBox1.ReadOnly = True
             Button1.Enabled = False
-            Ini.WriteINI("Database", "MdbEn", "Enable")
             ' Unchecking replaces the custom path in the box. The stored MdbPath stays as it was,
             ' because saving writes the path only when the box is checked.
-            TextBox1.Text = (Application.StartupPath + "/DataBase/mdb.mdb")
+            TextBox1.Text = (Application.StartupPath + "\data\快递出账易数据库.mdb")
         End If
 
     End Sub
@@ -29,11 +25,10 @@ Public Class 数据库设置
         Dim MdbPhysicsAddress As String
         Dim MdbState As String = (Ini.GetINI("Database", "MdbEn", ""))
         If MdbState = ("Enable") Then
-            MdbPhysicsAddress = (Application.StartupPath + "/DataBase/mdb.mdb")
+            MdbPhysicsAddress = (Application.StartupPath + "\data\快递出账易数据库.mdb")
         Else
             MdbPhysicsAddress = (Ini.GetINI("Database", "MdbPath", ""))
             ' Any value other than "Enable", including a missing key, counts as a custom file.
-            ' Checking the box here fires CheckedChanged, which writes "Disable" during load.
             CheckBox1.Checked = True
         End If
         TextBox1.Text = (MdbPhysicsAddress)
