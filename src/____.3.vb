@@ -14,7 +14,7 @@ Public Class 检查更新
   Private Sub 检查更新_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Label2.Text = "当前版本：" & Ini.GetINI("参数设置", "程序版本", "")
     DirectoryUpdate = Application.StartupPath & "\"
-    UpdateXMLFilePath = DirectoryUpdate & "ServerUpdateInfo.Xml"
+    UpdateXMLFilePath = DirectoryUpdate & "ServerUpdateInfo.xml"
     Version = Ini.GetINI("参数设置", "程序版本", "")
   End Sub
   Sub New()
@@ -178,7 +178,7 @@ Public Class 检查更新
     Dim FilePath As String = ""
     Dim Counter As Integer = 0
     For Counter = 0 To XmlHttp.SelectNodes("/UpdateInfo/File").Count - 1
-      FilePath = Me.DirectoryUpdate & UpName(XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value)
+      FilePath = Me.DirectoryUpdate & XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value
       Dim SourceFile As String = UpdatePath & UpName(XmlHttp.SelectNodes("/UpdateInfo/File")(Counter).Attributes("Path").Value)
       If Not IsInsideFolder(Me.DirectoryUpdate, FilePath) OrElse Not IsInsideFolder(UpdatePath, SourceFile) Then Continue For
       CopyFile(SourceFile, FilePath)
