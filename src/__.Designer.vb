@@ -25,7 +25,6 @@ Partial Class 首页
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(首页))
         Me.WebBrowser1 = New System.Windows.Forms.WebBrowser()
-        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.MyProgress1 = New 快递出账易.MyProgress()
         Me.SuspendLayout()
@@ -43,9 +42,6 @@ Partial Class 首页
         Me.WebBrowser1.TabIndex = 3
         Me.WebBrowser1.Visible = False
         Me.WebBrowser1.WebBrowserShortcutsEnabled = False
-        '
-        'BackgroundWorker1
-        '
         '
         'Timer1
         '
@@ -76,7 +72,6 @@ Partial Class 首页
 
     End Sub
     Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
-    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents MyProgress1 As 快递出账易.MyProgress
 
