@@ -62,7 +62,7 @@ Partial Public Class 账单核对
     ''' </summary>
     Private Sub FillEmpTable(ByVal table As System.Data.DataTable, ByVal a1 As System.EventArgs)
         Me.DataGridView1.DataSource = table
-        ' Shows RowCount minus one. The delete-all check in Button1_Click uses the same "RowCount
+        ' Shows RowCount minus one. The delete-all check in Button2_Click uses the same "RowCount
         ' - 1 > 0" rule, so both must change together.
         Me.Label4.Text = "共有数据：" & DataGridView1.RowCount - 1
     End Sub
@@ -213,6 +213,10 @@ Partial Public Class 账单核对
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        TextBox1_KeyPress(TextBox1, New KeyPressEventArgs(Chr(13)))
+    End Sub
+
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         If (Me.DataGridView1.RowCount - 1 > 0) Then
 
             Dim x0 As New 确认提示("确定删除所有数据吗？", "提示")

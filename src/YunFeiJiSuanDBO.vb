@@ -147,7 +147,7 @@ Public Class YunFeiJiSuanDBO
 
     Public Shared Function Editonedata1(ByVal myshougong As ShouJianJiLu) As Boolean
         Dim sqlcmd As String
-        sqlcmd = "update yunfeijisuan set riqi=?,danhao=?,mudidi=?,mudishengfen=?,zhongliang=?,jine=?,jineleixing=?,kehumingcheng=?,kehudianhua=?,kehudizhi=?,shoujianrenmingcheng=?,shoujianrendianhua=?,shoujianrendizhi=?,yewuyuanxingming=?,yewuyuangonghao=?,shifoushengchengzd=?,shengchengzdriqi=?,zhangdanhaoma=?,beizhu=? where xuhao=" & myshougong.xuhao & ""
+        sqlcmd = "update ShouJianJilu set shoujianriqi=?,danhao=?,mudidi=?,mudidishengfen=?,zhongliang=?,jine=?,jineleixing=?,kehumingcheng=?,kehudianhua=?,kehudizhi=?,shoujianrenmingcheng=?,shoujianrendianhua=?,shoujianrendizhi=?,yewuyuanxingming=?,yewuyuangonghao=?,shifoushengchengzd=?,shengchengzdriqi=?,zhangdanhaoma=?,beizhu=? where xuhao=" & myshougong.xuhao & ""
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("riqi", SqlDbType.DateTime),
             New OleDbParameter("danhao", SqlDbType.VarChar),

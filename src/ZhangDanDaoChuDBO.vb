@@ -6,9 +6,8 @@ Public Class ZhangDanDaoChuDBO
     ''' and leaves mystr unchanged when there are none.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
-        ' The bounds are sent as yyyy/MM/dd text from the pickers, so the time of day is dropped
-        ' and BETWEEN includes both ends.
-        Dim Access As String = "SELECT distinct 客户名 FROM YunDan GROUP BY 客户名, 日期 HAVING (日期 BETWEEN '" & Format(shijian1.Value, "yyyy/MM/dd") & "' AND '" & Format(shijian2.Value, "yyyy/MM/dd") & "')"
+        ' The bounds are the picked days as Jet #...# dates (midnight), and BETWEEN includes both ends.
+        Dim Access As String = "SELECT distinct kehumingcheng FROM ShouJianJilu GROUP BY kehumingcheng, shoujianriqi HAVING (shoujianriqi BETWEEN #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)"
         Dim objcmd As New OleDb.OleDbCommand(Access, Db.sqlConnection)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         Dim i As Long = -1
@@ -31,7 +30,7 @@ Public Class ZhangDanDaoChuDBO
         Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         Dim tablename As String
-        sqlcmd = "SELECT * FROM YunDan where 日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
+        sqlcmd = "SELECT * FROM ShouJianJilu where shoujianriqi between #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and #" & Format(shijian2.Value, "yyyy-MM-dd") & "# order by xuhao "
         tablename = "YunDan"
         Return GetDataTable(sqlcmd, tablename, sqlcon)
     End Function
@@ -43,7 +42,7 @@ Public Class ZhangDanDaoChuDBO
         Dim sqlcon As OleDb.OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
         Dim tablename As String
-        sqlcmd = "SELECT * FROM YunDan where 客户名 = '" & Replace(kehuming, "'", "''") & "'   and 日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
+        sqlcmd = "SELECT * FROM ShouJianJilu where kehumingcheng = '" & Replace(kehuming, "'", "''") & "'   and shoujianriqi between #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and #" & Format(shijian2.Value, "yyyy-MM-dd") & "# order by xuhao "
         tablename = "YunDan"
         Return GetDataTable(sqlcmd, tablename, sqlcon)
     End Function
@@ -76,7 +75,7 @@ Public Class ZhangDanDaoChuDBO
         ' stays at its default of 0 unless a read succeeded.
         On Error Resume Next
         Dim shuju As Long
-        Dim Access As String = "SELECT count(*) FROM YunDan where 客户名 = '" & Replace(kehuming, "'", "''") & "'  and  日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "' order by Id "
+        Dim Access As String = "SELECT count(*) FROM ShouJianJilu where kehumingcheng = '" & Replace(kehuming, "'", "''") & "'  and  shoujianriqi between #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and #" & Format(shijian2.Value, "yyyy-MM-dd") & "#"
         Dim acon As OleDb.OleDbConnection = Db.sqlConnection
         Dim objcmd As New OleDb.OleDbCommand(Access, acon)
         Dim mydb As OleDb.OleDbDataReader = objcmd.ExecuteReader()

@@ -6,7 +6,7 @@ Public Class ZhangDanShengChengDBO
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Both bounds carry only the date in Jet's #...# literal form, so they compare at midnight
         ' of each picked day. The shared connection must already be open, or ExecuteReader throws.
-        Dim sqlcmd As String = "SELECT  distinct 客户名 FROM 物流单录入 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and 客户名 is not null"
+        Dim sqlcmd As String = "SELECT  distinct kehumingcheng FROM ShouJianJilu where shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and kehumingcheng is not null"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         Dim i As Long = -1
@@ -31,11 +31,11 @@ Public Class ZhangDanShengChengDBO
 
     End Function
     ''' <summary>
-    ''' This is the same as GetOneVal, but it reads 最近批量生成的账单Temp.
+    ''' This is the same as GetOneVal, but only receipts whose bill is generated (shifoushengchengzd='是').
     ''' </summary>
     Public Shared Function GetOneVal_zdysc(ByRef mystr() As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Boolean
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "SELECT  distinct 客户名 FROM 最近批量生成的账单Temp where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and 客户名 is not null"
+        Dim sqlcmd As String = "SELECT  distinct kehumingcheng FROM ShouJianJilu where shifoushengchengzd='是' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and kehumingcheng is not null"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         Dim i As Long = -1
@@ -55,11 +55,11 @@ Public Class ZhangDanShengChengDBO
 
     End Function
     ''' <summary>
-    ''' This is the same as GetOneVal, but it reads 最近批量生成的账单.
+    ''' This is the same as GetOneVal, but only receipts whose bill is not generated (shifoushengchengzd='否').
     ''' </summary>
     Public Shared Function GetOneVal_zdwsc(ByRef mystr() As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Boolean
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "SELECT  distinct 客户名 FROM 最近批量生成的账单 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and 客户名 is not null"
+        Dim sqlcmd As String = "SELECT  distinct kehumingcheng FROM ShouJianJilu where shifoushengchengzd='否' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  and kehumingcheng is not null"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         Dim i As Long = -1
@@ -80,13 +80,13 @@ Public Class ZhangDanShengChengDBO
     End Function
     Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd1 As String = "select * from 物流单录入 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd1 As String = "select * from ShouJianJilu where shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by xuhao DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_zdysc(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd1 As String = "select * from 最近批量生成的账单Temp where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd1 As String = "select * from ShouJianJilu where shifoushengchengzd='是' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by xuhao DESC"
         ' This is only the name given to the DataTable inside the DataSet. The rows still come
         ' from the table in the query, and callers see this name.
         Dim tablename As String = "物流单录入"
@@ -94,26 +94,26 @@ Public Class ZhangDanShengChengDBO
     End Function
     Shared Function GetAllTableData_zdwsc(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd1 As String = "select * from 最近批量生成的账单 where 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd1 As String = "select * from ShouJianJilu where shifoushengchengzd='否' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by xuhao DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Doubling single quotes keeps a customer name like O'Neil inside the SQL literal.
-        Dim sqlcmd1 As String = "select * from 物流单录入 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd1 As String = "select * from ShouJianJilu where kehumingcheng='" & Replace(kehuming, "'", "''") & "' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by xuhao DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_zdysc(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd1 As String = "select * from 最近批量生成的账单Temp where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd1 As String = "select * from ShouJianJilu where shifoushengchengzd='是' and kehumingcheng='" & Replace(kehuming, "'", "''") & "' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by xuhao DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_zdwsc(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd1 As String = "select * from 最近批量生成的账单 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd1 As String = "select * from ShouJianJilu where shifoushengchengzd='否' and kehumingcheng='" & Replace(kehuming, "'", "''") & "' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by xuhao DESC"
         Dim tablename As String = "物流单录入"
         Return GetDataTable(sqlcmd1, tablename, sqlConnection)
     End Function
@@ -139,7 +139,7 @@ Public Class ZhangDanShengChengDBO
         ' below succeeds.
         On Error Resume Next
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "SELECT COUNT(*) FROM 物流单录入 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd As String = "SELECT COUNT(*) FROM ShouJianJilu where kehumingcheng='" & Replace(kehuming, "'", "''") & "' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         If (dr.Read()) Then
@@ -154,7 +154,7 @@ Public Class ZhangDanShengChengDBO
     Shared Function GetKeHuPiaoShu_zdysc(ByVal kehuming As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Long
         On Error Resume Next
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "SELECT COUNT(*) FROM 最近批量生成的账单Temp where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd As String = "SELECT COUNT(*) FROM ShouJianJilu where shifoushengchengzd='是' and kehumingcheng='" & Replace(kehuming, "'", "''") & "' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         If (dr.Read()) Then
@@ -168,7 +168,7 @@ Public Class ZhangDanShengChengDBO
     Shared Function GetKeHuPiaoShu_zdwsc(ByVal kehuming As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Long
         On Error Resume Next
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "SELECT COUNT(*) FROM 最近批量生成的账单 where 客户名='" & Replace(kehuming, "'", "''") & "' and 填写时间>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and 填写时间<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#  order by ID DESC"
+        Dim sqlcmd As String = "SELECT COUNT(*) FROM ShouJianJilu where shifoushengchengzd='否' and kehumingcheng='" & Replace(kehuming, "'", "''") & "' and shoujianriqi>= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and shoujianriqi<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         If (dr.Read()) Then
@@ -180,13 +180,13 @@ Public Class ZhangDanShengChengDBO
         End If
     End Function
     Shared Function Editonedata_ShengChengZD(ByVal danhao As String, shengchengriqi As DateTime, zhangdanhaoma As String) As Boolean
-        ' The quote-escaped danhao goes straight into the first value slot. Only 生成日期 and 账单号码
-        ' take ? placeholders, and OLE DB binds those by position, not by parameter name.
-        Dim sqlcmdtext As String = "insert into 最近批量生成的账单 (状态,生成日期,账单号码) values ('" & Replace(danhao, "'", "''") & "',?,?)"
+        ' Stamps the receipt's bill columns; OLE DB binds the ? by position.
+        Dim sqlcmdtext As String = "update ShouJianJilu set shifoushengchengzd=?,shengchengzdriqi=?,zhangdanhaoma=? where danhao=?"
         Dim paras() As OleDbParameter = { _
-                New OleDbParameter("状态", SqlDbType.VarChar), _
-                New OleDbParameter("生成日期", SqlDbType.DateTime), _
-                New OleDbParameter("账单号码", SqlDbType.VarChar)
+                New OleDbParameter("shifoushengchengzd", SqlDbType.VarChar), _
+                New OleDbParameter("shengchengzdriqi", SqlDbType.DateTime), _
+                New OleDbParameter("zhangdanhaoma", SqlDbType.VarChar), _
+                New OleDbParameter("danhao", SqlDbType.VarChar)
             }
 
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
@@ -194,20 +194,21 @@ Public Class ZhangDanShengChengDBO
         If (Not paras Is Nothing) Then
             sqlcmd.Parameters.AddRange(paras)
         End If
-        paras(0).Value = "未生成账单"
+        paras(0).Value = "是"
         ' Only the date part is stored; time of day is dropped.
-        paras(1).Value = Format(shengchengriqi, "yyyy-MM-dd")
+        paras(1).Value = shengchengriqi.Date
         paras(2).Value = zhangdanhaoma
-        ' This is True when at least one row was inserted.
+        paras(3).Value = danhao
+        ' This is True when at least one row was updated.
         Return sqlcmd.ExecuteNonQuery > 0
     End Function
     Shared Function Isnothing(ByVal danhao As String) As Boolean
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim sqlcmd As String = "select * from 最近批量生成的账单 where 状态='" & Replace(danhao, "'", "''") & "' "
+        Dim sqlcmd As String = "select * from ShouJianJilu where danhao=? and shifoushengchengzd='是'"
         Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
+        cmd.Parameters.AddWithValue("@danhao", danhao)
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
-        ' This is True when at least one row has a 状态 equal to danhao; the row contents are not
-        ' read.
+        ' This is True when the waybill's bill is already generated.
         If (dr.Read()) Then
             dr.Close()
             Return True

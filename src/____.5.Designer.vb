@@ -104,12 +104,12 @@ Partial Class 账单生成
         '
         'ColumnHeader1
         '
-        Me.ColumnHeader1.Text = "账单名称"
+        Me.ColumnHeader1.Text = "客户名称"
         Me.ColumnHeader1.Width = 100
         '
         'ColumnHeader2
         '
-        Me.ColumnHeader2.Text = "客户数量"
+        Me.ColumnHeader2.Text = "件数"
         Me.ColumnHeader2.Width = 67
         '
         'Panel2
@@ -157,7 +157,7 @@ Partial Class 账单生成
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(107, 28)
         Me.Button4.TabIndex = 160
-        Me.Button4.Text = "自动生成账单"
+        Me.Button4.Text = "未生成账单"
         Me.Button4.UseVisualStyleBackColor = True
         '
         'Button2
@@ -166,7 +166,7 @@ Partial Class 账单生成
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(107, 28)
         Me.Button2.TabIndex = 159
-        Me.Button2.Text = "生成已付款账单"
+        Me.Button2.Text = "已生成账单"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'Button1
@@ -175,7 +175,7 @@ Partial Class 账单生成
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(131, 28)
         Me.Button1.TabIndex = 158
-        Me.Button1.Text = "生成自定义已付账单"
+        Me.Button1.Text = "生成全部客户账单"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Button6
@@ -215,7 +215,7 @@ Partial Class 账单生成
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(53, 12)
         Me.Label9.TabIndex = 147
-        Me.Label9.Text = "Label2"
+        Me.Label9.Text = "收件日期"
         '
         'Label6
         '
@@ -233,7 +233,7 @@ Partial Class 账单生成
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(107, 28)
         Me.Button3.TabIndex = 144
-        Me.Button3.Text = "生成未付款账单"
+        Me.Button3.Text = "查询"
         Me.Button3.UseVisualStyleBackColor = True
         '
         'DateTimePicker3

@@ -16,10 +16,10 @@ Public Class 账单生成
 
     Private Sub 账单生成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MyProgress1.Setobject(Panel3)
-        Dim dt As Date = Format(DateTimePicker2.Value, "yyyy-MM")
+        Dim dt As String = Format(DateTimePicker2.Value, "yyyy-MM")
         DateTimePicker1.Value = CType(dt, String) + "-01"
         DateTimePicker2.Value = CType(dt, String) + "-01"
-        DateTimePicker3.Value = CType(dt, String) + "-01"
+        DateTimePicker3.Value = DateTimePicker2.Value.AddMonths(1).AddDays(-1)
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
         If BackgroundWorker1.IsBusy <> True Then
@@ -89,7 +89,7 @@ Public Class 账单生成
         Label4.Text = "当前表格行数是：" & DataGridView1.RowCount - 1
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click '生成未付账单按键
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click '查询按键
         '进度条
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
@@ -153,7 +153,7 @@ Public Class 账单生成
         MyProgress1.Visible = False
     End Sub
 
-    '生成已付账单
+    '已生成账单列表
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         BackgroundWorker3.WorkerReportsProgress = True
         BackgroundWorker3.WorkerSupportsCancellation = True
@@ -200,7 +200,7 @@ Public Class 账单生成
 
     End Sub
 
-    '生成未付款账单
+    '未生成账单列表
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         BackgroundWorker4.WorkerReportsProgress = True
         BackgroundWorker4.WorkerSupportsCancellation = True
@@ -311,7 +311,7 @@ Public Class 账单生成
 
             Dim customerNo As String
             Try
-                ' Cell 2 is the customer number. A missing or unconvertible value falls back to ""
+                ' Cell 2 is the waybill number. A missing or unconvertible value falls back to ""
                 ' and the row is skipped.
                 customerNo = DataGridView1.Rows(rowIndex).Cells(2).Value
             Catch ex As Exception
@@ -338,16 +338,12 @@ Public Class 账单生成
         doneTip.ShowDialog()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click '生成指定客户已付账单
-        Try
-            ' UBound throws only when billNames has never been dimensioned. That case is reported
-            ' as no bill group chosen.
-            Dim upperBound As Int64 = Microsoft.VisualBasic.UBound(billNames)
-        Catch ex As Exception
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click '生成全部客户账单
+        If Not hasBills Then
             Dim tip As 提示 = New 提示("请先点击一条客户账单", "提示")
             tip.ShowDialog()
             Exit Sub
-        End Try
+        End If
 
 
 

@@ -259,7 +259,7 @@ Partial Class 账单单号编辑
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(29, 12)
         Me.Label7.TabIndex = 147
-        Me.Label7.Text = "件数"
+        Me.Label7.Text = "重量"
         '
         'Label22
         '
@@ -268,7 +268,7 @@ Partial Class 账单单号编辑
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(29, 12)
         Me.Label22.TabIndex = 148
-        Me.Label22.Text = "渠道"
+        Me.Label22.Text = "备注"
         '
         'Label12
         '
@@ -287,7 +287,7 @@ Partial Class 账单单号编辑
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(65, 12)
         Me.Label21.TabIndex = 150
-        Me.Label21.Text = "收件人电话"
+        Me.Label21.Text = "收件人地址"
         '
         'Label4
         '
@@ -343,7 +343,7 @@ Partial Class 账单单号编辑
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(77, 12)
         Me.Label10.TabIndex = 156
-        Me.Label10.Text = "客户联系电话"
+        Me.Label10.Text = "金额类型"
         '
         'Label17
         '
@@ -352,7 +352,7 @@ Partial Class 账单单号编辑
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(65, 12)
         Me.Label17.TabIndex = 157
-        Me.Label17.Text = "业务员姓名"
+        Me.Label17.Text = "收件人电话"
         '
         'Label3
         '
@@ -370,7 +370,7 @@ Partial Class 账单单号编辑
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(65, 12)
         Me.Label15.TabIndex = 159
-        Me.Label15.Text = "收件人姓名"
+        Me.Label15.Text = "业务员姓名"
         '
         'Label9
         '
@@ -379,7 +379,7 @@ Partial Class 账单单号编辑
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(53, 12)
         Me.Label9.TabIndex = 160
-        Me.Label9.Text = "客户名称"
+        Me.Label9.Text = "客户联系电话"
         '
         'Label14
         '
@@ -406,7 +406,7 @@ Partial Class 账单单号编辑
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(65, 12)
         Me.Label13.TabIndex = 163
-        Me.Label13.Text = "收件人电话"
+        Me.Label13.Text = "收件人姓名"
         '
         'Label8
         '
@@ -436,7 +436,7 @@ Partial Class 账单单号编辑
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Size = New System.Drawing.Size(168, 16)
         Me.CheckBox1.TabIndex = 187
-        Me.CheckBox1.Text = "当币种有变化，是否更新应收"
+        Me.CheckBox1.Text = "当金额有变化，是否更新应收"
         Me.CheckBox1.UseVisualStyleBackColor = True
         '
         '账单单号编辑

@@ -4,6 +4,7 @@ Public Class 账单单号编辑
     Dim shengfenming() As String
     Dim names() As String
     Dim FinishOK As Boolean
+    Dim shengfenOK As Boolean
     Dim xinguan As Double
     Dim mydataguan As ShouJianJiLu
     Dim myformguan As 账单核对
@@ -38,10 +39,8 @@ Public Class 账单单号编辑
     End Sub
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
-        ' FinishOK keeps only the second result, so the lists are filled whenever the customer
-        ' lookup succeeds.
-        FinishOK = ShengFenDiQuDBO.GetOneVal(shengfenming)
         FinishOK = KeHuXinXiDBO.GetOneVal(names)
+        shengfenOK = ShengFenDiQuDBO.GetOneVal(shengfenming)
 
     End Sub
 
@@ -53,11 +52,13 @@ Public Class 账单单号编辑
     End Sub
     Private Sub 得到数据()
         On Error Resume Next
-        If FinishOK = True Then
+        If shengfenOK = True Then
             TextBox5.Items.Clear()
             For i As Long = 0 To UBound(shengfenming)
                 TextBox5.Items.Add(shengfenming(i))
             Next
+        End If
+        If FinishOK = True Then
             TextBox9.Items.Clear()
             For i As Long = 0 To UBound(names)
                 TextBox9.Items.Add(names(i))

@@ -69,15 +69,15 @@ Public Class myExcel
     ''' existing file at fileName is overwritten.
     ''' </summary>
     Public Shared Function DaoChuExcel_NPOI(ByVal dt As DataTable, ByVal fileName As String) As Boolean
-        Dim workbook As New HSSFWorkbook()
-        Dim sheet As HSSFSheet = workbook.CreateSheet("Sheet1")
-        Dim row0 As HSSFRow = sheet.CreateRow(0)
+        Dim workbook As NPOI.SS.UserModel.IWorkbook = If(LCase(Right(fileName, 5)) = ".xlsx", New NPOI.XSSF.UserModel.XSSFWorkbook(), New HSSFWorkbook())
+        Dim sheet As NPOI.SS.UserModel.ISheet = workbook.CreateSheet("Sheet1")
+        Dim row0 As NPOI.SS.UserModel.IRow = sheet.CreateRow(0)
 
         For j As Integer = 0 To dt.Columns.Count - 1
             row0.CreateCell(j).SetCellValue(dt.Columns.Item(j).ColumnName)
         Next
         For i As Integer = 0 To dt.Rows.Count - 1
-            Dim row As HSSFRow = sheet.CreateRow(i + 1)
+            Dim row As NPOI.SS.UserModel.IRow = sheet.CreateRow(i + 1)
             For j As Integer = 0 To dt.Columns.Count - 1
                 row.CreateCell(j).SetCellValue(dt.Rows(i).Item(j).ToString())
             Next
