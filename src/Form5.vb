@@ -38,7 +38,7 @@ Partial Public Class 账单核对
     '开始将账单data表显示在DataGridView1
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         CunZaiBiaoMingBoolean = ZhangDanHeDuiDBO.GetOneVal(CunZaiBiaoMing, DateTimePicker2, DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3))
+        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     '结束将账单data表显示在DataGridView1
@@ -94,9 +94,9 @@ Partial Public Class 账单核对
         ' Clicking a customer therefore narrows whichever query ran last, by condition or by date
         ' only.
         If BoolTiaoJian Then
-            Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian, ChaXunNeiRong))
+            Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian, ChaXunNeiRong), EventArgs.Empty)
         Else
-            Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, ChaXunNeiRong))
+            Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, ChaXunNeiRong), EventArgs.Empty)
         End If
     End Sub
 
@@ -173,7 +173,7 @@ Partial Public Class 账单核对
     '开始将按照条件查询账单data表，并显示在DataGridView1
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         CunZaiBiaoMingBoolean = ZhangDanHeDuiDBO.GetOneVal(CunZaiBiaoMing, DateTimePicker2, DateTimePicker3, ChaXunTiaoJian)
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian))
+        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian), EventArgs.Empty)
     End Sub
 
     '结束将按照条件查询账单data表，并显示在DataGridView1
@@ -259,7 +259,7 @@ Partial Public Class 账单核对
     End Sub
     '开始将按照单号查询账单data表，并显示在DataGridView1
     Private Sub BackgroundWorker4_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_danhao(ChaXunDanHao))
+        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_danhao(ChaXunDanHao), EventArgs.Empty)
     End Sub
 
     '结束将按照单号查询账单data表，并显示在DataGridView1

@@ -50,7 +50,7 @@ Public Class 账单生成
         hasBills = ZhangDanShengChengDBO.GetOneVal(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
         ' The query runs on the worker thread. The grid is only assigned through Invoke, on the UI
         ' thread.
-        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3)})
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
 
 
@@ -140,11 +140,11 @@ Public Class 账单生成
         ' including the space in the third one. An unmatched mode leaves the grid unchanged.
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
         End Select
     End Sub
 
@@ -178,7 +178,7 @@ Public Class 账单生成
     ''' <remarks></remarks>
     Private Sub BackgroundWorker3_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         hasBills = ZhangDanShengChengDBO.GetOneVal_zdysc(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3)})
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
     ''' <summary>
     ''' 诺成生成账单-进度条结束处
@@ -221,7 +221,7 @@ Public Class 账单生成
 
     Private Sub BackgroundWorker4_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         hasBills = ZhangDanShengChengDBO.GetOneVal_zdwsc(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3)})
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker4_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker4.RunWorkerCompleted
@@ -273,11 +273,11 @@ Public Class 账单生成
     Private Sub BackgroundWorker5_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker5.DoWork
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
         End Select
     End Sub
 
@@ -370,11 +370,11 @@ Public Class 账单生成
     Private Sub BackgroundWorker6_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker6.DoWork
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
         End Select
     End Sub
 

@@ -28,7 +28,7 @@ Public Class 账单导出
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         youkehu = ZhangDanDaoChuDBO.GetOneVal(kehuming, DateTimePicker2, DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3))
+        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -60,7 +60,7 @@ Public Class 账单导出
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, dangqiankehu))
+        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, dangqiankehu), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
