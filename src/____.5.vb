@@ -3,9 +3,9 @@ Imports MdiTabControl
 Imports System.Web
 Imports System.Windows.Forms.Control
 ''' <summary>
-''' Billing form. A date-range query fills ListView1 with bill groups and customer counts. Clicking
-''' a group loads its records into the grid, and the generate buttons stamp a bill number and bill
-''' date on each customer row. billMode records which query (unpaid, paid or pending) last filled
+''' Billing form. A date-range query fills ListView1 with customers and their receipt counts. Clicking
+''' a customer loads its receipts into the grid, and the generate buttons stamp a bill number and bill
+''' date on each receipt row. billMode records which query (all, billed or unbilled) last filled
 ''' the list, and the later handlers follow it.
 ''' </summary>
 Public Class 账单生成
