@@ -3,9 +3,9 @@ Imports MdiTabControl
 Imports System.Web
 Imports System.Windows.Forms.Control
 ''' <summary>
-''' Billing form. A date-range query fills ListView1 with bill groups and customer counts. Clicking
-''' a group loads its records into the grid, and the generate buttons stamp a bill number and bill
-''' date on each customer row. billMode records which query (unpaid, paid or pending) last filled
+''' Billing form. A date-range query fills ListView1 with customers and their receipt counts. Clicking
+''' a customer loads its receipts into the grid, and the generate buttons stamp a bill number and bill
+''' date on each receipt row. billMode records which query (all, billed or unbilled) last filled
 ''' the list, and the later handlers follow it.
 ''' </summary>
 Public Class 账单生成
@@ -16,10 +16,10 @@ Public Class 账单生成
 
     Private Sub 账单生成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MyProgress1.Setobject(Panel3)
-        Dim dt As Date = Format(DateTimePicker2.Value, "yyyy-MM")
+        Dim dt As String = Format(DateTimePicker2.Value, "yyyy-MM")
         DateTimePicker1.Value = CType(dt, String) + "-01"
         DateTimePicker2.Value = CType(dt, String) + "-01"
-        DateTimePicker3.Value = CType(dt, String) + "-01"
+        DateTimePicker3.Value = DateTimePicker2.Value.AddMonths(1).AddDays(-1)
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
         If BackgroundWorker1.IsBusy <> True Then
@@ -50,7 +50,7 @@ Public Class 账单生成
         hasBills = ZhangDanShengChengDBO.GetOneVal(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
         ' The query runs on the worker thread. The grid is only assigned through Invoke, on the UI
         ' thread.
-        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3)})
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
 
 
@@ -89,7 +89,7 @@ Public Class 账单生成
         Label4.Text = "当前表格行数是：" & DataGridView1.RowCount - 1
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click '生成未付账单按键
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click '查询按键
         '进度条
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
@@ -140,11 +140,11 @@ Public Class 账单生成
         ' including the space in the third one. An unmatched mode leaves the grid unchanged.
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
         End Select
     End Sub
 
@@ -153,7 +153,7 @@ Public Class 账单生成
         MyProgress1.Visible = False
     End Sub
 
-    '生成已付账单
+    '已生成账单列表
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         BackgroundWorker3.WorkerReportsProgress = True
         BackgroundWorker3.WorkerSupportsCancellation = True
@@ -178,7 +178,7 @@ Public Class 账单生成
     ''' <remarks></remarks>
     Private Sub BackgroundWorker3_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         hasBills = ZhangDanShengChengDBO.GetOneVal_zdysc(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3)})
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
     ''' <summary>
     ''' 诺成生成账单-进度条结束处
@@ -200,7 +200,7 @@ Public Class 账单生成
 
     End Sub
 
-    '生成未付款账单
+    '未生成账单列表
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         BackgroundWorker4.WorkerReportsProgress = True
         BackgroundWorker4.WorkerSupportsCancellation = True
@@ -221,7 +221,7 @@ Public Class 账单生成
 
     Private Sub BackgroundWorker4_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         hasBills = ZhangDanShengChengDBO.GetOneVal_zdwsc(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3)})
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker4_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker4.RunWorkerCompleted
@@ -273,11 +273,11 @@ Public Class 账单生成
     Private Sub BackgroundWorker5_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker5.DoWork
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
         End Select
     End Sub
 
@@ -311,7 +311,7 @@ Public Class 账单生成
 
             Dim customerNo As String
             Try
-                ' Cell 2 is the customer number. A missing or unconvertible value falls back to ""
+                ' Cell 2 is the waybill number. A missing or unconvertible value falls back to ""
                 ' and the row is skipped.
                 customerNo = DataGridView1.Rows(rowIndex).Cells(2).Value
             Catch ex As Exception
@@ -338,16 +338,12 @@ Public Class 账单生成
         doneTip.ShowDialog()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click '生成指定客户已付账单
-        Try
-            ' UBound throws only when billNames has never been dimensioned. That case is reported
-            ' as no bill group chosen.
-            Dim upperBound As Int64 = Microsoft.VisualBasic.UBound(billNames)
-        Catch ex As Exception
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click '生成全部客户账单
+        If Not hasBills Then
             Dim tip As 提示 = New 提示("请先点击一条客户账单", "提示")
             tip.ShowDialog()
             Exit Sub
-        End Try
+        End If
 
 
 
@@ -374,11 +370,11 @@ Public Class 账单生成
     Private Sub BackgroundWorker6_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker6.DoWork
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName)})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
         End Select
     End Sub
 
