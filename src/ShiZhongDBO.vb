@@ -5,7 +5,7 @@ Public Class ShiZhongDBO
     '获得所有符合条件的字符串数据
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim mycommand As OleDbCommand = New OleDbCommand("select 计费名称 from 时效分公司  ", sqlConnection)
+        Dim mycommand As OleDbCommand = New OleDbCommand("select 客户名称 from 时效件 group by 客户名称", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
         ' Starts at -1 so the first row goes to index 0. ReDim Preserve grows the array one slot
         ' per row and keeps the earlier values.
@@ -29,7 +29,7 @@ Public Class ShiZhongDBO
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Single quotes are doubled so a name containing an apostrophe stays inside the SQL string
         ' literal.
-        Dim sqlcmd As String = "SELECT [客户名称] ,[目的地],[金额],[估定价] ,[最低收费]  from 时效件 where (客户名称='" + Replace(kehuming, "'", "''") + "') "
+        Dim sqlcmd As String = "SELECT [序号],[客户名称] ,[目的地],[金额],[估定价] ,[最低收费]  from 时效件 where (客户名称='" + Replace(kehuming, "'", "''") + "') "
         Dim tablename As String = "时效件"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
@@ -186,7 +186,7 @@ Public Class ShiZhongDBO
 
     Public Shared Function ShengChengMoBan(ByVal kehuming As String) As Boolean
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim mycommand As OleDbCommand = New OleDbCommand("select [目的地],[金额],[估定价],[最低收费] from 目的地标准 order by ID ASC", sqlConnection)
+        Dim mycommand As OleDbCommand = New OleDbCommand("select [目的地],[金额],[固定节],[最大手费] from 石重模板 order by 序号 ASC", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
         Dim i As Long = -1
         If myreader.HasRows Then

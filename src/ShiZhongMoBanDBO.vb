@@ -12,7 +12,7 @@ Public Class ShiZhongMoBanDBO
         ' paths so later commands on that connection can run.
         Dim myConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd As String
-        sqlcmd = "select * from 石重模板"
+        sqlcmd = "select 目的地 from 石重模板"
         Dim myData As OleDbCommand = New OleDbCommand(sqlcmd, myConnection)
         Dim sqlreader As OleDbDataReader
         sqlreader = myData.ExecuteReader
@@ -24,8 +24,6 @@ Public Class ShiZhongMoBanDBO
             Do While (sqlreader.Read())
                 rownum = rownum + 1
                 ReDim Preserve mystr(CInt(rownum))
-                ' Reads the first column of select *, so the result depends on the table's column
-                ' order.
                 mystr(CInt(rownum)) = CStr(sqlreader.GetValue(0))
             Loop
             sqlreader.Close()

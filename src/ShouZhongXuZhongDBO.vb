@@ -211,13 +211,13 @@ Public Class ShouZhongXuZhongDBO
     End Function
 
     ''' <summary>
-    ''' Copies every archived template row to this carrier, updating a destination it already has
+    ''' Copies every 首重续重模板 row to this carrier, updating a destination it already has
     ''' and inserting the rest. Destinations missing from the template are kept. The result of each
     ''' add or edit is ignored. Returns False, with nothing changed, when the template is empty.
     ''' </summary>
     Public Shared Function ShengChengMoBan(ByVal kehuming As String) As Boolean
         Dim conn As OleDbConnection = Db.sqlConnection
-        Dim str As String = "select 目的地,首重,续重,首重价,续重价,续费重量,续费价  from 归档首重续重价"
+        Dim str As String = "select 目的地,首重,续重,首重运费,续重运费,系数重量kg,系数金额 from 首重续重模板"
         Dim sqlComm As OleDbCommand = New OleDbCommand(str, conn)
         Dim sqlReader As OleDbDataReader = sqlComm.ExecuteReader()
         Dim i As Long = -1

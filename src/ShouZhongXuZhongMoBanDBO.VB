@@ -27,7 +27,7 @@ Public Class ShouZhongXuZhongMoBanDBO
     Public Shared Function GetAllTableData() As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "select 目的地,首重,续重,首重运费,续重运费,系数重量kg,系数金额 from 首重续重模板"
+        sqlcmd = "select 序号,目的地,首重,续重,首重运费,续重运费,系数重量kg,系数金额 from 首重续重模板"
         tablename = "首重续重模板"
         GetAllTableData = GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
@@ -66,7 +66,7 @@ Public Class ShouZhongXuZhongMoBanDBO
     End Function
     Public Shared Function Addonedata(ByVal myshougong As ShouZhongXuZhong) As Boolean
         Dim numRowAffected As Integer
-        Dim sqlstr As String = "insert into 首重续重模板 values(?,?,?,?,?,?,?)"
+        Dim sqlstr As String = "insert into 首重续重模板(目的地,首重,续重,首重运费,续重运费,系数重量kg,系数金额) values(?,?,?,?,?,?,?)"
         Dim sp() As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter() {
             New OleDb.OleDbParameter("目的地", SqlDbType.VarChar),
             New OleDb.OleDbParameter("首重", SqlDbType.VarChar),

@@ -23,7 +23,7 @@ Public Class TongPiaoDBO
         Dim sqlstr As String
         Dim shuju As OleDbCommand
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        sqlstr = "select 客户名 from 统票码单价"
+        sqlstr = "select 客户名 from 统票码单价 group by 客户名"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
         x = -1
@@ -42,7 +42,7 @@ Public Class TongPiaoDBO
     Public Shared Function GetTableData(ByVal kehuming As String) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "select 目的地,[000根6则收费3镑] from 统票码单价 where 客户名 = '" & Replace(kehuming, "'", "''") & "'"
+        sqlcmd = "select 序号,客户名,目的地,[000根6则收费3镑] from 统票码单价 where 客户名 = '" & Replace(kehuming, "'", "''") & "'"
         tablename = "统票码单价"
         GetTableData = GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
@@ -97,7 +97,7 @@ Public Class TongPiaoDBO
     End Function
     Public Shared Function Addonedata(ByVal myshougong As TongPiao) As Boolean
         Dim numRowAffected As Integer
-        Dim sqlstr As String = "insert into 统票码单价 values(?,?,?)"
+        Dim sqlstr As String = "insert into 统票码单价(客户名,目的地,[000根6则收费3镑]) values(?,?,?)"
         Dim sp() As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter() {
             New OleDb.OleDbParameter("客户名", SqlDbType.VarChar),
             New OleDb.OleDbParameter("目的地", SqlDbType.VarChar),
@@ -169,7 +169,7 @@ Public Class TongPiaoDBO
         Dim yvdr As OleDbDataReader
         Dim x As Long
         Dim b As TongPiao
-        sqlstr = "select 目的地,[000根6则收费3镑] from 统票码单价"
+        sqlstr = "select 使用说明,时间 from 通票模板信息"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
         x = -1
@@ -197,7 +197,7 @@ Public Class TongPiaoDBO
         Dim shuju As OleDbCommand
         Dim yvdr As OleDbDataReader
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        sqlstr = "select * from 统票码单价 where 客户名 = '" + Replace(jifeimingcheng, "'", "''") + "' and 目的地 = '" + Replace(mudidi, "'", "''") + "'"
+        sqlstr = "select 客户名,目的地,[000根6则收费3镑] from 统票码单价 where 客户名 = '" + Replace(jifeimingcheng, "'", "''") + "' and 目的地 = '" + Replace(mudidi, "'", "''") + "'"
         shuju = New OleDbCommand(sqlstr, sqlConnection)
         yvdr = shuju.ExecuteReader()
         If yvdr.Read() Then

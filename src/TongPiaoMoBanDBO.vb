@@ -67,7 +67,7 @@ Public Class TongPiaoMoBanDBO
     End Function
 
     ''' <summary>
-    ''' Returns True when at least one template with this name exists.
+    ''' Returns True when at least one row has this destination.
     ''' </summary>
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
         Dim sqlCon As OleDbConnection
@@ -75,7 +75,7 @@ Public Class TongPiaoMoBanDBO
         Dim myReader As OleDbDataReader
         Dim sqlcmd As String
         ' Doubling single quotes keeps the name inside the SQL string literal.
-        sqlcmd = ConFun.LoadLang(38076, "select * from 通票模板信息 where 模板名称='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
+        sqlcmd = ConFun.LoadLang(38076, "select * from 通票模板信息 where 使用说明='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
         Dim sqlComm As New OleDbCommand(sqlcmd, sqlCon)
         myReader = sqlComm.ExecuteReader()
         If myReader.Read Then
@@ -130,8 +130,8 @@ Public Class TongPiaoMoBanDBO
 
     Public Shared Function DeleteOneDanHao(ByVal mudidi As String) As Boolean
         Dim sqlcmd As String
-        ' Removes every row with this name; True when at least one was deleted.
-        sqlcmd = ConFun.LoadLang(38350, "delete from 通票模板信息 where 模板名称='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
+        ' Removes every row with this destination; True when at least one was deleted.
+        sqlcmd = ConFun.LoadLang(38350, "delete from 通票模板信息 where 使用说明='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
         Dim sqlConnection As OleDbConnection
         sqlConnection = Db.sqlConnection
 

@@ -150,7 +150,7 @@ Partial Class 客户信息
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(53, 12)
         Me.Label4.TabIndex = 110
-        Me.Label4.Text = "中量区间"
+        Me.Label4.Text = "重量区间"
         '
         'ComboBox1
         '

@@ -94,11 +94,10 @@ Public Class 客户信息
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If TextBoxx2.Text <> "" And TextBoxx1.Text <> "" Then
             Dim ism As Boolean
-            ' When Isnothing returns True, the add is abandoned with the "cannot be empty"
-            ' message.
+            ' When Isnothing returns True, the customer exists and the add is abandoned.
             ism = KeHuXinXiDBO.Isnothing(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
             If ism = True Then
-                Dim f As New 提示("客户名称客户编码不能为空", "提示")
+                Dim f As New 提示("客户信息已经存在,不可重复增加.", "提示")
                 f.ShowDialog()
                 Exit Sub
             End If

@@ -226,7 +226,7 @@ Partial Class 实重计价表
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(77, 30)
         Me.Button5.TabIndex = 109
-        Me.Button5.Text = "批量删除"
+        Me.Button5.Text = "查询"
         Me.Button5.UseVisualStyleBackColor = True
         '
         'Button1
@@ -364,7 +364,7 @@ Partial Class 实重计价表
         Me.Controls.Add(Me.Panel1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "实重计价表"
-        Me.Text = "时间计价表"
+        Me.Text = "实重计价表"
         Me.Panel1.ResumeLayout(False)
         Me.Panel2.ResumeLayout(False)
         Me.Panel2.PerformLayout()

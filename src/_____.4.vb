@@ -13,7 +13,7 @@ Public Class 实重计价表
     Private strKehuMingCheng() As String
     Private strMuDiDi() As String
     Private strMuBanMingCheng() As String
-    Private KeYiZhiXing As Boolean
+    Private KeYiZhiXing(2) As Boolean
     Private Sub 实重计价表_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Form1.shizhongjijiabiao_mdi = False
 
@@ -29,11 +29,9 @@ Public Class 实重计价表
 
 #Region "客户名称"
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ' KeYiZhiXing keeps only the result of the last of these three calls. JuBuChuLiLieBiao
-        ' fills all three lists based on that single value.
-        KeYiZhiXing = ShiZhongDBO.GetOneVal(strKehuMingCheng)
-        KeYiZhiXing = KeHuXinXiDBO.GetOneVal(strMuDiDi)
-        KeYiZhiXing = ShiZhongMoBanDBO.GetOneVal(strMuBanMingCheng)
+        KeYiZhiXing(0) = ShiZhongDBO.GetOneVal(strKehuMingCheng)
+        KeYiZhiXing(1) = KeHuXinXiDBO.GetOneVal(strMuDiDi)
+        KeYiZhiXing(2) = ShiZhongMoBanDBO.GetOneVal(strMuBanMingCheng)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -44,17 +42,20 @@ Public Class 实重计价表
         ' Errors are ignored here, so a failure while filling one list does not stop the following
         ' statements from running.
         On Error Resume Next
-        If KeYiZhiXing Then
-            ListView1.Items.Clear()
+        ListView1.Items.Clear()
+        If KeYiZhiXing(0) Then
             For i As Long = LBound(strKehuMingCheng) To UBound(strKehuMingCheng)
                 ListView1.Items.Add(strKehuMingCheng(i))
             Next
-            TextBox1.Items.Clear()
+        End If
+        TextBox1.Items.Clear()
+        If KeYiZhiXing(1) Then
             For i As Long = LBound(strMuDiDi) To UBound(strMuDiDi)
                 TextBox1.Items.Add(strMuDiDi(i))
             Next
-
-            TextBox2.Items.Clear()
+        End If
+        TextBox2.Items.Clear()
+        If KeYiZhiXing(2) Then
             For i As Long = LBound(strMuBanMingCheng) To UBound(strMuBanMingCheng)
                 TextBox2.Items.Add(strMuBanMingCheng(i))
             Next
@@ -146,7 +147,7 @@ Public Class 实重计价表
 
 #Region "编辑"
     ''' <summary>
-    ''' This handler only reloads the grid for the name typed in TextBox1. It writes nothing.
+    ''' 查询: reloads the grid for the name typed in TextBox1.
     ''' </summary>
     Private Sub xiugaikehu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
         CurrName_customer = TextBox1.Text
@@ -209,10 +210,10 @@ Public Class 实重计价表
             If Not BackgroundWorker2.IsBusy = True Then
                 BackgroundWorker2.RunWorkerAsync()
             End If
-            Dim message As New 提示("")
+            Dim message As New 提示("修改客户信息成功.")
             message.ShowDialog()
         Else
-            Dim message As New 提示("")
+            Dim message As New 提示("修改客户信息失败.")
             message.ShowDialog()
         End If
     End Sub
@@ -367,7 +368,7 @@ Public Class 实重计价表
                     ' The header check runs only after the user confirms. A sheet with the wrong
                     ' headers is cleared from the grid and nothing is written.
                     If Not ExcelToDatabase() Then
-                        Dim message As New 提示("请选择时重计价表格式的报表.")
+                        Dim message As New 提示("请选择实重计价表格式的报表.")
                         message.ShowDialog()
                         DataGridView1.Columns.Clear()
                         DataGridView1.DataSource = Nothing
@@ -559,8 +560,8 @@ Public Class 实重计价表
 #Region "批量删除"
 
     ''' <summary>
-    ''' Delete removes every entry for the selected customer name. Only the customer list is
-    ''' reloaded, so the grid keeps showing the old rows.
+    ''' Delete removes every entry for the selected customer name; the lists are reloaded and the
+    ''' grid is emptied.
     ''' </summary>
     Private Sub BatchDelete(ByVal sender As Object, ByVal e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
         If ListView1.SelectedItems.Count = 0 Then
@@ -572,6 +573,7 @@ Public Class 实重计价表
                 If message.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     ' A False result is reported as "no such customer".
                     If ShiZhongDBO.Delete(MyCustomerName) Then
+                        DataGridView1.DataSource = Nothing
                         BackgroundWorker1.WorkerReportsProgress = True
                         BackgroundWorker1.WorkerSupportsCancellation = True
                         If Not BackgroundWorker1.IsBusy = True Then

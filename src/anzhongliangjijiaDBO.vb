@@ -3,14 +3,14 @@ Imports System.Data.OleDb
 Public Class anzhongliangjijiaDBO
 
     ''' <summary>
-    ''' Fills mystr with each distinct 重量 value. On no rows it returns False and leaves the caller's
+    ''' Fills mystr with each distinct 规则名称. On no rows it returns False and leaves the caller's
     ''' array as it was.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
         Dim ModularConnection As OleDbConnection = Db.sqlConnection
         ' Starting at -1 makes the first ReDim create one slot at index 0.
         Dim a As Long = -1
-        Dim sqlcmd As String = "select distinct 重量 from 按重量计价"
+        Dim sqlcmd As String = "select distinct 规则名称 from 按重量计价"
 
         Dim ModularCommand As OleDbCommand = New OleDbCommand(sqlcmd, ModularConnection)
         Dim ModularReader As OleDbDataReader = ModularCommand.ExecuteReader()
@@ -132,7 +132,7 @@ Public Class anzhongliangjijiaDBO
 
         ' A band covers lower <= weight < upper, so a band of 1 to 3 matches 1 and 2.5 but not 3.
         ' If bands overlap, only the first row read is used.
-        Dim strCmd As String = "select * from [按重量计价] where 下表<=? and 上表>? and 规则名称=?"
+        Dim strCmd As String = "select 规则名称,下表,上表,计价类型,计价模板 from [按重量计价] where 下表<=? and 上表>? and 规则名称=?"
         Dim pwdOleDbCommand As OleDbCommand = New OleDbCommand(strCmd, pwdSqlConnection)
         pwdOleDbCommand.Parameters.AddWithValue("下表", If(zhongliang, ""))
         pwdOleDbCommand.Parameters.AddWithValue("上表", If(zhongliang, ""))
@@ -141,7 +141,6 @@ Public Class anzhongliangjijiaDBO
         Dim pwdOleDbDataReader As OleDbDataReader = pwdOleDbCommand.ExecuteReader()
 
         If pwdOleDbDataReader.Read() Then
-            ' Columns are read by position, so this depends on the table's column order.
             myanzhongliangjijia.kehuming = pwdOleDbDataReader.GetValue(0)
             myanzhongliangjijia.xiabiao = pwdOleDbDataReader.GetValue(1)
             myanzhongliangjijia.shangbiao = pwdOleDbDataReader.GetValue(2)

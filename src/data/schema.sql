@@ -88,7 +88,7 @@ CREATE TABLE ShouZhongXuZhongBiao (
     续费价 DOUBLE
 );
 
--- 首重续重 template: written by ShouZhongXuZhongMoBanDBO (VALUES order of its insert, 序号 after).
+-- 首重续重 template: written by ShouZhongXuZhongMoBanDBO, read by ShouZhongXuZhongDBO.ShengChengMoBan.
 CREATE TABLE 首重续重模板 (
     目的地 TEXT(255),
     首重 DOUBLE,
@@ -110,7 +110,7 @@ CREATE TABLE 时效件 (
     最低收费 DOUBLE
 );
 
--- 实重 template: written by ShiZhongMoBanDBO (its select * GetValue(0) is the 目的地 list).
+-- 实重 template: written by ShiZhongMoBanDBO, read by ShiZhongDBO.ShengChengMoBan.
 CREATE TABLE 石重模板 (
     目的地 TEXT(255),
     金额 DOUBLE,
@@ -119,7 +119,7 @@ CREATE TABLE 石重模板 (
     序号 COUNTER PRIMARY KEY
 );
 
--- 通票 rates: written by TongPiaoDBO in TongPiao.VB (VALUES order, select * read 0-2).
+-- 通票 rates: written by TongPiaoDBO in TongPiao.VB.
 CREATE TABLE 统票码单价 (
     客户名 TEXT(255),
     目的地 TEXT(255),
@@ -127,7 +127,7 @@ CREATE TABLE 统票码单价 (
     序号 COUNTER PRIMARY KEY
 );
 
--- 通票 template: written by TongPiaoMoBanDBO (names visible in its LoadLang texts).
+-- 通票 template: written by TongPiaoMoBanDBO (names visible in its LoadLang texts, 使用说明 = 目的地, 时间 = 金额), read by TongPiaoDBO.ShengChengMoBan.
 CREATE TABLE 通票模板信息 (
     序号 COUNTER PRIMARY KEY,
     模板名称 TEXT(255),
@@ -186,7 +186,7 @@ CREATE TABLE 优惠劵 (
     序号 COUNTER PRIMARY KEY
 );
 
--- Weight-band rules: written by anzhongliangjijiaDBO (select * read 0-4).
+-- Weight-band rules: written by anzhongliangjijiaDBO.
 CREATE TABLE 按重量计价 (
     规则名称 TEXT(255),
     下表 DOUBLE,
