@@ -1,15 +1,15 @@
 Imports System.Data.OleDb
 Public Class TongPiaoMoBanDBO
     ''' <summary>
-    ''' Returns False and leaves mystr untouched when no row matches; otherwise only the first
-    ''' column of each matching row is kept.
+    ''' Fills mystr with the template's destinations (使用说明). Returns False and leaves mystr
+    ''' untouched when there are none.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr As String()) As Boolean
         Dim sqlCon As OleDbConnection
         sqlCon = Db.sqlConnection
         Dim myReader As OleDbDataReader
         Dim sqlcmd As String
-        sqlcmd = ConFun.LoadLang(37940, "select * from 通票模板信息 where 模板名称='自定义模板'")
+        sqlcmd = ConFun.LoadLang(37940, "select 使用说明 from 通票模板信息")
         Dim sqlComm As New OleDbCommand(sqlcmd, sqlCon)
         myReader = sqlComm.ExecuteReader()
         Dim n As Long

@@ -177,7 +177,7 @@ Public Class 客户信息
     ''' TextBoxx8 is a DropDownList with four fixed items, so its text is one of the Select Case
     ''' labels or empty.
     ''' </summary>
-    Private Sub TextBoxx8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxx8.TextChanged
+    Private Sub TextBoxx8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxx8.SelectedIndexChanged
         BackgroundWorker2.WorkerReportsProgress = True
         BackgroundWorker2.WorkerSupportsCancellation = True
         If BackgroundWorker2.IsBusy <> True Then

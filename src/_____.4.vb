@@ -90,7 +90,7 @@ Public Class 实重计价表
     Private Sub BackgroundWorker2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         ' The query runs on the worker thread. Invoke hands the DataTable to the UI thread as the
         ' sender argument, because the grid may only be bound there.
-        Invoke(New EventHandler(AddressOf JuBuChuLiShuJu2), ShiZhongDBO.GetTableData(CurrName_customer))
+        Invoke(New EventHandler(AddressOf JuBuChuLiShuJu2), ShiZhongDBO.GetTableData(CurrName_customer), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted

@@ -22,16 +22,191 @@ Partial Class 通票计价表
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
+        Me.BackgroundWorker2 = New System.ComponentModel.BackgroundWorker()
+        Me.BackgroundWorker3 = New System.ComponentModel.BackgroundWorker()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.ListView1 = New System.Windows.Forms.ListView()
+        Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.删除ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.LabelF1 = New System.Windows.Forms.Label()
+        Me.TextBox1 = New System.Windows.Forms.ComboBox()
+        Me.LabelF2 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New System.Windows.Forms.ComboBox()
+        Me.LabelF3 = New System.Windows.Forms.Label()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.LabelF4 = New System.Windows.Forms.Label()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.MyProgress1 = New 快递出账易.MyProgress()
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.Panel1.SuspendLayout()
+        Me.ContextMenuStrip1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.ListView1)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(162, 562)
+        '
+        'ListView1
+        '
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1})
+        Me.ListView1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        Me.ColumnHeader1.Text = "客户名称"
+        Me.ColumnHeader1.Width = 144
+        Me.ListView1.ContextMenuStrip = Me.ContextMenuStrip1
+        '
+        'ContextMenuStrip1
+        '
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.删除ToolStripMenuItem})
+        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
+        Me.删除ToolStripMenuItem.Name = "删除ToolStripMenuItem"
+        Me.删除ToolStripMenuItem.Text = "删除"
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelF1, Me.TextBox1, Me.LabelF2, Me.TextBox2, Me.LabelF3, Me.TextBox3, Me.LabelF4, Me.TextBox4, Me.Button5, Me.Button3, Me.Button2, Me.Button4, Me.Button1})
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(782, 88)
+        Me.LabelF1.AutoSize = True
+        Me.LabelF1.ForeColor = System.Drawing.Color.Blue
+        Me.LabelF1.Location = New System.Drawing.Point(10, 18)
+        Me.LabelF1.Text = "客户名称"
+        Me.TextBox1.Location = New System.Drawing.Point(63, 15)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(140, 21)
+        Me.LabelF2.AutoSize = True
+        Me.LabelF2.ForeColor = System.Drawing.Color.Blue
+        Me.LabelF2.Location = New System.Drawing.Point(215, 18)
+        Me.LabelF2.Text = "目的地"
+        Me.TextBox2.Location = New System.Drawing.Point(256, 15)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(100, 21)
+        Me.LabelF3.AutoSize = True
+        Me.LabelF3.Location = New System.Drawing.Point(368, 18)
+        Me.LabelF3.Text = "金额"
+        Me.TextBox3.Location = New System.Drawing.Point(397, 15)
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New System.Drawing.Size(70, 21)
+        Me.LabelF4.AutoSize = True
+        Me.LabelF4.Location = New System.Drawing.Point(479, 18)
+        Me.LabelF4.Text = "序  号："
+        Me.TextBox4.Location = New System.Drawing.Point(544, 15)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.ReadOnly = True
+        Me.TextBox4.Size = New System.Drawing.Size(70, 21)
+        Me.Button5.Location = New System.Drawing.Point(352, 48)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Size = New System.Drawing.Size(76, 30)
+        Me.Button5.Text = "查询"
+        Me.Button3.Location = New System.Drawing.Point(434, 48)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(76, 30)
+        Me.Button3.Text = "编辑"
+        Me.Button2.Location = New System.Drawing.Point(516, 48)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(76, 30)
+        Me.Button2.Text = "增加"
+        Me.Button4.Location = New System.Drawing.Point(598, 48)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(76, 30)
+        Me.Button4.Text = "删除"
+        Me.Button1.Location = New System.Drawing.Point(680, 48)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(76, 30)
+        Me.Button1.Text = "制作模板"
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.Label4)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(782, 35)
+        Me.Label4.Location = New System.Drawing.Point(3, 6)
+        Me.Label4.Size = New System.Drawing.Size(143, 25)
+        Me.Label4.Text = "0"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Panel4
+        '
+        Me.Panel4.Controls.Add(Me.MyProgress1)
+        Me.Panel4.Controls.Add(Me.DataGridView1)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.Name = "Panel4"
+        Me.MyProgress1.Name = "MyProgress1"
+        Me.MyProgress1.Size = New System.Drawing.Size(380, 120)
+        Me.MyProgress1.Visible = False
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowDrop = True
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.Disable
+        Me.DataGridView1.ColumnHeadersHeight = 25
+        Me.DataGridView1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.RowTemplate.Height = 23
         '
         '通票计价表
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(944, 562)
+        Me.Controls.Add(Me.Panel4)
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel1)
         Me.Name = "通票计价表"
         Me.Text = "通票计价表"
+        Me.Panel1.ResumeLayout(False)
+        Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents BackgroundWorker1, BackgroundWorker2, BackgroundWorker3 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 删除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel2, Panel3, Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents LabelF1, LabelF2, LabelF3, LabelF4, Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1, TextBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox3, TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents Button5, Button3, Button2, Button4, Button1 As System.Windows.Forms.Button
+    Friend WithEvents MyProgress1 As 快递出账易.MyProgress
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
 End Class
