@@ -63,6 +63,7 @@ Public Class 通票计价表
     Private Sub JuBuChuLiShuJu2(ByVal dt As DataTable, ByVal e As System.EventArgs)
         DataGridView1.DataSource = dt
         Label4.Text = "共计" & DataGridView1.RowCount - 1
+        If DataGridView1.Columns.Contains("000根6则收费3镑") Then DataGridView1.Columns("000根6则收费3镑").HeaderText = "金额"
     End Sub
 #End Region
 

@@ -36,6 +36,9 @@ Public Class 首重续重计价模板
         MyProgress1.Visible = False
         DataGridView1.DataSource = dt
         Label4.Text = "共计" & DataGridView1.RowCount - 1
+        For Each h As String In {"首重|首重价格", "续重|续重价格", "首重运费|首重重量", "续重运费|续重重量", "系数重量kg|细分重量", "系数金额|细分金额"}
+            If DataGridView1.Columns.Contains(Split(h, "|")(0)) Then DataGridView1.Columns(Split(h, "|")(0)).HeaderText = Split(h, "|")(1)
+        Next
         TextBox2.Items.Clear()
         If KeYiZhiXing Then TextBox2.Items.AddRange(strMuDiDi)
     End Sub

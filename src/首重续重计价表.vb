@@ -67,6 +67,9 @@ Public Class 首重续重计价表
     Private Sub JuBuChuLiShuJu2(ByVal dt As DataTable, ByVal e As System.EventArgs)
         DataGridView1.DataSource = dt
         Label4.Text = "共计" & DataGridView1.RowCount - 1
+        For Each h As String In {"首重|首重价格", "续重|续重价格", "首重价|首重重量", "续重价|续重重量", "续费重量|细分重量", "续费价|细分金额"}
+            If DataGridView1.Columns.Contains(Split(h, "|")(0)) Then DataGridView1.Columns(Split(h, "|")(0)).HeaderText = Split(h, "|")(1)
+        Next
     End Sub
 #End Region
 
