@@ -36,6 +36,9 @@ Public Class 实重计价表模板
         MyProgress1.Visible = False
         DataGridView1.DataSource = dt
         Label4.Text = "共计" & DataGridView1.RowCount - 1
+        For Each h As String In {"金额|基本价格", "固定节|固定价格", "最大手费|最低收费"}
+            If DataGridView1.Columns.Contains(Split(h, "|")(0)) Then DataGridView1.Columns(Split(h, "|")(0)).HeaderText = Split(h, "|")(1)
+        Next
         TextBox2.Items.Clear()
         If KeYiZhiXing Then TextBox2.Items.AddRange(strMuDiDi)
     End Sub

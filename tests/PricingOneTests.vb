@@ -94,6 +94,33 @@ Public Class PricingOneTests
     End Sub
 
     <Fact>
+    Public Sub 实重计价表ImportsADroppedExcelFile()
+        TestDb.NewDatabase()
+        ShiZhongDBO.Addonedata(New ShiZhong With {.kehuming = "模板A", .mudidi = "华东", .jine = "1"})
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim wb As New NPOI.XSSF.UserModel.XSSFWorkbook()
+        Dim sh = wb.CreateSheet("Sheet1")
+        Dim cells = {({"序号", "客户名称", "目的地", "基本价格", "固定价格", "最低收费"}), ({"1", "模板A", "华东", "3.5", "2", "10"}), ({"2", "模板A", "华南", "4", "0", "8"})}
+        For r = 0 To 2
+            Dim row = sh.CreateRow(r)
+            For c = 0 To 5
+                row.CreateCell(c).SetCellValue(cells(r)(c))
+            Next
+        Next
+        Using fs As New IO.FileStream(path, IO.FileMode.Create)
+            wb.Write(fs)
+        End Using
+        Run(Of 实重计价表)(Sub(f As 实重计价表)
+                              Dim data As New DataObject(DataFormats.FileDrop, {path})
+                              GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DataGridView1, {New DragEventArgs(data, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+                              TestDb.WaitFor(Function() f.ListView1.Items.Count = 1)
+                          End Sub)
+        Assert.Equal({"导入信息成功，正在加入进数据库，是否覆盖原有记录？", "导入数据信息完毕."}, TestDb.Answered)
+        Assert.Equal("16", ShiZhongDBO.JiSuanFeiYong("4", "华东", "模板A"))
+        Assert.Equal("8", ShiZhongDBO.JiSuanFeiYong("1", "华南", "模板A"))
+    End Sub
+
+    <Fact>
     Public Sub 首重续重计价表AndTemplateAddEditDeleteAndMakeTemplate()
         TestDb.NewDatabase()
         Run(Of 首重续重计价模板)(Sub(m As 首重续重计价模板)
