@@ -26,15 +26,15 @@ Partial Class 实重计价表模板
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
         Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.LabelF1 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.ComboBox()
-        Me.LabelF2 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.LabelF3 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
-        Me.LabelF4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
-        Me.LabelF5 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
@@ -52,38 +52,38 @@ Partial Class 实重计价表模板
         '
         'Panel2
         '
-        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelF1, Me.TextBox2, Me.LabelF2, Me.TextBox3, Me.LabelF3, Me.TextBox4, Me.LabelF4, Me.TextBox5, Me.LabelF5, Me.TextBox6, Me.Button3, Me.Button2, Me.Button4})
+        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.TextBox2, Me.Label2, Me.TextBox3, Me.Label3, Me.TextBox4, Me.Label5, Me.TextBox5, Me.Label6, Me.TextBox6, Me.Button3, Me.Button2, Me.Button4})
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(944, 88)
-        Me.LabelF1.AutoSize = True
-        Me.LabelF1.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF1.Location = New System.Drawing.Point(10, 18)
-        Me.LabelF1.Text = "目的地"
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(10, 18)
+        Me.Label1.Text = "目的地"
         Me.TextBox2.Location = New System.Drawing.Point(51, 15)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(140, 21)
-        Me.LabelF2.AutoSize = True
-        Me.LabelF2.Location = New System.Drawing.Point(203, 18)
-        Me.LabelF2.Text = "基本价格"
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(203, 18)
+        Me.Label2.Text = "基本价格"
         Me.TextBox3.Location = New System.Drawing.Point(256, 15)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF3.AutoSize = True
-        Me.LabelF3.Location = New System.Drawing.Point(338, 18)
-        Me.LabelF3.Text = "固定价格"
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(338, 18)
+        Me.Label3.Text = "固定价格"
         Me.TextBox4.Location = New System.Drawing.Point(391, 15)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF4.AutoSize = True
-        Me.LabelF4.Location = New System.Drawing.Point(473, 18)
-        Me.LabelF4.Text = "最低收费"
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(473, 18)
+        Me.Label5.Text = "最低收费"
         Me.TextBox5.Location = New System.Drawing.Point(526, 15)
         Me.TextBox5.Name = "TextBox5"
         Me.TextBox5.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF5.AutoSize = True
-        Me.LabelF5.Location = New System.Drawing.Point(608, 18)
-        Me.LabelF5.Text = "序  号："
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(608, 18)
+        Me.Label6.Text = "序  号："
         Me.TextBox6.Location = New System.Drawing.Point(673, 15)
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.ReadOnly = True
@@ -157,7 +157,7 @@ Partial Class 实重计价表模板
     End Sub
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents Panel2, Panel3, Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents LabelF1, LabelF2, LabelF3, LabelF4, LabelF5, Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1, Label2, Label3, Label5, Label6, Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents TextBox3, TextBox4, TextBox5, TextBox6 As System.Windows.Forms.TextBox
     Friend WithEvents Button3, Button2, Button4 As System.Windows.Forms.Button

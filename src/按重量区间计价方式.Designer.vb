@@ -31,17 +31,17 @@ Partial Class 按重量区间计价方式
         Me.ListView1 = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.LabelF1 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.ComboBox()
-        Me.LabelF2 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
-        Me.LabelF3 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.LabelF4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
-        Me.LabelF5 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
         Me.ComboBox2 = New System.Windows.Forms.ComboBox()
-        Me.LabelF6 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
@@ -78,48 +78,48 @@ Partial Class 按重量区间计价方式
         '
         'Panel2
         '
-        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelF1, Me.TextBox1, Me.LabelF2, Me.TextBox2, Me.LabelF3, Me.TextBox3, Me.LabelF4, Me.ComboBox1, Me.LabelF5, Me.ComboBox2, Me.LabelF6, Me.TextBox4, Me.Button3, Me.Button2, Me.Button4})
+        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.TextBox1, Me.Label2, Me.TextBox2, Me.Label3, Me.TextBox3, Me.Label5, Me.ComboBox1, Me.Label6, Me.ComboBox2, Me.Label7, Me.TextBox4, Me.Button3, Me.Button2, Me.Button4})
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(782, 121)
-        Me.LabelF1.AutoSize = True
-        Me.LabelF1.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF1.Location = New System.Drawing.Point(10, 18)
-        Me.LabelF1.Text = "规则名称"
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(10, 18)
+        Me.Label1.Text = "规则名称"
         Me.TextBox1.Location = New System.Drawing.Point(63, 15)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(140, 21)
-        Me.LabelF2.AutoSize = True
-        Me.LabelF2.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF2.Location = New System.Drawing.Point(215, 18)
-        Me.LabelF2.Text = "下表"
+        Me.Label2.AutoSize = True
+        Me.Label2.ForeColor = System.Drawing.Color.Blue
+        Me.Label2.Location = New System.Drawing.Point(215, 18)
+        Me.Label2.Text = "下表"
         Me.TextBox2.Location = New System.Drawing.Point(244, 15)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF3.AutoSize = True
-        Me.LabelF3.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF3.Location = New System.Drawing.Point(326, 18)
-        Me.LabelF3.Text = "上表"
+        Me.Label3.AutoSize = True
+        Me.Label3.ForeColor = System.Drawing.Color.Blue
+        Me.Label3.Location = New System.Drawing.Point(326, 18)
+        Me.Label3.Text = "上表"
         Me.TextBox3.Location = New System.Drawing.Point(355, 15)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF4.AutoSize = True
-        Me.LabelF4.Location = New System.Drawing.Point(437, 18)
-        Me.LabelF4.Text = "计价类型"
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(437, 18)
+        Me.Label5.Text = "计价类型"
         Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox1.Items.AddRange(New Object() {"首重续重", "统一重量", "自定义重量", "时重时金额"})
         Me.ComboBox1.Location = New System.Drawing.Point(490, 15)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(100, 21)
-        Me.LabelF5.AutoSize = True
-        Me.LabelF5.Location = New System.Drawing.Point(602, 18)
-        Me.LabelF5.Text = "计价模板"
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(602, 18)
+        Me.Label6.Text = "计价模板"
         Me.ComboBox2.Location = New System.Drawing.Point(655, 15)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.Size = New System.Drawing.Size(100, 21)
-        Me.LabelF6.AutoSize = True
-        Me.LabelF6.Location = New System.Drawing.Point(10, 51)
-        Me.LabelF6.Text = "序  号："
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(10, 51)
+        Me.Label7.Text = "序  号："
         Me.TextBox4.Location = New System.Drawing.Point(75, 48)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.ReadOnly = True
@@ -198,7 +198,7 @@ Partial Class 按重量区间计价方式
     Friend WithEvents ListView1 As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents Panel2, Panel3, Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents LabelF1, LabelF2, LabelF3, LabelF4, LabelF5, LabelF6, Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1, Label2, Label3, Label5, Label6, Label7, Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox1, ComboBox1, ComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents TextBox2, TextBox3, TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents Button3, Button2, Button4 As System.Windows.Forms.Button

@@ -33,13 +33,13 @@ Partial Class 通票计价表
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.删除ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.LabelF1 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.ComboBox()
-        Me.LabelF2 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.ComboBox()
-        Me.LabelF3 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.LabelF4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.Button5 = New System.Windows.Forms.Button()
         Me.Button3 = New System.Windows.Forms.Button()
@@ -87,33 +87,33 @@ Partial Class 通票计价表
         '
         'Panel2
         '
-        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelF1, Me.TextBox1, Me.LabelF2, Me.TextBox2, Me.LabelF3, Me.TextBox3, Me.LabelF4, Me.TextBox4, Me.Button5, Me.Button3, Me.Button2, Me.Button4, Me.Button1})
+        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.TextBox1, Me.Label2, Me.TextBox2, Me.Label3, Me.TextBox3, Me.Label5, Me.TextBox4, Me.Button5, Me.Button3, Me.Button2, Me.Button4, Me.Button1})
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(782, 88)
-        Me.LabelF1.AutoSize = True
-        Me.LabelF1.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF1.Location = New System.Drawing.Point(10, 18)
-        Me.LabelF1.Text = "客户名称"
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(10, 18)
+        Me.Label1.Text = "客户名称"
         Me.TextBox1.Location = New System.Drawing.Point(63, 15)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(140, 21)
-        Me.LabelF2.AutoSize = True
-        Me.LabelF2.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF2.Location = New System.Drawing.Point(215, 18)
-        Me.LabelF2.Text = "目的地"
+        Me.Label2.AutoSize = True
+        Me.Label2.ForeColor = System.Drawing.Color.Blue
+        Me.Label2.Location = New System.Drawing.Point(215, 18)
+        Me.Label2.Text = "目的地"
         Me.TextBox2.Location = New System.Drawing.Point(256, 15)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(100, 21)
-        Me.LabelF3.AutoSize = True
-        Me.LabelF3.Location = New System.Drawing.Point(368, 18)
-        Me.LabelF3.Text = "金额"
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(368, 18)
+        Me.Label3.Text = "金额"
         Me.TextBox3.Location = New System.Drawing.Point(397, 15)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF4.AutoSize = True
-        Me.LabelF4.Location = New System.Drawing.Point(479, 18)
-        Me.LabelF4.Text = "序  号："
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(479, 18)
+        Me.Label5.Text = "序  号："
         Me.TextBox4.Location = New System.Drawing.Point(544, 15)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.ReadOnly = True
@@ -203,7 +203,7 @@ Partial Class 通票计价表
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents 删除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel2, Panel3, Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents LabelF1, LabelF2, LabelF3, LabelF4, Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1, Label2, Label3, Label5, Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox1, TextBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents TextBox3, TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents Button5, Button3, Button2, Button4, Button1 As System.Windows.Forms.Button

@@ -26,11 +26,11 @@ Partial Class 通票计价表模板
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
         Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.LabelF1 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.ComboBox()
-        Me.LabelF2 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.LabelF3 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
@@ -48,26 +48,26 @@ Partial Class 通票计价表模板
         '
         'Panel2
         '
-        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelF1, Me.TextBox2, Me.LabelF2, Me.TextBox3, Me.LabelF3, Me.TextBox4, Me.Button3, Me.Button2, Me.Button4})
+        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.TextBox2, Me.Label2, Me.TextBox3, Me.Label3, Me.TextBox4, Me.Button3, Me.Button2, Me.Button4})
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(944, 88)
-        Me.LabelF1.AutoSize = True
-        Me.LabelF1.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF1.Location = New System.Drawing.Point(10, 18)
-        Me.LabelF1.Text = "目的地"
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(10, 18)
+        Me.Label1.Text = "目的地"
         Me.TextBox2.Location = New System.Drawing.Point(51, 15)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(140, 21)
-        Me.LabelF2.AutoSize = True
-        Me.LabelF2.Location = New System.Drawing.Point(203, 18)
-        Me.LabelF2.Text = "金额"
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(203, 18)
+        Me.Label2.Text = "金额"
         Me.TextBox3.Location = New System.Drawing.Point(232, 15)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF3.AutoSize = True
-        Me.LabelF3.Location = New System.Drawing.Point(314, 18)
-        Me.LabelF3.Text = "序  号："
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(314, 18)
+        Me.Label3.Text = "序  号："
         Me.TextBox4.Location = New System.Drawing.Point(379, 15)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.ReadOnly = True
@@ -141,7 +141,7 @@ Partial Class 通票计价表模板
     End Sub
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents Panel2, Panel3, Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents LabelF1, LabelF2, LabelF3, Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1, Label2, Label3, Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents TextBox3, TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents Button3, Button2, Button4 As System.Windows.Forms.Button

@@ -26,22 +26,22 @@ Partial Class 首重续重计价模板
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
         Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.LabelF1 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.ComboBox()
-        Me.LabelF2 = New System.Windows.Forms.Label()
-        Me.TextBox9 = New System.Windows.Forms.TextBox()
-        Me.LabelF3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
-        Me.LabelF4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.LabelF5 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
-        Me.LabelF6 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
-        Me.LabelF7 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
         Me.TextBox7 = New System.Windows.Forms.TextBox()
-        Me.LabelF8 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
         Me.TextBox8 = New System.Windows.Forms.TextBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.TextBox9 = New System.Windows.Forms.TextBox()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Button4 = New System.Windows.Forms.Button()
@@ -58,60 +58,60 @@ Partial Class 首重续重计价模板
         '
         'Panel2
         '
-        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelF1, Me.TextBox2, Me.LabelF2, Me.TextBox9, Me.LabelF3, Me.TextBox5, Me.LabelF4, Me.TextBox3, Me.LabelF5, Me.TextBox6, Me.LabelF6, Me.TextBox4, Me.LabelF7, Me.TextBox7, Me.LabelF8, Me.TextBox8, Me.Button3, Me.Button2, Me.Button4})
+        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.TextBox2, Me.Label2, Me.TextBox5, Me.Label3, Me.TextBox3, Me.Label5, Me.TextBox6, Me.Label6, Me.TextBox4, Me.Label7, Me.TextBox7, Me.Label8, Me.TextBox8, Me.Label9, Me.TextBox9, Me.Button3, Me.Button2, Me.Button4})
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(944, 121)
-        Me.LabelF1.AutoSize = True
-        Me.LabelF1.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF1.Location = New System.Drawing.Point(10, 18)
-        Me.LabelF1.Text = "目的地"
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(10, 18)
+        Me.Label1.Text = "目的地"
         Me.TextBox2.Location = New System.Drawing.Point(51, 15)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(140, 21)
-        Me.LabelF2.AutoSize = True
-        Me.LabelF2.Location = New System.Drawing.Point(203, 18)
-        Me.LabelF2.Text = "序  号："
-        Me.TextBox9.Location = New System.Drawing.Point(268, 15)
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(203, 18)
+        Me.Label2.Text = "首重重量"
+        Me.TextBox5.Location = New System.Drawing.Point(256, 15)
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New System.Drawing.Size(70, 21)
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(338, 18)
+        Me.Label3.Text = "首重价格"
+        Me.TextBox3.Location = New System.Drawing.Point(391, 15)
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New System.Drawing.Size(70, 21)
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(473, 18)
+        Me.Label5.Text = "续重重量"
+        Me.TextBox6.Location = New System.Drawing.Point(526, 15)
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.Size = New System.Drawing.Size(70, 21)
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(608, 18)
+        Me.Label6.Text = "续重价格"
+        Me.TextBox4.Location = New System.Drawing.Point(661, 15)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New System.Drawing.Size(70, 21)
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(743, 18)
+        Me.Label7.Text = "细分重量"
+        Me.TextBox7.Location = New System.Drawing.Point(796, 15)
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.Size = New System.Drawing.Size(70, 21)
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(10, 51)
+        Me.Label8.Text = "细分金额"
+        Me.TextBox8.Location = New System.Drawing.Point(63, 48)
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.Size = New System.Drawing.Size(70, 21)
+        Me.Label9.AutoSize = True
+        Me.Label9.Location = New System.Drawing.Point(145, 51)
+        Me.Label9.Text = "序  号："
+        Me.TextBox9.Location = New System.Drawing.Point(210, 48)
         Me.TextBox9.Name = "TextBox9"
         Me.TextBox9.ReadOnly = True
         Me.TextBox9.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF3.AutoSize = True
-        Me.LabelF3.Location = New System.Drawing.Point(350, 18)
-        Me.LabelF3.Text = "首重重量"
-        Me.TextBox5.Location = New System.Drawing.Point(403, 15)
-        Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF4.AutoSize = True
-        Me.LabelF4.Location = New System.Drawing.Point(485, 18)
-        Me.LabelF4.Text = "首重价格"
-        Me.TextBox3.Location = New System.Drawing.Point(538, 15)
-        Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF5.AutoSize = True
-        Me.LabelF5.Location = New System.Drawing.Point(620, 18)
-        Me.LabelF5.Text = "续重重量"
-        Me.TextBox6.Location = New System.Drawing.Point(673, 15)
-        Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF6.AutoSize = True
-        Me.LabelF6.Location = New System.Drawing.Point(755, 18)
-        Me.LabelF6.Text = "续重价格"
-        Me.TextBox4.Location = New System.Drawing.Point(808, 15)
-        Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF7.AutoSize = True
-        Me.LabelF7.Location = New System.Drawing.Point(10, 51)
-        Me.LabelF7.Text = "细分重量"
-        Me.TextBox7.Location = New System.Drawing.Point(63, 48)
-        Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF8.AutoSize = True
-        Me.LabelF8.Location = New System.Drawing.Point(145, 51)
-        Me.LabelF8.Text = "细分金额"
-        Me.TextBox8.Location = New System.Drawing.Point(198, 48)
-        Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.Size = New System.Drawing.Size(70, 21)
         Me.Button3.Location = New System.Drawing.Point(678, 81)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(76, 30)
@@ -181,9 +181,9 @@ Partial Class 首重续重计价模板
     End Sub
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents Panel2, Panel3, Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents LabelF1, LabelF2, LabelF3, LabelF4, LabelF5, LabelF6, LabelF7, LabelF8, Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1, Label2, Label3, Label5, Label6, Label7, Label8, Label9, Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox2 As System.Windows.Forms.ComboBox
-    Friend WithEvents TextBox9, TextBox5, TextBox3, TextBox6, TextBox4, TextBox7, TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox5, TextBox3, TextBox6, TextBox4, TextBox7, TextBox8, TextBox9 As System.Windows.Forms.TextBox
     Friend WithEvents Button3, Button2, Button4 As System.Windows.Forms.Button
     Friend WithEvents MyProgress1 As 快递出账易.MyProgress
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView

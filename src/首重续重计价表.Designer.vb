@@ -33,24 +33,24 @@ Partial Class 首重续重计价表
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.删除ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.LabelF1 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.ComboBox()
-        Me.LabelF2 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.ComboBox()
-        Me.LabelF3 = New System.Windows.Forms.Label()
-        Me.TextBox9 = New System.Windows.Forms.TextBox()
-        Me.LabelF4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
-        Me.LabelF5 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.LabelF6 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
-        Me.LabelF7 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
-        Me.LabelF8 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
         Me.TextBox7 = New System.Windows.Forms.TextBox()
-        Me.LabelF9 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
         Me.TextBox8 = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.TextBox9 = New System.Windows.Forms.TextBox()
         Me.Button5 = New System.Windows.Forms.Button()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
@@ -97,67 +97,67 @@ Partial Class 首重续重计价表
         '
         'Panel2
         '
-        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelF1, Me.TextBox1, Me.LabelF2, Me.TextBox2, Me.LabelF3, Me.TextBox9, Me.LabelF4, Me.TextBox5, Me.LabelF5, Me.TextBox3, Me.LabelF6, Me.TextBox6, Me.LabelF7, Me.TextBox4, Me.LabelF8, Me.TextBox7, Me.LabelF9, Me.TextBox8, Me.Button5, Me.Button3, Me.Button2, Me.Button4, Me.Button1})
+        Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.TextBox1, Me.Label2, Me.TextBox2, Me.Label3, Me.TextBox5, Me.Label5, Me.TextBox3, Me.Label6, Me.TextBox6, Me.Label7, Me.TextBox4, Me.Label8, Me.TextBox7, Me.Label9, Me.TextBox8, Me.Label10, Me.TextBox9, Me.Button5, Me.Button3, Me.Button2, Me.Button4, Me.Button1})
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(782, 121)
-        Me.LabelF1.AutoSize = True
-        Me.LabelF1.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF1.Location = New System.Drawing.Point(10, 18)
-        Me.LabelF1.Text = "客户名称"
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(10, 18)
+        Me.Label1.Text = "客户名称"
         Me.TextBox1.Location = New System.Drawing.Point(63, 15)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(140, 21)
-        Me.LabelF2.AutoSize = True
-        Me.LabelF2.ForeColor = System.Drawing.Color.Blue
-        Me.LabelF2.Location = New System.Drawing.Point(215, 18)
-        Me.LabelF2.Text = "目的地"
+        Me.Label2.AutoSize = True
+        Me.Label2.ForeColor = System.Drawing.Color.Blue
+        Me.Label2.Location = New System.Drawing.Point(215, 18)
+        Me.Label2.Text = "目的地"
         Me.TextBox2.Location = New System.Drawing.Point(256, 15)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(100, 21)
-        Me.LabelF3.AutoSize = True
-        Me.LabelF3.Location = New System.Drawing.Point(368, 18)
-        Me.LabelF3.Text = "序  号："
-        Me.TextBox9.Location = New System.Drawing.Point(433, 15)
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(368, 18)
+        Me.Label3.Text = "首重重量"
+        Me.TextBox5.Location = New System.Drawing.Point(421, 15)
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New System.Drawing.Size(70, 21)
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(503, 18)
+        Me.Label5.Text = "首重价格"
+        Me.TextBox3.Location = New System.Drawing.Point(556, 15)
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New System.Drawing.Size(70, 21)
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(638, 18)
+        Me.Label6.Text = "续重重量"
+        Me.TextBox6.Location = New System.Drawing.Point(691, 15)
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.Size = New System.Drawing.Size(70, 21)
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(10, 51)
+        Me.Label7.Text = "续重价格"
+        Me.TextBox4.Location = New System.Drawing.Point(63, 48)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New System.Drawing.Size(70, 21)
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(145, 51)
+        Me.Label8.Text = "细分重量"
+        Me.TextBox7.Location = New System.Drawing.Point(198, 48)
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.Size = New System.Drawing.Size(70, 21)
+        Me.Label9.AutoSize = True
+        Me.Label9.Location = New System.Drawing.Point(280, 51)
+        Me.Label9.Text = "细分金额"
+        Me.TextBox8.Location = New System.Drawing.Point(333, 48)
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.Size = New System.Drawing.Size(70, 21)
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(415, 51)
+        Me.Label10.Text = "序  号："
+        Me.TextBox9.Location = New System.Drawing.Point(480, 48)
         Me.TextBox9.Name = "TextBox9"
         Me.TextBox9.ReadOnly = True
         Me.TextBox9.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF4.AutoSize = True
-        Me.LabelF4.Location = New System.Drawing.Point(515, 18)
-        Me.LabelF4.Text = "首重重量"
-        Me.TextBox5.Location = New System.Drawing.Point(568, 15)
-        Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF5.AutoSize = True
-        Me.LabelF5.Location = New System.Drawing.Point(10, 51)
-        Me.LabelF5.Text = "首重价格"
-        Me.TextBox3.Location = New System.Drawing.Point(63, 48)
-        Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF6.AutoSize = True
-        Me.LabelF6.Location = New System.Drawing.Point(145, 51)
-        Me.LabelF6.Text = "续重重量"
-        Me.TextBox6.Location = New System.Drawing.Point(198, 48)
-        Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF7.AutoSize = True
-        Me.LabelF7.Location = New System.Drawing.Point(280, 51)
-        Me.LabelF7.Text = "续重价格"
-        Me.TextBox4.Location = New System.Drawing.Point(333, 48)
-        Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF8.AutoSize = True
-        Me.LabelF8.Location = New System.Drawing.Point(415, 51)
-        Me.LabelF8.Text = "细分重量"
-        Me.TextBox7.Location = New System.Drawing.Point(468, 48)
-        Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.Size = New System.Drawing.Size(70, 21)
-        Me.LabelF9.AutoSize = True
-        Me.LabelF9.Location = New System.Drawing.Point(550, 51)
-        Me.LabelF9.Text = "细分金额"
-        Me.TextBox8.Location = New System.Drawing.Point(603, 48)
-        Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.Size = New System.Drawing.Size(70, 21)
         Me.Button5.Location = New System.Drawing.Point(352, 81)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(76, 30)
@@ -243,9 +243,9 @@ Partial Class 首重续重计价表
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents 删除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel2, Panel3, Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents LabelF1, LabelF2, LabelF3, LabelF4, LabelF5, LabelF6, LabelF7, LabelF8, LabelF9, Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1, Label2, Label3, Label5, Label6, Label7, Label8, Label9, Label10, Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox1, TextBox2 As System.Windows.Forms.ComboBox
-    Friend WithEvents TextBox9, TextBox5, TextBox3, TextBox6, TextBox4, TextBox7, TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox5, TextBox3, TextBox6, TextBox4, TextBox7, TextBox8, TextBox9 As System.Windows.Forms.TextBox
     Friend WithEvents Button5, Button3, Button2, Button4, Button1 As System.Windows.Forms.Button
     Friend WithEvents MyProgress1 As 快递出账易.MyProgress
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
