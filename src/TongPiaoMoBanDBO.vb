@@ -1,15 +1,15 @@
 Imports System.Data.OleDb
 Public Class TongPiaoMoBanDBO
     ''' <summary>
-    ''' Returns False and leaves mystr untouched when no row matches; otherwise only the first
-    ''' column of each matching row is kept.
+    ''' Fills mystr with the template's destinations (使用说明). Returns False and leaves mystr
+    ''' untouched when there are none.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr As String()) As Boolean
         Dim sqlCon As OleDbConnection
         sqlCon = Db.sqlConnection
         Dim myReader As OleDbDataReader
         Dim sqlcmd As String
-        sqlcmd = ConFun.LoadLang(37940, "select * from 通票模板信息 where 模板名称='自定义模板'")
+        sqlcmd = ConFun.LoadLang(37940, "select 使用说明 from 通票模板信息")
         Dim sqlComm As New OleDbCommand(sqlcmd, sqlCon)
         myReader = sqlComm.ExecuteReader()
         Dim n As Long
@@ -67,7 +67,7 @@ Public Class TongPiaoMoBanDBO
     End Function
 
     ''' <summary>
-    ''' Returns True when at least one template with this name exists.
+    ''' Returns True when at least one row has this destination.
     ''' </summary>
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
         Dim sqlCon As OleDbConnection
@@ -75,7 +75,7 @@ Public Class TongPiaoMoBanDBO
         Dim myReader As OleDbDataReader
         Dim sqlcmd As String
         ' Doubling single quotes keeps the name inside the SQL string literal.
-        sqlcmd = ConFun.LoadLang(38076, "select * from 通票模板信息 where 模板名称='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
+        sqlcmd = ConFun.LoadLang(38076, "select * from 通票模板信息 where 使用说明='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
         Dim sqlComm As New OleDbCommand(sqlcmd, sqlCon)
         myReader = sqlComm.ExecuteReader()
         If myReader.Read Then
@@ -130,8 +130,8 @@ Public Class TongPiaoMoBanDBO
 
     Public Shared Function DeleteOneDanHao(ByVal mudidi As String) As Boolean
         Dim sqlcmd As String
-        ' Removes every row with this name; True when at least one was deleted.
-        sqlcmd = ConFun.LoadLang(38350, "delete from 通票模板信息 where 模板名称='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
+        ' Removes every row with this destination; True when at least one was deleted.
+        sqlcmd = ConFun.LoadLang(38350, "delete from 通票模板信息 where 使用说明='") + Replace(mudidi, "'", "''") + ConFun.LoadLang(10508, "'")
         Dim sqlConnection As OleDbConnection
         sqlConnection = Db.sqlConnection
 
