@@ -11,8 +11,7 @@ Public Class ShouJianJiLuDBO
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        ' Dates are written month first without leading zeros, and BETWEEN includes both end days.
-        sqlcmd = "select * from ShouJianJilu where shoujianriqi between '" & Format(shijian1.Value, "M/d/yyyy") & "' and '" & Format(shijian2.Value, "M/d/yyyy") & "'"
+        sqlcmd = "select * from ShouJianJilu where shoujianriqi between #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and #" & Format(shijian2.Value, "yyyy-MM-dd") & "#"
         tablename = "ShouJianJilu"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function

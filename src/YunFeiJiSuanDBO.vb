@@ -5,7 +5,7 @@ Public Class YunFeiJiSuanDBO
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
-        sqlcmd = "SELECT mudidi FROM yunfeijisuan WHERE (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) GROUP BY mudidi;"
+        sqlcmd = "SELECT kehumingcheng FROM ShouJianJilu WHERE (shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) GROUP BY kehumingcheng;"
         mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
         Dim myReader As OleDbDataReader = mycommand.ExecuteReader
 
@@ -28,7 +28,7 @@ Public Class YunFeiJiSuanDBO
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
-        sqlcmd = "SELECT mudidi FROM yunfeijisuan WHERE (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
+        sqlcmd = "SELECT kehumingcheng FROM ShouJianJilu WHERE (shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr & " GROUP BY kehumingcheng"
         mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
         Dim myReader As OleDbDataReader = mycommand.ExecuteReader
 
@@ -50,7 +50,7 @@ Public Class YunFeiJiSuanDBO
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
+        sqlcmd = "SELECT * FROM ShouJianJilu WHERE  (shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
         tablename = "yunfeijisuan"
         Return GetDataTable(sqlcmd, tablename, sqlConnection1)
     End Function
@@ -58,7 +58,7 @@ Public Class YunFeiJiSuanDBO
     Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As DataTable
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
+        sqlcmd = "SELECT * FROM ShouJianJilu WHERE  (shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
         tablename = "yunfeijisuan"
         Return GetDataTable(sqlcmd, tablename, sqlConnection1)
     End Function
@@ -66,7 +66,7 @@ Public Class YunFeiJiSuanDBO
     Public Shared Function GetAllTableData_ojine(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "SELECT * FROM kehu_chuzhijilu WHERE  (riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
+        sqlcmd = "SELECT * FROM ShouJianJilu WHERE  (shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) AND (jine=0 OR jine IS NULL);"
         tablename = "yunfeijisuan"
         Return GetDataTable(sqlcmd, tablename, sqlConnection1)
     End Function
@@ -74,7 +74,7 @@ Public Class YunFeiJiSuanDBO
     Public Shared Function GetAllTableData_tiaojian(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String, ByVal kehuming As String) As DataTable
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and luoqushijian >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
+        sqlcmd = "SELECT * FROM ShouJianJilu WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#) " & tiaojianstr
         tablename = "yunfeijisuan"
         Return GetDataTable(sqlcmd, tablename, sqlConnection1)
     End Function
@@ -82,7 +82,7 @@ Public Class YunFeiJiSuanDBO
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "SELECT * FROM yunfeijisuan WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
+        sqlcmd = "SELECT * FROM ShouJianJilu WHERE  (kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)  ;"
         tablename = "yunfeijisuan"
         Return GetDataTable(sqlcmd, tablename, sqlConnection1)
     End Function
@@ -116,7 +116,7 @@ Public Class YunFeiJiSuanDBO
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
-        sqlcmd = "SELECT count(danhao) FROM yunfeijisuan WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
+        sqlcmd = "SELECT count(danhao) FROM ShouJianJilu WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
         mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
         Dim myReader As OleDbDataReader = mycommand.ExecuteReader
         If myReader.Read Then
@@ -133,7 +133,7 @@ Public Class YunFeiJiSuanDBO
         Dim sqlConnection1 As OleDbConnection = Db.sqlConnection
         Dim mycommand As OleDbCommand
         Dim sqlcmd As String
-        sqlcmd = "SELECT count(danhao) FROM yunfeijisuan WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and riqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND riqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#" & tiaojianstr
+        sqlcmd = "SELECT count(danhao) FROM ShouJianJilu WHERE kehumingcheng = '" & Replace(kehuming, "'", "''") & "' and shoujianriqi >= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND shoujianriqi <= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#" & tiaojianstr
         mycommand = New OleDbCommand(sqlcmd, sqlConnection1)
         Dim myReader As OleDbDataReader = mycommand.ExecuteReader
         If myReader.Read Then
@@ -147,7 +147,7 @@ Public Class YunFeiJiSuanDBO
 
     Public Shared Function Editonedata1(ByVal myshougong As ShouJianJiLu) As Boolean
         Dim sqlcmd As String
-        sqlcmd = "update yunfeijisuan set riqi=?,danhao=?,mudidi=?,mudishengfen=?,zhongliang=?,jine=?,jineleixing=?,kehumingcheng=?,kehudianhua=?,kehudizhi=?,shoujianrenmingcheng=?,shoujianrendianhua=?,shoujianrendizhi=?,yewuyuanxingming=?,yewuyuangonghao=?,shifoushengchengzd=?,shengchengzdriqi=?,zhangdanhaoma=?,beizhu=? where xuhao=" & myshougong.xuhao & ""
+        sqlcmd = "update ShouJianJilu set shoujianriqi=?,danhao=?,mudidi=?,mudidishengfen=?,zhongliang=?,jine=?,jineleixing=?,kehumingcheng=?,kehudianhua=?,kehudizhi=?,shoujianrenmingcheng=?,shoujianrendianhua=?,shoujianrendizhi=?,yewuyuanxingming=?,yewuyuangonghao=?,shifoushengchengzd=?,shengchengzdriqi=?,zhangdanhaoma=?,beizhu=? where xuhao=" & myshougong.xuhao & ""
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("riqi", SqlDbType.DateTime),
             New OleDbParameter("danhao", SqlDbType.VarChar),
@@ -195,7 +195,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function Editonedata_mudishengfen(ByVal danhao As String, ByVal mudishengfen As String) As Boolean
-        Dim sqlcmd As String = "update yunfeijisuan set mudishengfen=? where danhao='" & Replace(danhao, "'", "''") & "';"
+        Dim sqlcmd As String = "update ShouJianJilu set mudidishengfen=? where danhao='" & Replace(danhao, "'", "''") & "';"
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("mudishengfen", SqlDbType.VarChar)
         }
@@ -207,7 +207,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function Editonedata_SetJinE(ByVal danhao As String, ByVal jine As String) As Boolean
-        Dim sqlcmd As String = "update yunfeijisuan set jine=? where danhao='" & Replace(danhao, "'", "''") & "';"
+        Dim sqlcmd As String = "update ShouJianJilu set jine=? where danhao='" & Replace(danhao, "'", "''") & "';"
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("jine", SqlDbType.VarChar)
         }
@@ -219,7 +219,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function Editonedata_SetJinELeingXing(ByVal danhao As String, ByVal leixing As String) As Boolean
-        Dim sqlcmd As String = "update yunfeijisuan set jineleixing=? where danhao='" & Replace(danhao, "'", "''") & "';"
+        Dim sqlcmd As String = "update ShouJianJilu set jineleixing=? where danhao='" & Replace(danhao, "'", "''") & "';"
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("jineleixing", SqlDbType.VarChar)
         }
@@ -275,10 +275,10 @@ Public Class YunFeiJiSuanDBO
                         x = YouHuiDBO.youhuijisuan_xuzhong(x, mykehuxinxi.youhuimoban, mudidi, zhongliang, mykehuxinxi.jijiamoban)
                     End If
                 Case Else
-                    x = "0"
+                    x = ""
             End Select
         Else
-            Return "0"
+            Return ""
         End If
         Return x
     End Function

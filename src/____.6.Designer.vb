@@ -217,7 +217,7 @@ Partial Class 运费计算
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(81, 28)
         Me.Button4.TabIndex = 151
-        Me.Button4.Text = "计算运费"
+        Me.Button4.Text = "更新省份"
         Me.Button4.UseVisualStyleBackColor = True
         '
         'Label2
@@ -237,7 +237,7 @@ Partial Class 运费计算
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(81, 28)
         Me.Button2.TabIndex = 149
-        Me.Button2.Text = "更新客户"
+        Me.Button2.Text = "计算运费"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'Button1
@@ -246,7 +246,7 @@ Partial Class 运费计算
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(73, 28)
         Me.Button1.TabIndex = 148
-        Me.Button1.Text = "刷新"
+        Me.Button1.Text = "更新客户"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Label9

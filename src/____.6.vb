@@ -322,7 +322,12 @@ Public Class 运费计算
                     End Try
                     MyProgress1.SetNeiRong = "正在更新第" & tmp_danhao & "条（" & i & "）/共" & HangShu
                     If tmp_danhao <> "" Then
-                        Call ShouJianJiLuDBO.DeleteOneDanHao(tmp_danhao)
+                        Dim kehu As String = MianDanLingYongDBO.GetKeHuName(tmp_danhao)
+                        If kehu <> "" Then
+                            Dim jilu As ShouJianJiLu = DataGridView1L2Jilu(i)
+                            jilu.kehumingcheng = kehu
+                            If YunFeiJiSuanDBO.Editonedata1(jilu) Then DataGridView1.Rows(i).Cells(8).Value = kehu
+                        End If
                     End If
                 Next
                 MyProgress1.Visible = False
@@ -391,7 +396,7 @@ Public Class 运费计算
                 End If
             Next
             MyProgress1.Visible = False
-            Dim tishiform As New 提示("更新完成，共成功更新" & shibai, "提示")
+            Dim tishiform As New 提示("更新完成，共成功更新" & chenggong, "提示")
             tishiform.ShowDialog()
 
         Else
@@ -488,36 +493,15 @@ Public Class 运费计算
                 End Try
                 MyProgress1.SetNeiRong = "正在计算第" & danhao & "条（" & i & "）/共" & HangShu
                 If danhao <> "" And mudidishengfen <> "" And shifoudaizhi <> "" And yunfei <> "" Then
-                    ' When CheckBox5 is ticked, every qualifying row is recomputed and marked 现付,
-                    ' whatever its current type.
-                    If Me.CheckBox5.Checked Then
+                    ' Rows without an amount are priced; with CheckBox5 ticked, priced rows other than 到付 are recomputed too.
+                    If Val(mudidi) = 0 Or (Me.CheckBox5.Checked And jineleixing <> "到付") Then
                         Dim jine As String = YunFeiJiSuanDBO.JiSuanFeiYong(yunfei, mudidishengfen, shifoudaizhi)
-                        ' An empty result from JiSuanFeiYong leaves the row unchanged, both in the
-                        ' database and in the grid.
+                        ' An empty result (customer without pricing type) leaves the row unchanged.
                         If jine <> "" Then
                             YunFeiJiSuanDBO.Editonedata_SetJinE(danhao, jine)
                             YunFeiJiSuanDBO.Editonedata_SetJinELeingXing(danhao, "现付")
                             Me.DataGridView1.Rows(i).Cells(6).Value = jine
                             Me.DataGridView1.Rows(i).Cells(7).Value = "现付"
-
-                        End If
-                    Else
-                        ' When CheckBox5 is not ticked, rows not marked 到付 are recomputed.
-                        If jineleixing <> "到付" Then
-                            Dim jine As String = YunFeiJiSuanDBO.JiSuanFeiYong(yunfei, mudidishengfen, shifoudaizhi)
-                            If jine <> "" Then
-                                YunFeiJiSuanDBO.Editonedata_SetJinE(danhao, jine)
-                                YunFeiJiSuanDBO.Editonedata_SetJinELeingXing(danhao, "现付")
-                                Me.DataGridView1.Rows(i).Cells(6).Value = jine
-                            End If
-                        ElseIf Val(mudidi) = 0 Then
-                            Dim jine As String = YunFeiJiSuanDBO.JiSuanFeiYong(yunfei, mudidishengfen, shifoudaizhi)
-                            If jine <> "" Then
-                                YunFeiJiSuanDBO.Editonedata_SetJinE(danhao, jine)
-                                YunFeiJiSuanDBO.Editonedata_SetJinELeingXing(danhao, "现付")
-                                Me.DataGridView1.Rows(i).Cells(6).Value = jine
-                                Me.DataGridView1.Rows(i).Cells(7).Value = "现付"
-                            End If
                         End If
                     End If
 
@@ -575,44 +559,15 @@ Public Class 运费计算
     End Sub
 
     ''' <summary>
-    ''' Joins one condition for each ticked box with "|", in the order CheckBox1, CheckBox4,
-    ''' CheckBox2, CheckBox3, then adds one leading "(". For example, ticking CheckBox1 and
-    ''' CheckBox2 gives "((已填金额=0)|(已发货=1)". With no boxes ticked it returns "".
+    ''' One condition for each ticked box, joined with " or ", as " and (...)"; "" with none ticked.
+    ''' 已归档 and 已发货 have no column in ShouJianJilu and are left out.
     ''' </summary>
     Private Function yunfei_zhuantai() As String
-        Dim tmpstr As String = ""
-        If Me.CheckBox1.Checked Then
-            If tmpstr = "" Then
-                tmpstr = "(已填金额=0)"
-            Else
-                tmpstr = tmpstr & "|(已填金额=0)"
-            End If
-        End If
-        If Me.CheckBox4.Checked Then
-            If tmpstr = "" Then
-                tmpstr = "(已归档=1)"
-            Else
-                tmpstr = tmpstr & "|(已归档=1)"
-            End If
-        End If
-        If Me.CheckBox2.Checked Then
-            If tmpstr = "" Then
-                tmpstr = "(已发货=1)"
-            Else
-                tmpstr = tmpstr & "|(已发货=1)"
-            End If
-        End If
-        If Me.CheckBox3.Checked Then
-            If tmpstr = "" Then
-                tmpstr = "(已生成帐单=1)"
-            Else
-                tmpstr = tmpstr & "|(已生成帐单=1)"
-            End If
-        End If
-        If tmpstr <> "" Then
-            tmpstr = "(" & tmpstr
-        End If
-        Return tmpstr
+        Dim tiaojian As New List(Of String)
+        If Me.CheckBox1.Checked Then tiaojian.Add("(jine=0 or jine is null)")
+        If Me.CheckBox3.Checked Then tiaojian.Add("(shifoushengchengzd='是')")
+        If tiaojian.Count = 0 Then Return ""
+        Return " and (" & Join(tiaojian.ToArray(), " or ") & ")"
     End Function
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
