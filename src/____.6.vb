@@ -43,9 +43,8 @@ Public Class 运费计算
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ifcunzai_kehu = YunFeiJiSuanDBO.GetOneVal(kehulist, DateTimePicker2, DateTimePicker3)
         ' The table is passed through Me.Invoke, so the grid is bound on the UI thread and not on
-        ' the worker thread. With an EventHandler, Control.Invoke passes the single argument as
-        ' the sender, which is how the DataTable reaches FUNC3.
-        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3))
+        ' the worker thread. The DataTable goes to FUNC3 as the sender, with EventArgs.Empty as e.
+        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -108,9 +107,9 @@ Public Class 运费计算
         ' status filter from that click. After a Button3 query the customer's rows are loaded
         ' unfiltered.
         If jieguo_tiaojian Then
-            Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value, keyongvalue_tiaojian))
+            Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value, keyongvalue_tiaojian), EventArgs.Empty)
         Else
-            Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, keyongvalue_tiaojian))
+            Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, keyongvalue_tiaojian), EventArgs.Empty)
         End If
 
     End Sub
@@ -146,7 +145,8 @@ Public Class 运费计算
             ' The grid row is removed only after the database delete reports success, which keeps
             ' the grid in step with the stored data.
             If ShouJianJiLuDBO.DeleteOneDanHao(Trim(danhao)) Then
-                Me.DataGridView1.Rows.RemoveAt(num)
+                ' Through the bound row: under Mono, Rows.RemoveAt leaves the DataTable row in place.
+                Me.DataGridView1.Rows(num).DataBoundItem.Delete()
                 Dim tishiform As New 提示("删除数据成功！", "提示")
                 tishiform.ShowDialog()
             Else
@@ -421,7 +421,7 @@ Public Class 运费计算
     Private Sub BackgroundWorker4_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         ' Loads rows for the date range from GetAllTableData_ojine. The completed handler then
         ' prices them.
-        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_ojine(DateTimePicker2, DateTimePicker3))
+        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_ojine(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
     Private Sub BackgroundWorker4_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker4.RunWorkerCompleted
         ' Pricing starts right after the rows with no amount have loaded, so one click both loads
@@ -543,7 +543,7 @@ Public Class 运费计算
         ' yunfei_zhuantai. The grid is filled through the same Invoke path that BackgroundWorker1
         ' uses.
         ifcunzai_kehu = YunFeiJiSuanDBO.GetOneVal(kehulist, DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value)
-        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value))
+        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted

@@ -1,13 +1,12 @@
 ''' <summary>
-''' Shows one receipt of a grid row, saves it by xuhao and writes the row back to the owner's
-''' DataGridView1 (运费计算 or 收件记录录入).
+''' Shows one receipt of a 运费计算 grid row, saves it by xuhao and writes the row back to the grid.
 ''' </summary>
 Public Class 收件信息编辑
     Dim shengfenming() As String
     Dim names() As String
     Dim kehuOK As Boolean
     Dim mydataguan As ShouJianJiLu
-    Dim myformguan As Object
+    Dim myformguan As 运费计算
     Dim myweizhi As Long
 
     Public Sub New(ByVal jilu As ShouJianJiLu, ByVal owner As Form, ByVal weizhi As Long)

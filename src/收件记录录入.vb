@@ -41,7 +41,7 @@ Public Class 收件记录录入
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf FUNC3), ShouJianJiLuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3))
+        Me.Invoke(New EventHandler(AddressOf FUNC3), ShouJianJiLuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
@@ -124,8 +124,9 @@ Public Class 收件记录录入
         End If
     End Sub
 
-    ''' <summary>Marks the receipt's waybill used in the waybill register (no row there: nothing changes).</summary>
+    ''' <summary>Marks the receipt's waybill used where the waybill register holds it.</summary>
     Friend Shared Sub ShiYong(ByVal jilu As ShouJianJiLu)
+        If Not MianDanLingYongDBO.Isnothing(jilu.danhao) Then Exit Sub
         Dim miandan As New MianDanLingYong
         miandan.danhao = jilu.danhao
         miandan.shiyongriqi = jilu.shoujianriqi
@@ -155,7 +156,7 @@ Public Class 收件记录录入
         Dim queren As New 确认提示("你是否确认要删除单号为" & danhao & "的数据。", "删除")
         If queren.ShowDialog = Windows.Forms.DialogResult.OK Then
             If ShouJianJiLuDBO.DeleteOneDanHao(danhao) Then
-                DataGridView1.Rows.Remove(DataGridView1.CurrentRow)
+                DataGridView1.CurrentRow.DataBoundItem.Delete()
                 Label4.Text = "总行数：" & DataGridView1.RowCount
             Else
                 Dim tishi As New 提示("删除数据失败，请检查数据库文件。", "提示")
