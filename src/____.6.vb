@@ -145,8 +145,11 @@ Public Class 运费计算
             ' The grid row is removed only after the database delete reports success, which keeps
             ' the grid in step with the stored data.
             If ShouJianJiLuDBO.DeleteOneDanHao(Trim(danhao)) Then
-                ' Through the bound row: under Mono, Rows.RemoveAt leaves the DataTable row in place.
-                Me.DataGridView1.Rows(num).DataBoundItem.Delete()
+                ' Through the bound row, with no current cell: under Mono, Rows.RemoveAt leaves the
+                ' DataTable row in place, and a current cell on a deleted row breaks the next binding.
+                Dim hang As DataRowView = Me.DataGridView1.Rows(num).DataBoundItem
+                Me.DataGridView1.CurrentCell = Nothing
+                hang.Delete()
                 Dim tishiform As New 提示("删除数据成功！", "提示")
                 tishiform.ShowDialog()
             Else

@@ -238,6 +238,7 @@ Partial Class 收件记录录入
         Me.DateTimePicker2.Name = "DateTimePicker2"
         Me.DateTimePicker2.Location = New System.Drawing.Point(85, 145)
         Me.DateTimePicker2.Size = New System.Drawing.Size(130, 21)
+        Me.DateTimePicker2.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.Label22.Name = "Label22"
         Me.Label22.AutoSize = True
         Me.Label22.Location = New System.Drawing.Point(222, 149)
@@ -245,6 +246,7 @@ Partial Class 收件记录录入
         Me.DateTimePicker3.Name = "DateTimePicker3"
         Me.DateTimePicker3.Location = New System.Drawing.Point(242, 145)
         Me.DateTimePicker3.Size = New System.Drawing.Size(130, 21)
+        Me.DateTimePicker3.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.Button3.Name = "Button3"
         Me.Button3.Location = New System.Drawing.Point(385, 140)
         Me.Button3.Size = New System.Drawing.Size(81, 28)

@@ -156,7 +156,9 @@ Public Class 收件记录录入
         Dim queren As New 确认提示("你是否确认要删除单号为" & danhao & "的数据。", "删除")
         If queren.ShowDialog = Windows.Forms.DialogResult.OK Then
             If ShouJianJiLuDBO.DeleteOneDanHao(danhao) Then
-                DataGridView1.CurrentRow.DataBoundItem.Delete()
+                Dim hang As DataRowView = DataGridView1.CurrentRow.DataBoundItem
+                DataGridView1.CurrentCell = Nothing
+                hang.Delete()
                 Label4.Text = "总行数：" & DataGridView1.RowCount
             Else
                 Dim tishi As New 提示("删除数据失败，请检查数据库文件。", "提示")

@@ -94,6 +94,9 @@ Public Class ReceiptsTests
                     form.DataGridView1.CurrentCell = form.DataGridView1.Rows(0).Cells(2)
                     form.Button4.PerformClick()
                     Assert.Equal(0, form.DataGridView1.RowCount)
+                    form.Button3.PerformClick()
+                    TestDb.WaitFor(Function() Not form.BackgroundWorker2.IsBusy)
+                    Assert.Equal("总行数：0", form.Label4.Text)
                 End Using
             End Sub)
         Assert.False(ShouJianJiLuDBO.Isnothing("M1"))
@@ -189,23 +192,31 @@ Public Class ReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub UpdateCustomersTakesThemFromTheWaybillRegisterAndDeleteRemovesOneRow()
+    Public Sub UpdateCustomersFromTheWaybillRegisterDeleteOneRowAndProvincesStopAtTheHiddenLookup()
         TestDb.NewDatabase()
         Assert.True(ShouJianJiLuDBO.Addonedata(JiLu("U1", "", "0", "未知")))
         Assert.True(ShouJianJiLuDBO.Addonedata(JiLu("U2", "乙", "0", "未知")))
+        Dim noProvince As ShouJianJiLu = JiLu("U3", "乙", "0", "未知")
+        noProvince.mudidishengfen = ""
+        Assert.True(ShouJianJiLuDBO.Addonedata(noProvince))
         Assert.True(MianDanLingYongDBO.Addonedata(New MianDanLingYong With {.danhao = "U1", .kehumingcheng = "丙"}))
         TestDb.OnUi(
             Sub()
                 TestDb.AnswerDialogs(DialogResult.OK)
                 Using form As New 运费计算
                     form.Show()
-                    TestDb.WaitFor(Function() form.DataGridView1.RowCount = 3)
+                    TestDb.WaitFor(Function() form.DataGridView1.RowCount = 4)
                     Assert.Equal("更新客户", form.Button1.Text)
                     form.Button1.PerformClick()
                     Assert.Equal("丙", form.DataGridView1.Rows(0).Cells(8).Value)
                     form.DataGridView1.CurrentCell = form.DataGridView1.Rows(1).Cells(2)
                     form.删除ToolStripMenuItem.PerformClick()
-                    Assert.Equal(2, form.DataGridView1.RowCount)
+                    Assert.Equal(3, form.DataGridView1.RowCount)
+                    form.CheckBox1.Checked = True
+                    form.Button6.PerformClick()
+                    TestDb.WaitFor(Function() Not form.BackgroundWorker3.IsBusy)
+                    Assert.Equal("总行数：2", form.Label4.Text)
+                    Assert.Throws(Of NotSupportedException)(Sub() form.Button4.PerformClick())
                 End Using
             End Sub)
         Assert.Equal("丙", Row("U1")("kehumingcheng"))
