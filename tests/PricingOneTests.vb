@@ -264,6 +264,6 @@ Public Class PricingOneTests
         Assert.Equal({"10.00", "10.00", "20.00", "25.00"}, {fee("丙", "0.5"), fee("丙", "1"), fee("丙", "3"), fee("丙", "3.4")})
         Assert.Equal({"23.00", "25.00", "13.00"}, {fee("丁", "3.3"), fee("丁", "3.6"), fee("丁", "1.3")})
         Assert.Equal({"7", "12.5", "505.00"}, {fee("戊", "2.99"), fee("戊", "3"), fee("戊", "100")})
-        Assert.Equal("0", fee("己", "1"))
+        Assert.Equal("", fee("己", "1"))
     End Sub
 End Class
