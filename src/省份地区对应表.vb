@@ -52,7 +52,7 @@ Public Class 省份地区对应表
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Invoke(New EventHandler(AddressOf JuBuChuLiShuJu2), If(CurrSheng = "", ShengFenDiQuDBO.GetAllTableData(), ShengFenDiQuDBO.GetshengTableData1(CurrSheng)))
+        Invoke(New EventHandler(AddressOf JuBuChuLiShuJu2), If(CurrSheng = "", ShengFenDiQuDBO.GetAllTableData(), ShengFenDiQuDBO.GetshengTableData1(CurrSheng)), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
