@@ -16,9 +16,8 @@ Public Class MianDanLingYongDBO
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
         Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
 
-        ' Doubling single quotes keeps the name inside the SQL literal. LIKE with % on both sides
-        ' matches any name containing the text, so an empty name matches every non-null name.
-        Dim specSql As String = "select * from MianDanLingYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
+        ' Doubling single quotes keeps the name inside the SQL literal.
+        Dim specSql As String = "select * from MianDanLingYong where (kehumingcheng = '" + Replace(kehuming, "'", "''") + "') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
         Dim tableName As String = "MianDanLingYong"
 
         Return GetDataTable(specSql, tableName, sqlconn)
@@ -59,7 +58,7 @@ Public Class MianDanLingYongDBO
         Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim Reader As OleDb.OleDbDataReader
 
-        Dim mysql As String = "select count(*) from MianDanLingYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
+        Dim mysql As String = "select count(*) from MianDanLingYong where (kehumingcheng = '" + Replace(kehuming, "'", "''") + "') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
 
         Dim mycom As New OleDb.OleDbCommand(mysql, sqlconn)
         ' ExecuteReader needs the shared connection to be open already. Unlike Fill, it does not

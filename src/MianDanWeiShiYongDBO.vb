@@ -6,8 +6,7 @@ Public Class MianDanWeiShiYongDBO
         Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
 
         ' Uses the same inclusive whole-day bounds as the issued-numbers query.
-        Dim specSql As String = "select * from MianDanWeiShiYong  where ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
-        ' This only names the DataTable inside the DataSet. The rows come from MianDanWeiShiYong.
+        Dim specSql As String = "select * from MianDanLingYong where ShiFouShiYong='未使用' and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
         Dim tableName As String = "MianDanLingYong"
 
         Return GetDataTable(specSql, tableName, sqlconn)
@@ -16,9 +15,8 @@ Public Class MianDanWeiShiYongDBO
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker, kehuming As String) As DataTable
         Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
 
-        ' Quotes are doubled to stay inside the literal. An empty name matches every non-null
-        ' name.
-        Dim specSql As String = "select * from MianDanWeiShiYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
+        ' Quotes are doubled to stay inside the literal.
+        Dim specSql As String = "select * from MianDanLingYong where ShiFouShiYong='未使用' and (kehumingcheng = '" + Replace(kehuming, "'", "''") + "') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
         Dim tableName As String = "MianDanLingYong"
 
         Return GetDataTable(specSql, tableName, sqlconn)
@@ -58,7 +56,7 @@ Public Class MianDanWeiShiYongDBO
         Dim sqlconn As OleDb.OleDbConnection = Db.sqlConnection
         Dim Reader As OleDb.OleDbDataReader
 
-        Dim mysql As String = "select count(*) from MianDanWeiShiYong where (kehumingcheng like '%" + Replace(kehuming, "'", "''") + "%') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
+        Dim mysql As String = "select count(*) from MianDanLingYong where ShiFouShiYong='未使用' and (kehumingcheng = '" + Replace(kehuming, "'", "''") + "') and ([LingYongRiQi] between #" + Format(shijian1.Value, "yyyy-MM-dd") + "# and #" + Format(shijian2.Value, "yyyy-MM-dd") + "#);"
 
         Dim mycom As New OleDb.OleDbCommand(mysql, sqlconn)
         Reader = mycom.ExecuteReader()

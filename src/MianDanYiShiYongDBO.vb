@@ -8,8 +8,8 @@ Public Class MianDanYiShiYongDBO
         Dim sqlcmd As String
 
         '要执行的SQL语句
-        sqlcmd = "SELECT * FROM " & " 免单使用表 " & " WHERE " & " 使用日期 " & ">= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# And " & " 使用日期 " & "<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
-        Dim tablename As String = "免单使用表"
+        sqlcmd = "SELECT * FROM " & " MianDanLingYong " & " WHERE ShiFouShiYong='已使用' And " & " ShiYongRiQi " & ">= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# And " & " ShiYongRiQi " & "<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
+        Dim tablename As String = "MianDanLingYong"
         Return GetDataTable(sqlcmd, tablename, clsSqltemp)
     End Function
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal kehuming As String) As DataTable
@@ -18,8 +18,8 @@ Public Class MianDanYiShiYongDBO
         Dim sqlcmd As String
 
         '要执行的SQL语句
-        sqlcmd = "SELECT * FROM " & " 免单使用表 " & "WHERE " & "客户名 " & "= '" & Replace(kehuming, "'", "''") & "' And " & " 使用日期 " & ">= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# And " & " 使用日期 " & "<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
-        Dim tablename As String = "免单使用表"
+        sqlcmd = "SELECT * FROM " & " MianDanLingYong " & "WHERE ShiFouShiYong='已使用' And " & "KeHuMingCheng " & "= '" & Replace(kehuming, "'", "''") & "' And " & " ShiYongRiQi " & ">= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# And " & " ShiYongRiQi " & "<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
+        Dim tablename As String = "MianDanLingYong"
         Return GetDataTable(sqlcmd, tablename, clsSqltemp)
     End Function
 
@@ -53,7 +53,7 @@ Public Class MianDanYiShiYongDBO
         Dim sqlcmd As String
         Dim mycommand As OleDbCommand
         '要执行的SQL语句
-        sqlcmd = "SELECT " & "Count(客户名)" & " FROM " & " 免单使用表 " & "WHERE " & "客户名 " & "= '" & Replace(kehuming, "'", "''") & "' And " & " 使用日期 " & ">= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# And " & " 使用日期 " & "<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
+        sqlcmd = "SELECT " & "Count(KeHuMingCheng)" & " FROM " & " MianDanLingYong " & "WHERE ShiFouShiYong='已使用' And " & "KeHuMingCheng " & "= '" & Replace(kehuming, "'", "''") & "' And " & " ShiYongRiQi " & ">= #" & Format(shijian1.Value, "yyyy-MM-dd") & "# And " & " ShiYongRiQi " & "<= #" & Format(shijian2.Value, "yyyy-MM-dd") & "#;"
 
         mycommand = New OleDbCommand(sqlcmd, clsSqltemp)
         reader = mycommand.ExecuteReader()
@@ -73,7 +73,7 @@ Public Class MianDanYiShiYongDBO
         Dim strDeleteCommand As String
         Dim clsSqltemp As OleDbConnection
 
-        strDeleteCommand = "DELETE FROM " & " 免单使用表 " & "WHERE " & "单号 = '" & Replace(danhao, "'", "''") & "';"
+        strDeleteCommand = "DELETE FROM " & " MianDanLingYong " & "WHERE " & "DanHao = '" & Replace(danhao, "'", "''") & "';"
         clsSqltemp = Db.sqlConnection
         mycommand = New OleDbCommand(strDeleteCommand, clsSqltemp)
         ' The result is False when no record has this number.
@@ -88,7 +88,7 @@ Public Class MianDanYiShiYongDBO
 
         ' OleDb binds parameters by position and ignores the @names, so myParams must be added in
         ' the same order as the placeholders here.
-        strUpdateCommand = "UPDATE " & " 兑换券表 " & "SET " & "使用日期=@shiyongriqi,是否使用=@shifoushiyong WHERE 单号='" & Replace(myshougong.danhao, "'", "''") & "';"
+        strUpdateCommand = "UPDATE " & " MianDanLingYong " & "SET " & "ShiYongRiQi=@shiyongriqi,ShiFouShiYong=@shifoushiyong WHERE DanHao='" & Replace(myshougong.danhao, "'", "''") & "';"
 
         Dim myParams(1) As OleDbParameter
         myParams(0) = New OleDbParameter("@shiyongriqi", SqlDbType.DateTime)
