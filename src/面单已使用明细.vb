@@ -28,7 +28,7 @@ Public Class 面单已使用明细
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         qiguai = KeHuXinXiDBO.GetOneVal(kehu)
-        Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanYiShiYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3))
+        Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanYiShiYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -58,7 +58,7 @@ Public Class 面单已使用明细
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanYiShiYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, _over))
+        Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanYiShiYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, _over), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
