@@ -34,8 +34,10 @@ Public Class 面单领用
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         If qiguai = True Then
             ListView1.Items.Clear()
+            Dim t As String = ComboBox1.Text
             ComboBox1.Items.Clear()
             ComboBox1.Items.AddRange(kehu)
+            ComboBox1.Text = t
             For i As Long = 0 To UBound(kehu)
                 ListView1.Items.Add(New ListViewItem({kehu(i), CStr(MianDanLingYongDBO.GetKeHuPiaoShu(kehu(i), DateTimePicker2, DateTimePicker3))}))
             Next

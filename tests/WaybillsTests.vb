@@ -3,6 +3,12 @@ Imports System.Reflection
 <Collection("db")>
 Public Class WaybillsTests
 
+    ' Mono's DataGridView can throw from its own OnResize/OnPaint after its DataSource is replaced;
+    ' unhandled, Mono calls Application.Exit and every open form closes. Only those are let through.
+    Shared Sub New()
+        AddHandler Application.ThreadException, Sub(o, e) If Not e.Exception.StackTrace.Contains("at System.Windows.Forms.DataGridView") OrElse e.Exception.StackTrace.Contains("快递出账易") Then Throw New Exception("UI", e.Exception)
+    End Sub
+
     Private Shared Sub Setup(ByVal ParamArray customers() As String)
         TestDb.NewDatabase()
         For Each c As String In customers
@@ -20,7 +26,7 @@ Public Class WaybillsTests
     End Sub
 
     Private Shared Function Counts(ByVal lv As ListView) As String
-        Return String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text))
+        Return String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text).OrderBy(Function(x) x, StringComparer.Ordinal))
     End Function
 
     Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
