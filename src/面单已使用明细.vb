@@ -12,7 +12,7 @@ Public Class 面单已使用明细
         Dim dd As Date = Format(DateTimePicker2.Value, "yyyy-MM-dd")
         DateTimePicker2.Value = dd & " 00:00:00"
         DateTimePicker3.Value = dd & " 23:59:59"
-        Button3.PerformClick()
+        Button3_Click(Nothing, Nothing)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
