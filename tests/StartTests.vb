@@ -4,8 +4,6 @@ Public Class StartTests
     <Fact>
     Public Sub Form1OpensItsFirstTabsAndMenuItemsOpenTheirTabOnce()
         TestDb.NewDatabase()
-        Assert.True(更新数据库.GengXin("\data\快递出账易数据库.mdb"))
-        Ini.WriteINI("\使用协议.ini", "SYXY", "1")
         TestDb.OnUi(
             Sub()
                 Dim main As Form1 = 快递出账易.My.MyProject.Forms.Form1

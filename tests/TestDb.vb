@@ -10,6 +10,10 @@ Public Module TestDb
         Ini.WriteINI("Database", "MdbPath", path)
         Ini.WriteINI("Database", "Password", "")
         CommonTools.InitObjects()
+        ' A form's closing reaches the default Form1, whose start timers would open the agreement and the
+        ' upgrade dialog: here the agreement is accepted and the default database exists.
+        Ini.WriteINI("\使用协议.ini", "SYXY", "1")
+        Assert.True(更新数据库.GengXin("\data\快递出账易数据库.mdb"))
         Assert.True(更新数据库.GengXin(path))
         Return path
     End Function
