@@ -17,56 +17,282 @@ Partial Class 优惠计价表模板
     'Windows 窗体设计器所必需的
     Private components As System.ComponentModel.IContainer
 
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.Panel2 = New Panel With {.Dock = DockStyle.Top, .Height = 85}
-        Me.Panel3 = New Panel With {.Dock = DockStyle.Bottom, .Height = 35}
-        Me.Panel4 = New Panel With {.Dock = DockStyle.Fill}
-        Me.TextBox2 = New ComboBox
-        Me.TextBox3 = New TextBox : Me.TextBox4 = New TextBox : Me.TextBox5 = New TextBox : Me.TextBox6 = New TextBox With {.ReadOnly = True}
-        Me.ComboBox1 = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New System.Windows.Forms.ComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.TextBox5 = New System.Windows.Forms.TextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.TextBox6 = New System.Windows.Forms.TextBox()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.MyProgress1 = New 快递出账易.MyProgress()
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
+        Me.Panel2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Label1)
+        Me.Panel2.Controls.Add(Me.TextBox2)
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Controls.Add(Me.TextBox3)
+        Me.Panel2.Controls.Add(Me.Label3)
+        Me.Panel2.Controls.Add(Me.TextBox4)
+        Me.Panel2.Controls.Add(Me.Label5)
+        Me.Panel2.Controls.Add(Me.ComboBox1)
+        Me.Panel2.Controls.Add(Me.Label6)
+        Me.Panel2.Controls.Add(Me.TextBox5)
+        Me.Panel2.Controls.Add(Me.Label7)
+        Me.Panel2.Controls.Add(Me.TextBox6)
+        Me.Panel2.Controls.Add(Me.Button3)
+        Me.Panel2.Controls.Add(Me.Button2)
+        Me.Panel2.Controls.Add(Me.Button4)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(944, 85)
+        Me.Panel2.TabIndex = 2
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(10, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(41, 12)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "目的地"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(69, 12)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox2.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(215, 15)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(29, 12)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "下标"
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New System.Drawing.Point(250, 12)
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New System.Drawing.Size(50, 21)
+        Me.TextBox3.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(307, 15)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(29, 12)
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "上标"
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New System.Drawing.Point(342, 12)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New System.Drawing.Size(50, 21)
+        Me.TextBox4.TabIndex = 5
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(400, 15)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(53, 12)
+        Me.Label5.TabIndex = 6
+        Me.Label5.Text = "优惠类型"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox1.Items.AddRange(New Object() {"金额", "首重续重", "续重折扣", "时效物流", "续重重量"})
-        Me.Button2 = New Button : Me.Button3 = New Button : Me.Button4 = New Button
-        Dim put As Action(Of Control, Integer, Integer, Integer, String) =
-            Sub(c, x, y, w, t)
-                c.Location = New Point(x, y) : c.Width = w
-                If t IsNot Nothing Then c.Text = t
-                Me.Panel2.Controls.Add(c)
-            End Sub
-        Dim lab As Action(Of Integer, Integer, String) = Sub(x, y, t) put(New Label With {.AutoSize = True}, x, y + 3, 0, t)
-        lab(10, 12, "目的地") : put(Me.TextBox2, 69, 12, 140, Nothing)
-        lab(215, 12, "下标") : put(Me.TextBox3, 250, 12, 50, Nothing)
-        lab(307, 12, "上标") : put(Me.TextBox4, 342, 12, 50, Nothing)
-        lab(400, 12, "优惠类型") : put(Me.ComboBox1, 459, 12, 70, Nothing)
-        lab(535, 12, "优惠值") : put(Me.TextBox5, 575, 12, 45, Nothing)
-        lab(10, 50, "序  号：") : put(Me.TextBox6, 69, 50, 140, Nothing)
-        put(Me.Button3, 315, 48, 75, "编辑") : put(Me.Button2, 400, 48, 75, "增加") : put(Me.Button4, 485, 48, 75, "删除")
-        Me.Label4 = New Label With {.Location = New Point(3, 6), .Size = New Size(143, 25), .Text = "0", .TextAlign = ContentAlignment.MiddleLeft}
+        Me.ComboBox1.Location = New System.Drawing.Point(459, 12)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(70, 20)
+        Me.ComboBox1.TabIndex = 7
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(535, 15)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(41, 12)
+        Me.Label6.TabIndex = 8
+        Me.Label6.Text = "优惠值"
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Location = New System.Drawing.Point(575, 12)
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New System.Drawing.Size(45, 21)
+        Me.TextBox5.TabIndex = 9
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(10, 53)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(53, 12)
+        Me.Label7.TabIndex = 10
+        Me.Label7.Text = "序  号："
+        '
+        'TextBox6
+        '
+        Me.TextBox6.Location = New System.Drawing.Point(69, 50)
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.ReadOnly = True
+        Me.TextBox6.Size = New System.Drawing.Size(140, 21)
+        Me.TextBox6.TabIndex = 11
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(315, 48)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(75, 23)
+        Me.Button3.TabIndex = 12
+        Me.Button3.Text = "编辑"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(400, 48)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(75, 23)
+        Me.Button2.TabIndex = 13
+        Me.Button2.Text = "增加"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(485, 48)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(75, 23)
+        Me.Button4.TabIndex = 14
+        Me.Button4.Text = "删除"
+        Me.Button4.UseVisualStyleBackColor = True
+        '
+        'Panel3
+        '
         Me.Panel3.Controls.Add(Me.Label4)
-        Me.MyProgress1 = New 快递出账易.MyProgress With {.Size = New Size(380, 120), .Visible = False}
-        Me.DataGridView1 = New DataGridView With {.AllowDrop = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .AllowUserToResizeRows = False, .BackgroundColor = Color.White, .ClipboardCopyMode = DataGridViewClipboardCopyMode.Disable, .Dock = DockStyle.Fill, .ReadOnly = True}
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(192, 255, 192)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel3.Location = New System.Drawing.Point(0, 527)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(944, 35)
+        Me.Panel3.TabIndex = 1
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(3, 6)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(143, 25)
+        Me.Label4.TabIndex = 0
+        Me.Label4.Text = "0"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Panel4
+        '
         Me.Panel4.Controls.Add(Me.MyProgress1)
         Me.Panel4.Controls.Add(Me.DataGridView1)
-        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.Location = New System.Drawing.Point(0, 85)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(944, 442)
+        Me.Panel4.TabIndex = 0
+        '
+        'MyProgress1
+        '
+        Me.MyProgress1.Location = New System.Drawing.Point(0, 0)
+        Me.MyProgress1.Name = "MyProgress1"
+        Me.MyProgress1.Size = New System.Drawing.Size(380, 120)
+        Me.MyProgress1.TabIndex = 0
+        Me.MyProgress1.Visible = False
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowDrop = True
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.Disable
+        Me.DataGridView1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView1.Location = New System.Drawing.Point(0, 0)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.Size = New System.Drawing.Size(944, 442)
+        Me.DataGridView1.TabIndex = 1
+        '
+        'BackgroundWorker1
+        '
         '
         '优惠计价表模板
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(944, 562)
-        Me.Controls.AddRange(New Control() {Me.Panel4, Me.Panel3, Me.Panel2})
+        Me.Controls.Add(Me.Panel4)
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.Panel2)
         Me.Name = "优惠计价表模板"
         Me.Text = "优惠计价表模板"
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+
     End Sub
-    Friend WithEvents Panel2, Panel3, Panel4 As Panel
-    Friend WithEvents TextBox2 As ComboBox
-    Friend WithEvents TextBox3, TextBox4, TextBox5, TextBox6 As TextBox
-    Friend WithEvents ComboBox1 As ComboBox
-    Friend WithEvents Button2, Button3, Button4 As Button
-    Friend WithEvents Label4 As Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents MyProgress1 As 快递出账易.MyProgress
-    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
 End Class
