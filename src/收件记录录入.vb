@@ -129,7 +129,7 @@ Public Class 收件记录录入
         If Not MianDanLingYongDBO.Isnothing(jilu.danhao) Then Exit Sub
         Dim miandan As New MianDanLingYong
         miandan.danhao = jilu.danhao
-        miandan.shiyongriqi = jilu.shoujianriqi
+        miandan.shiyongriqi = jilu.shoujianriqi.Date
         miandan.shifoushiyong = "已使用"
         MianDanYiShiYongDBO.ShiYongMianDan(miandan)
     End Sub

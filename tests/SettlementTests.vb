@@ -164,9 +164,23 @@ Public Class SettlementTests
     Public Sub AnAmountEditOfABilledReceiptMovesItsSettlement()
         Generate()
         Dim haoma As String = Cha("select 月结款账单号码 from ZhangDanYueJieKuan where 客户名称='甲'").Rows(0)(0)
-        Assert.True(KeHuYueJieKuanDBO.Editonedata_YueJieKuanJinE(haoma, 5))
+        Dim s As New ShouJianJiLu With {.xuhao = Cha("select xuhao from ShouJianJilu where danhao='A1'").Rows(0)(0), .danhao = "A1", .kehumingcheng = "甲", .jine = "12.5", .yjkzhangdanhaoma = haoma}
+        TestDb.OnUi(
+            Sub()
+                Dim hd As New 账单核对
+                hd.DataGridView1.ColumnCount = 23
+                hd.DataGridView1.Rows.Add()
+                Dim d As New 账单单号编辑(s, hd, 0)
+                d.Show()
+                d.TextBox7.Text = "17.5"
+                d.Button1.PerformClick()
+                d.Close()
+                hd.Dispose()
+            End Sub)
+        Assert.Contains("修改账单信息成功！", TestDb.Answered)
         Dim r As DataRow = Cha("select 账面金额, 客户支付金额 from ZhangDanYueJieKuan where 客户名称='甲'").Rows(0)
         Assert.Equal({25.0, 0.0}, {CDbl(r(0)), CDbl(r(1))})
+        Assert.Equal(17.5, CDbl(Cha("select jine from ShouJianJilu where danhao='A1'").Rows(0)(0)))
     End Sub
 
     <Fact>

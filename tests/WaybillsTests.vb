@@ -172,4 +172,12 @@ Public Class WaybillsTests
         Assert.Equal("A2", MianDanYiShiYongDBO.GetAllTableData(u1, u2, "张三").Rows.Cast(Of DataRow).Single()("DanHao"))
         Assert.Equal(0, MianDanYiShiYongDBO.GetAllTableData(u1, u2, "张三丰").Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub AReceiptLaterInTheDayCountsItsWaybillUsedThatDay()
+        Setup()
+        Issue("T1", "甲")
+        收件记录录入.ShiYong(New ShouJianJiLu With {.danhao = "T1", .shoujianriqi = #3/31/2024 2:30:00 PM#})
+        Assert.Equal(1, MianDanYiShiYongDBO.GetKeHuPiaoShu("甲", TestDb.Picker(#3/31/2024#), TestDb.Picker(#3/31/2024#)))
+    End Sub
 End Class
