@@ -150,6 +150,7 @@ Public Class 运费计算
                 Dim hang As DataRowView = Me.DataGridView1.Rows(num).DataBoundItem
                 Me.DataGridView1.CurrentCell = Nothing
                 hang.Delete()
+                hang.Row.AcceptChanges()
                 Dim tishiform As New 提示("删除数据成功！", "提示")
                 tishiform.ShowDialog()
             Else

@@ -159,6 +159,7 @@ Public Class 收件记录录入
                 Dim hang As DataRowView = DataGridView1.CurrentRow.DataBoundItem
                 DataGridView1.CurrentCell = Nothing
                 hang.Delete()
+                hang.Row.AcceptChanges()
                 Label4.Text = "总行数：" & DataGridView1.RowCount
             Else
                 Dim tishi As New 提示("删除数据失败，请检查数据库文件。", "提示")

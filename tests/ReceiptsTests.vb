@@ -212,6 +212,7 @@ Public Class ReceiptsTests
                     form.DataGridView1.CurrentCell = form.DataGridView1.Rows(1).Cells(2)
                     form.删除ToolStripMenuItem.PerformClick()
                     Assert.Equal(3, form.DataGridView1.RowCount)
+                    Assert.True(myExcel.DaoChuExcel_NPOI(form.DataGridView1.DataSource, IO.Path.GetTempFileName() & ".xls"))
                     form.CheckBox1.Checked = True
                     form.Button6.PerformClick()
                     TestDb.WaitFor(Function() Not form.BackgroundWorker3.IsBusy)
