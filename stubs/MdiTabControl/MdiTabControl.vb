@@ -162,10 +162,12 @@ Namespace MdiTabControl
             End If
         End Sub
 
-        ' The form has closed: its tab leaves. The page (and with it the form) is disposed once
-        ' the close has finished.
+        ' The form has closed: its tab leaves, with the tab before it in front (Mono's strip would
+        ' paint a selected index it no longer has). The page (and with it the form) is disposed
+        ' once the close has finished.
         Private Sub RemovePage(page As TabPage)
             If Not _owner.Strip.TabPages.Contains(page) Then Return
+            If _owner.Strip.SelectedTab Is page Then _owner.Strip.SelectedIndex = Math.Max(0, _owner.Strip.SelectedIndex - 1)
             _owner.Strip.TabPages.Remove(page)
             If _owner.IsHandleCreated Then
                 _owner.BeginInvoke(New MethodInvoker(AddressOf page.Dispose))
