@@ -215,9 +215,7 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripStatusLabel4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel4.Click
-        ' Under .NET Framework, Process.Start with a URL passes it to the shell, which opens the
-        ' default browser.
-        Process.Start("http://www.vendor.example/")
+        OpenUrl("http://www.vendor.example/")
     End Sub
 
     Private Sub 关于出账易ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于出账易ToolStripMenuItem.Click
@@ -229,11 +227,11 @@ Public Class Form1
     End Sub
 
     Private Sub 访问官网ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 访问官网ToolStripMenuItem.Click
-        Process.Start("http://www.vendor.example/")
+        OpenUrl("http://www.vendor.example/")
     End Sub
 
     Private Sub 在线帮助LToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 在线帮助LToolStripMenuItem.Click
-        Process.Start("http://www.vendor.example/help/cloudhelp.php?op=help,quickguide&document_num=product")
+        OpenUrl("http://www.vendor.example/help/cloudhelp.php?op=help,quickguide&document_num=product")
     End Sub
 
     Private Sub 在线检查更新UToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 在线检查更新UToolStripMenuItem.Click

@@ -119,6 +119,29 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub HelpLinkHandsTheWholeAddressToTheDesktopsXdgOpen()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "kdczy-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Dim got As String = IO.Path.Combine(dir, "address")
+        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > '" & got & "'" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")).WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Try
+            TestDb.OnUi(
+                Sub()
+                    Using f As New Form1
+                        f.在线帮助LToolStripMenuItem.PerformClick()
+                        TestDb.WaitFor(Function() IO.File.Exists(got) AndAlso IO.File.ReadAllText(got) <> "")
+                    End Using
+                End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Assert.Equal("http://www.vendor.example/help/cloudhelp.php?op=help,quickguide&document_num=product", IO.File.ReadAllText(got))
+    End Sub
+
+    <Fact>
     Public Sub HomePageStopsItsProgressWithoutABrowserEngine()
         TestDb.OnUi(
             Sub()

@@ -463,5 +463,17 @@ Module CommonTools
 
     End Sub
 
+    ''' <summary>
+    ''' Opens the address in the desktop's browser. Where starting the address itself fails (Mono),
+    ''' xdg-open is handed it; where that fails too, the error goes on to the caller.
+    ''' </summary>
+    Public Sub OpenUrl(ByVal url As String)
+        Try
+            Process.Start(url)
+        Catch ex As System.ComponentModel.Win32Exception
+            Process.Start("xdg-open", url)
+        End Try
+    End Sub
+
 End Module
 End Namespace
