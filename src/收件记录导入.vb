@@ -92,7 +92,7 @@ Public Class 收件记录导入
             v(k) = Trim(Convert.ToString(DataGridView1.Rows(index).Cells(k).Value))
         Next
         Dim jilu As New ShouJianJiLu
-        If IsDate(v(0)) Then jilu.shoujianriqi = CDate(v(0))
+        If IsDate(v(0)) Then jilu.shoujianriqi = CDate(v(0)).Date
         jilu.danhao = v(1)
         jilu.mudidi = v(2)
         jilu.mudidishengfen = v(3)

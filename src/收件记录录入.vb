@@ -72,6 +72,7 @@ Public Class 收件记录录入
         Dim xin As New ShouJianJiLu
         For Each c As Control In ZiDuan()
             If c IsNot Nothing Then c.Text = ""
+            If TypeOf c Is ComboBox Then CType(c, ComboBox).SelectedIndex = -1
         Next
         TextBox2.Value = xin.shoujianriqi
         TextBox6.Text = xin.zhongliang

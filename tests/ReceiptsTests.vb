@@ -33,7 +33,7 @@ Public Class ReceiptsTests
         For Each h In {"收件日期", "单号", "目的地", "目的地省份", "重量", "金额", "金额类型", "客户名称"}
             dt.Columns.Add(h)
         Next
-        dt.Rows.Add(Format(Today, "yyyy-MM-dd"), "S1", "北京", "华北", "1.5", "", "", "")
+        dt.Rows.Add(Format(Today, "yyyy-MM-dd 15:30"), "S1", "北京", "华北", "1.5", "", "", "")
         dt.Rows.Add(Format(Today, "yyyy-MM-dd"), "S2", "上海", "华东", "2", "8", "到付", "乙")
         dt.Rows.Add(Format(Today, "yyyy-MM-dd"), "S3", "上海", "华东", "7", "", "", "甲")
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
@@ -80,10 +80,12 @@ Public Class ReceiptsTests
                     form.Button1.PerformClick()
                     Assert.Equal({"单号、目的地、重量和客户名称不能为空。"}, TestDb.Answered)
                     Assert.False(ShouJianJiLuDBO.Isnothing("M1"))
-                    form.TextBox9.Text = "甲"
+                    form.TextBox9.SelectedIndex = form.TextBox9.Items.IndexOf("甲")
                     form.Button1.PerformClick()
                     TestDb.WaitFor(Function() form.DataGridView1.RowCount = 1)
                     Assert.Equal("", form.TextBox3.Text)
+                    form.TextBox9.SelectedIndex = form.TextBox9.Items.IndexOf("甲")
+                    Assert.Equal("甲", form.TextBox9.Text)
                     Handler(form, "DataGridView1_CellClick", New DataGridViewCellEventArgs(2, 0))
                     Assert.Equal("M1", form.TextBox3.Text)
                     form.TextBox6.Text = "5"
