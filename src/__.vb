@@ -4,9 +4,9 @@ Public Class 首页
     End Sub
 
     Private Sub 首页_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Every close request is cancelled, so this window can be closed neither by the user nor
-        ' by Close(), and the FormClosed handler above never runs.
-        e.Cancel = True    ' cancel the user's request to close the window
+        ' The user's request to close this tab is cancelled, so the tab stays; a close for any
+        ' other reason (main window, application exit, shutdown) goes through.
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True    ' cancel the user's request to close the window
 
     End Sub
 

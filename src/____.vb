@@ -4,9 +4,9 @@
 Public Class 功能导航
     Private Sub 功能导航_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) _
         Handles Me.FormClosing
-        ' Every close request is cancelled whatever its CloseReason, so Close() called from code
-        ' and Application.Exit are refused as well.
-        e.Cancel = True
+        ' Only the user's request to close this tab (CloseReason.UserClosing, also Close() from
+        ' code) is cancelled; application exit and shutdown go through.
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     Private Sub Panel1_Click(sender As Object, e As EventArgs) Handles Panel1.Click

@@ -153,6 +153,23 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub HomeAndNavigationTabsRefuseTheUsersCloseButNotApplicationExit()
+        Dim closing As Reflection.MethodInfo = GetType(Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        TestDb.OnUi(
+            Sub()
+                For Each f As Form In {New 首页, New 功能导航}
+                    Dim user As New FormClosingEventArgs(CloseReason.UserClosing, False)
+                    Dim appExit As New FormClosingEventArgs(CloseReason.ApplicationExitCall, False)
+                    closing.Invoke(f, {user})
+                    closing.Invoke(f, {appExit})
+                    Assert.True(user.Cancel)
+                    Assert.False(appExit.Cancel)
+                    f.Dispose()
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NavigationPanelsOpenTheTabsTheirCaptionsName()
         TestDb.NewDatabase()
         TestDb.OnUi(
