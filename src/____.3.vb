@@ -128,6 +128,7 @@ Public Class 检查更新
       dl = response.ContentLength '得到文件大小
       If dl <= 0 Then '列表
         Me.Invoke(New EventHandler(AddressOf ListViewRef), ListNumber & "|文件不存在！", EventArgs.Empty)
+        response.Close()
         Exit Sub
       End If
       Dim totalDownloadedByte As Double = 0
@@ -157,6 +158,10 @@ Public Class 检查更新
         MPosInt = Convert.ToInt32(MPosfloat / MTmp * 100)
         Me.Invoke(New EventHandler(AddressOf ListViewRef), ListNumber & "|" & MPosInt.ToString & "%", EventArgs.Empty)
       End While
+      If pos < buffer.Length Then '连接提前断开，文件不完整
+        response.Close()
+        Throw New WebException("文件未下载完整：" & StrFlies)
+      End If
       StrFlies = StrFlies.Replace("/", "\")
       CreateDirectory(UpdatePath & StrFlies)
       Dim fs As New System.IO.FileStream(UpdatePath & StrFlies, System.IO.FileMode.Create, System.IO.FileAccess.Write)
@@ -165,7 +170,8 @@ Public Class 检查更新
       streamReader.Close()
       fs.Close()
     Catch Excpt As System.Net.WebException
-
+      Me.Invoke(New EventHandler(AddressOf ListViewRef), ListNumber & "|下载失败！", EventArgs.Empty)
+      Throw '下载失败则不再继续更新
     End Try
   End Sub
   Private Function UpName(ByVal StrFlies As String) As String '服务器上 .EXE/.DLL 存为 .UPX/.DLA

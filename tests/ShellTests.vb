@@ -102,6 +102,56 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub UpdateStopsWhenAFileArrivesCutShort()
+        TestDb.NewDatabase()
+        ' The server announces ten bytes of tool.exe and sends three, then closes.
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim url As String = "http://127.0.0.1:" & CType(server.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        Dim serve As New Threading.Thread(
+            Sub()
+                Try
+                    While True
+                        Using c As Net.Sockets.TcpClient = server.AcceptTcpClient(), s As IO.Stream = c.GetStream()
+                            Dim r As New IO.StreamReader(s)
+                            Dim xml As Boolean = r.ReadLine().Contains("ServerUpdateInfo.xml")
+                            While r.ReadLine() <> ""
+                            End While
+                            Dim body As Byte() = Text.Encoding.UTF8.GetBytes(If(xml, "<UpdateInfo><NewVersion>1.1</NewVersion><File Path=""tool.exe"" /></UpdateInfo>", "new"))
+                            Dim head As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: " & If(xml, body.Length, 10) & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                            s.Write(head, 0, head.Length)
+                            s.Write(body, 0, body.Length)
+                        End Using
+                    End While
+                Catch ex As Exception
+                End Try
+            End Sub) With {.IsBackground = True}
+        serve.Start()
+        Dim local As String = IO.Path.Combine(Application.StartupPath, "ServerUpdateInfo.xml")
+        Dim tool As String = IO.Path.Combine(Application.StartupPath, "tool.exe")
+        IO.File.WriteAllText(local, "<UpdateInfo><ServersUrl>" & url & "</ServersUrl></UpdateInfo>")
+        Try
+            TestDb.OnUi(
+                Sub()
+                    Using f As New 检查更新
+                        f.Show()
+                        f.Button2.PerformClick()
+                        TestDb.WaitFor(Function() f.Label3.Text = "最新版本：1.1")
+                        If f.Button1.Enabled Then f.Button1.PerformClick()
+                        TestDb.WaitFor(Function() f.ListView1.Items(0).SubItems(2).Text = "下载失败！")
+                        Assert.NotEqual("启动程序失败！", f.Label1.Text)
+                    End Using
+                End Sub)
+            Assert.False(IO.File.Exists(tool))
+            Assert.DoesNotContain("1.1", IO.File.ReadAllText(local))
+        Finally
+            server.Stop()
+            IO.File.Delete(tool)
+            IO.File.Delete(local)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheVersionAndAcceptingTheAgreementIsRecordedWhereTimer4Reads()
         Ini.WriteINI("\使用协议.ini", "SYXY", "")
         TestDb.OnUi(
