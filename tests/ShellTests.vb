@@ -192,6 +192,22 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub GridExportReportsFailureWhereExcelCannotStart()
+        TestDb.OnUi(
+            Sub()
+                Dim t As New DataTable
+                t.Columns.Add("客户")
+                t.Rows.Add("张三")
+                Using f As New Form, g As New DataGridView
+                    f.Controls.Add(g)
+                    f.Show()
+                    g.DataSource = t
+                    Assert.False(CommonTools.ExportToExcel(g))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub HomePageStopsItsProgressWithoutABrowserEngine()
         TestDb.OnUi(
             Sub()

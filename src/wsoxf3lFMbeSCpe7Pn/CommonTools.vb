@@ -53,8 +53,8 @@ Module CommonTools
 
     Public Function ExportToExcel(ByVal id As DataGridView) As Boolean
 
-        ' Every COM or grid error is skipped silently, and the function can still return True.
-        On Error Resume Next
+        ' Any COM or grid error (Excel missing included) ends the export, which then returns False.
+        On Error GoTo ExportFailed
         If id.Rows.Count > 0 = False Then
             MessageBox.Show("没有数据导导出", "系统提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
@@ -68,6 +68,7 @@ Module CommonTools
         Dim objBookXLS As Object
         objAppXLS = CreateObject("Excel.Application") '创建excel对象
         objBooksXLS = objAppXLS.Workbooks '创建工作薄
+        objBooksXLS.Add()
         r = 0
         c = 0
         For i = 1 To id.Columns.Count
@@ -78,7 +79,7 @@ Module CommonTools
         ReDim str(id.Rows.Count - 1, id.Columns.Count - 1)
         For r = 1 To id.Rows.Count
             For c = 1 To id.Columns.Count
-                If id.Item(c - 1, r - 1).Value.GetType().ToString <> "System.DBNull" Then
+                If Not IsDBNull(id.Item(c - 1, r - 1).Value) Then
 
                     str(r - 1, c - 1) = (id.Item(c - 1, r - 1).Value)
                 Else
@@ -91,7 +92,7 @@ Module CommonTools
             Next
         Next
 
-        objBooksXLS.Item(1).Worksheets.Item(1).Range("A1").Resize(id.Rows.Count, id.Columns.Count).Value = str
+        objBooksXLS.Item(1).Worksheets.Item(1).Range("A2").Resize(id.Rows.Count, id.Columns.Count).Value = str
         objBooksXLS.Item(1).Worksheets.Item(1).Columns.Autofit()
         objAppXLS.Visible = True
 
@@ -102,6 +103,8 @@ Module CommonTools
 
 
         Return True
+ExportFailed:
+        Return False
     End Function
 
 
