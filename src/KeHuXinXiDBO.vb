@@ -196,10 +196,10 @@ Public Class KeHuXinXiDBO
     End Function
 
     ''' <summary>
-    ''' Updates every row matching the given name and code. Returns True if at least one row
-    ''' changed.
+    ''' Updates every row matching the original name and code (the given ones unless the originals
+    ''' are passed). Returns True if at least one row changed.
     ''' </summary>
-    Public Shared Function Editonedata(ByVal myshougong As KeHuXinXi) As Boolean
+    Public Shared Function Editonedata(ByVal myshougong As KeHuXinXi, Optional ByVal yuanmingcheng As String = Nothing, Optional ByVal yuanbianma As String = Nothing) As Boolean
         Dim commandText As String = "update 客户信息 Set 客户名称=@客户名称,客户编码=@客户编码,联系电话=@联系电话,客户类型=@客户类型,其他名称=@其他名称,业务员=@业务员,公司抬头=@公司抬头,计价类型=@计价类型,计价模板=@计价模板,客户地址=@客户地址,优惠模板=@优惠模板,重量区间=@重量区间 where 客户名称=@原客户名称 and 客户编码=@原客户编码"
         Dim parameterArray As OleDb.OleDbParameter() = New OleDb.OleDbParameter() _
         {
@@ -234,10 +234,10 @@ Public Class KeHuXinXiDBO
         parameterArray(10).Value = myshougong.youhuimoban
         parameterArray(11).Value = myshougong.zhongliangqujian
         ' These are added after the twelve SET parameters because the WHERE placeholders come last
-        ' in the text. Positional binding requires that order. Both take the record's current name
-        ' and code.
-        SqlCommand.Parameters.AddWithValue("@原客户名称", If(myshougong.kehumingcheng, ""))
-        SqlCommand.Parameters.AddWithValue("@原客户编码", If(myshougong.kehubianma, ""))
+        ' in the text. Positional binding requires that order. Both take the record's original name
+        ' and code, so a changed name or code is saved onto the row that had the old ones.
+        SqlCommand.Parameters.AddWithValue("@原客户名称", If(yuanmingcheng, If(myshougong.kehumingcheng, "")))
+        SqlCommand.Parameters.AddWithValue("@原客户编码", If(yuanbianma, If(myshougong.kehubianma, "")))
         Dim flag As Boolean = SqlCommand.ExecuteNonQuery > 0
         Return flag
     End Function

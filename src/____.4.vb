@@ -42,6 +42,7 @@ Public Class 客户信息
     ''' ComboBox1 the discount template, ComboBox2 the weight range.
     ''' </summary>
     Private Sub zhuangtaiVal(ByVal arr As KeHuXinXi)
+        yuan = arr
         TextBoxx1.Text = arr.kehumingcheng
         TextBoxx2.Text = arr.kehubianma
         TextBoxx3.Text = arr.lianxidianhua
@@ -76,6 +77,7 @@ Public Class 客户信息
         Return arr
     End Function
     Dim danhao As String
+    Dim yuan As KeHuXinXi
     Private Sub ListView1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 Then
             ' Column 0 holds the customer name, which is the lookup key.
@@ -126,11 +128,14 @@ Public Class 客户信息
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim ism As Boolean
-        ' Here True from Isnothing1 is the condition to proceed.
+        ' Here True from Isnothing1 is the condition to proceed. A name and code that no record has
+        ' are a change of the record shown last, which is found by its original name and code.
         ism = KeHuXinXiDBO.Isnothing1(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
+        Dim yuanArr As KeHuXinXi = If(ism Or yuan Is Nothing, zhuantaiArr, yuan)
+        If ism = False Then ism = KeHuXinXiDBO.Isnothing1(yuanArr.kehumingcheng, yuanArr.kehubianma)
         If ism = True Then
             Dim iscun As Boolean
-            iscun = KeHuXinXiDBO.Editonedata(zhuantaiArr)
+            iscun = KeHuXinXiDBO.Editonedata(zhuantaiArr, yuanArr.kehumingcheng, yuanArr.kehubianma)
             If iscun = True Then
                 Dim f As New 提示("数据修改完成", "提示")
                 f.ShowDialog()

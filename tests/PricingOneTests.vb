@@ -38,9 +38,13 @@ Public Class PricingOneTests
                    f.TextBoxx3.Text = "123"
                    f.Button3.PerformClick()
                    Assert.Equal("123", KeHuXinXiDBO.ChaXunOneKeHuXinXi("乙").lianxidianhua)
+                   f.Button1.PerformClick()
+                   f.TextBoxx1.Text = "丙"
+                   f.Button3.PerformClick()
+                   Assert.Equal("123", KeHuXinXiDBO.ChaXunOneKeHuXinXi("丙").lianxidianhua)
                    f.Button4.PerformClick()
                End Sub)
-        Assert.Equal({"请求不能为空", "数据添加完成", "客户信息已经存在,不可重复增加.", "数据添加完成", "数据修改完成", "删除数据成功"}, TestDb.Answered)
+        Assert.Equal({"请求不能为空", "数据添加完成", "客户信息已经存在,不可重复增加.", "数据添加完成", "数据修改完成", "数据修改完成", "删除数据成功"}, TestDb.Answered)
         Assert.Equal("实重A", KeHuXinXiDBO.ChaXunOneKeHuXinXi("甲").jijiamoban)
         Assert.Equal("", KeHuXinXiDBO.ChaXunOneKeHuXinXi("乙").kehumingcheng)
     End Sub
