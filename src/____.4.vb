@@ -193,8 +193,8 @@ Public Class 客户信息
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        ' Case labels must match the designer items character for character. Case Else leaves the
-        ' flag and array from the previous run unchanged.
+        ' Case labels must match the designer items character for character. Case Else (no type)
+        ' clears the flag, so no template list of an earlier type is shown.
         Select Case jijialeixing
             Case "时重时金额"
                 isjijialeixing = ShiZhongDBO.GetOneVal(B_jijialeixing)
@@ -209,7 +209,7 @@ Public Class 客户信息
                 isjijialeixing = ShouZhongXuZhongDBO.GetOneVal(B_jijialeixing)
                 Exit Select
             Case Else
-
+                isjijialeixing = False
         End Select
 
     End Sub
