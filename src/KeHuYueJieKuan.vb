@@ -63,12 +63,16 @@ Public Class KeHuYueJieKuanChaXunDBO
         Dim i As Int64 = -1
 
         If myReader.HasRows Then
-            While myReader.Read
-                i = i + 1
-                ReDim Preserve mystr(i)
-                mystr(i) = myReader.GetValue(0)
-            End While
-            myReader.Close()
+            ' Closed also when a row cannot be read, so the shared connection is free for later commands.
+            Try
+                While myReader.Read
+                    i = i + 1
+                    ReDim Preserve mystr(i)
+                    mystr(i) = myReader.GetValue(0)
+                End While
+            Finally
+                myReader.Close()
+            End Try
             Return True
         Else
             myReader.Close()
@@ -88,12 +92,16 @@ Public Class KeHuYueJieKuanChaXunDBO
         Dim i As Int64 = -1
 
         If myReader.HasRows Then
-            While myReader.Read
-                i = i + 1
-                ReDim Preserve mystr(i)
-                mystr(i) = myReader.GetValue(0)
-            End While
-            myReader.Close()
+            ' Closed also when a row cannot be read, so the shared connection is free for later commands.
+            Try
+                While myReader.Read
+                    i = i + 1
+                    ReDim Preserve mystr(i)
+                    mystr(i) = myReader.GetValue(0)
+                End While
+            Finally
+                myReader.Close()
+            End Try
             Return True
         Else
             myReader.Close()
