@@ -50,7 +50,8 @@ Public Class 客户信息
         TextBoxx5.Text = arr.qitamingcheng
         TextBoxx6.Text = arr.yewuyuan
         TextBoxx7.Text = arr.gongsitaitou
-        TextBoxx8.Text = arr.jijialeixing
+        ' Chosen by index: a DropDownList keeps its last item when given an empty text under Mono.
+        TextBoxx8.SelectedIndex = TextBoxx8.Items.IndexOf(arr.jijialeixing)
         TextBoxx9.Text = arr.jijiamoban
         TextBoxx10.Text = arr.kehudizhi
         ComboBox1.Text = arr.youhuimoban

@@ -43,6 +43,11 @@ Public Class PricingOneTests
                    f.Button3.PerformClick()
                    Assert.Equal("123", KeHuXinXiDBO.ChaXunOneKeHuXinXi("丙").lianxidianhua)
                    f.Button4.PerformClick()
+                   Assert.True(KeHuXinXiDBO.Addonedata(New KeHuXinXi With {.kehumingcheng = "丁", .kehubianma = "K4"}))
+                   f.TextBoxx1.Text = "丁"
+                   f.Button1.PerformClick()
+                   Assert.Equal("", f.TextBoxx8.Text)
+                   TestDb.WaitFor(Function() Not f.BackgroundWorker2.IsBusy)
                End Sub)
         Assert.Equal({"请求不能为空", "数据添加完成", "客户信息已经存在,不可重复增加.", "数据添加完成", "数据修改完成", "数据修改完成", "删除数据成功"}, TestDb.Answered)
         Assert.Equal("实重A", KeHuXinXiDBO.ChaXunOneKeHuXinXi("甲").jijiamoban)
