@@ -107,6 +107,7 @@ Public Class 客户信息
             Dim iscun As Boolean
             iscun = KeHuXinXiDBO.Addonedata(zhuantaiArr)
             If iscun = True Then
+                yuan = zhuantaiArr
                 ' The list reloads after a successful add. If a reload is already running, this
                 ' one is skipped.
                 BackgroundWorker1.WorkerReportsProgress = True
@@ -130,7 +131,7 @@ Public Class 客户信息
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim ism As Boolean
         ' Here True from Isnothing1 is the condition to proceed. A name and code that no record has
-        ' are a change of the record shown last, which is found by its original name and code.
+        ' are a change of the record last shown, added or saved, found by its original name and code.
         ism = KeHuXinXiDBO.Isnothing1(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
         Dim yuanArr As KeHuXinXi = If(ism Or yuan Is Nothing, zhuantaiArr, yuan)
         If ism = False Then ism = KeHuXinXiDBO.Isnothing1(yuanArr.kehumingcheng, yuanArr.kehubianma)
@@ -138,6 +139,7 @@ Public Class 客户信息
             Dim iscun As Boolean
             iscun = KeHuXinXiDBO.Editonedata(zhuantaiArr, yuanArr.kehumingcheng, yuanArr.kehubianma)
             If iscun = True Then
+                yuan = zhuantaiArr
                 Dim f As New 提示("数据修改完成", "提示")
                 f.ShowDialog()
             Else
