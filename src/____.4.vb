@@ -42,6 +42,7 @@ Public Class 客户信息
     ''' ComboBox1 the discount template, ComboBox2 the weight range.
     ''' </summary>
     Private Sub zhuangtaiVal(ByVal arr As KeHuXinXi)
+        yuan = arr
         TextBoxx1.Text = arr.kehumingcheng
         TextBoxx2.Text = arr.kehubianma
         TextBoxx3.Text = arr.lianxidianhua
@@ -49,7 +50,8 @@ Public Class 客户信息
         TextBoxx5.Text = arr.qitamingcheng
         TextBoxx6.Text = arr.yewuyuan
         TextBoxx7.Text = arr.gongsitaitou
-        TextBoxx8.Text = arr.jijialeixing
+        ' Chosen by index: a DropDownList keeps its last item when given an empty text under Mono.
+        TextBoxx8.SelectedIndex = TextBoxx8.Items.IndexOf(arr.jijialeixing)
         TextBoxx9.Text = arr.jijiamoban
         TextBoxx10.Text = arr.kehudizhi
         ComboBox1.Text = arr.youhuimoban
@@ -76,6 +78,7 @@ Public Class 客户信息
         Return arr
     End Function
     Dim danhao As String
+    Dim yuan As KeHuXinXi
     Private Sub ListView1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 Then
             ' Column 0 holds the customer name, which is the lookup key.
@@ -104,6 +107,7 @@ Public Class 客户信息
             Dim iscun As Boolean
             iscun = KeHuXinXiDBO.Addonedata(zhuantaiArr)
             If iscun = True Then
+                yuan = zhuantaiArr
                 ' The list reloads after a successful add. If a reload is already running, this
                 ' one is skipped.
                 BackgroundWorker1.WorkerReportsProgress = True
@@ -126,12 +130,16 @@ Public Class 客户信息
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim ism As Boolean
-        ' Here True from Isnothing1 is the condition to proceed.
+        ' Here True from Isnothing1 is the condition to proceed. A name and code that no record has
+        ' are a change of the record last shown, added or saved, found by its original name and code.
         ism = KeHuXinXiDBO.Isnothing1(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
+        Dim yuanArr As KeHuXinXi = If(ism Or yuan Is Nothing, zhuantaiArr, yuan)
+        If ism = False Then ism = KeHuXinXiDBO.Isnothing1(yuanArr.kehumingcheng, yuanArr.kehubianma)
         If ism = True Then
             Dim iscun As Boolean
-            iscun = KeHuXinXiDBO.Editonedata(zhuantaiArr)
+            iscun = KeHuXinXiDBO.Editonedata(zhuantaiArr, yuanArr.kehumingcheng, yuanArr.kehubianma)
             If iscun = True Then
+                yuan = zhuantaiArr
                 Dim f As New 提示("数据修改完成", "提示")
                 f.ShowDialog()
             Else
@@ -188,8 +196,8 @@ Public Class 客户信息
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        ' Case labels must match the designer items character for character. Case Else leaves the
-        ' flag and array from the previous run unchanged.
+        ' Case labels must match the designer items character for character. Case Else (no type)
+        ' clears the flag, so no template list of an earlier type is shown.
         Select Case jijialeixing
             Case "时重时金额"
                 isjijialeixing = ShiZhongDBO.GetOneVal(B_jijialeixing)
@@ -204,7 +212,7 @@ Public Class 客户信息
                 isjijialeixing = ShouZhongXuZhongDBO.GetOneVal(B_jijialeixing)
                 Exit Select
             Case Else
-
+                isjijialeixing = False
         End Select
 
     End Sub
