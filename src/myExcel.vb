@@ -160,7 +160,8 @@ Public Class myExcel
                     While rows.MoveNext()
                         Dim row = CType(rows.Current, NPOI.XSSF.UserModel.XSSFRow)
                         Dim dr = dt.NewRow()
-                        For i = 0 To row.LastCellNum - 1
+                        ' A cell past the header row has no column and is not read.
+                        For i = 0 To Math.Min(row.LastCellNum, dt.Columns.Count) - 1
                             Dim cell = CType(row.GetCell(i), NPOI.XSSF.UserModel.XSSFCell)
                             ' Missing cells are left empty in the row.
                             If cell Is Nothing Then
@@ -196,7 +197,7 @@ Public Class myExcel
                     While rows.MoveNext()
                         Dim row = CType(rows.Current, NPOI.HSSF.UserModel.HSSFRow)
                         Dim dr = dt.NewRow()
-                        For i = 0 To row.LastCellNum - 1
+                        For i = 0 To Math.Min(row.LastCellNum, dt.Columns.Count) - 1
                             Dim cell = CType(row.GetCell(i), NPOI.HSSF.UserModel.HSSFCell)
                             If cell Is Nothing Then
                                 dr(i) = Nothing

@@ -53,6 +53,22 @@ Public Class ReceiptsTests
                     myExcel.DaoChuExcel_NPOI(dt, path)
                     form.DaoRu(path)
                     Assert.Contains(TestDb.Answered, Function(t) t.StartsWith("请选择收件记录格式的报表"))
+                    ' A note typed in the column after the last header cell.
+                    Dim wb As New NPOI.XSSF.UserModel.XSSFWorkbook()
+                    Dim sh As NPOI.SS.UserModel.ISheet = wb.CreateSheet("Sheet1")
+                    Dim biaotou() As String = {"收件日期", "单号", "目的地", "目的地省份", "重量", "金额", "金额类型", "客户名称"}
+                    Dim shuju() As String = {Format(Today, "yyyy-MM-dd"), "S4", "上海", "华东", "2", "8", "现付", "乙", "备忘"}
+                    Dim toubu As NPOI.SS.UserModel.IRow = sh.CreateRow(0), hang As NPOI.SS.UserModel.IRow = sh.CreateRow(1)
+                    For j As Integer = 0 To 8
+                        If j < 8 Then toubu.CreateCell(j).SetCellValue(biaotou(j))
+                        hang.CreateCell(j).SetCellValue(shuju(j))
+                    Next
+                    Dim xlsx As String = IO.Path.ChangeExtension(path, ".xlsx")
+                    Using fs As New IO.FileStream(xlsx, IO.FileMode.Create)
+                        wb.Write(fs)
+                    End Using
+                    form.DaoRu(xlsx)
+                    Assert.Contains("导入数据信息完毕，新增1条，更新0条.", TestDb.Answered)
                 End Using
             End Sub)
         Assert.Equal("丙", Row("S1")("kehumingcheng"))
