@@ -230,6 +230,8 @@ Partial Public Class 账单核对
                 ' and yields an empty number, which is skipped. Only rows with a tracking number
                 ' in column 2 reach DeleteOneDanHao.
                 Dim hang2 As Long = Me.DataGridView1.RowCount - 1
+                Dim shibai As Long = 0
+                Dim yishan As New List(Of DataRowView)
                 For kk = 0 To hang2
                     ' DoEvents lets the progress prompt repaint, because this loop runs on the UI
                     ' thread rather than in a BackgroundWorker.
@@ -242,12 +244,23 @@ Partial Public Class 账单核对
                     End Try
                     MyProgress1.SetNeiRong = "正在删除单号：" & s1 & "  " & kk & "/" & hang2
                     If (s1 <> "") Then
-                        ShouJianJiLuDBO.DeleteOneDanHao(s1)
+                        If ShouJianJiLuDBO.DeleteOneDanHao(s1) Then
+                            yishan.Add(DataGridView1.Rows(kk).DataBoundItem)
+                        Else
+                            shibai = shibai + 1
+                        End If
                     End If
                 Next
+                ' Only the rows deleted from the database leave the grid.
+                DataGridView1.CurrentCell = Nothing
+                For Each hang As DataRowView In yishan
+                    hang.Delete()
+                    hang.Row.AcceptChanges()
+                Next
+                Me.Label4.Text = "共有数据：" & DataGridView1.RowCount - 1
 
                 MyProgress1.Visible = False
-                Dim x1 As New 提示("删除账单数据库成功！", "提示")
+                Dim x1 As New 提示(If(shibai = 0, "删除账单数据库成功！", "删除失败" & shibai & "条！"), "提示")
                 x1.ShowDialog()
 
             End If

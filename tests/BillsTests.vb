@@ -96,6 +96,28 @@ Public Class BillsTests
     End Sub
 
     <Fact>
+    Public Sub 账单核对DeleteAllCountsFailedRowsAndDropsTheDeletedOnes()
+        TestDb.NewDatabase()
+        AddReceipts("甲", "A1", "A2")
+        TestDb.OnUi(
+            Sub()
+                TestDb.AnswerDialogs(DialogResult.OK)
+                Dim f As New 账单核对
+                f.Show()
+                TestDb.WaitFor(Function() Not f.BackgroundWorker1.IsBusy)
+                f.DataGridView1.DataSource = ZhangDanShengChengDBO.GetAllTableData(TestDb.Picker(Today), TestDb.Picker(Today))
+                ' A1 was deleted elsewhere after the grid was filled.
+                Assert.True(ShouJianJiLuDBO.DeleteOneDanHao("A1"))
+                TestDb.Answered.Clear()
+                f.Button2.PerformClick()
+                Assert.Equal({"确定删除所有数据吗？", "删除失败1条！"}, TestDb.Answered.ToArray())
+                Assert.Equal({"A1"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
+                f.Dispose()
+            End Sub)
+        Assert.Equal(0, ZhangDanShengChengDBO.GetAllTableData(TestDb.Picker(Today), TestDb.Picker(Today)).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub 账单单号编辑SavesTheRecordAndTheGridRow()
         TestDb.NewDatabase()
         AddReceipts("甲", "A1")
