@@ -311,7 +311,8 @@ Partial Public Class 账单核对
         If x1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The row is removed from the grid only after the database delete reports success, so
             ' the grid and the table stay in step.
-            If ShouJianJiLuDBO.DeleteOneDanHao(Trim(s1)) Then
+            Dim shanchu As Boolean = ShouJianJiLuDBO.DeleteOneDanHao(Trim(s1))
+            If shanchu Then
                 Me.DataGridView1.Rows.RemoveAt(xuhao)
                 Dim x2 As New 提示("删除成功！", "提示")
                 x2.ShowDialog()
