@@ -96,10 +96,13 @@ Public Class myExcel
     Public Shared Function SaveToFile(ByVal ms As MemoryStream, ByVal fileName As String)
         Dim fs As New FileStream(fileName, FileMode.Create, FileAccess.Write)
         Dim data As Byte() = ms.ToArray()
-        fs.Write(data, 0, data.Length)
-        fs.Flush()
-        fs.Close()
-        fs.Dispose()
+        Try
+            fs.Write(data, 0, data.Length)
+            fs.Flush()
+        Finally
+            fs.Close()
+            fs.Dispose()
+        End Try
         data = Nothing
     End Function
 
