@@ -93,7 +93,7 @@ Public Class 账单生成
         '进度条
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
-        If BackgroundWorker1.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy Or BackgroundWorker3.IsBusy Or BackgroundWorker4.IsBusy) Then
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "数据读取中"
             MyProgress1.GengXinWeiZhi()
@@ -157,7 +157,7 @@ Public Class 账单生成
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         BackgroundWorker3.WorkerReportsProgress = True
         BackgroundWorker3.WorkerSupportsCancellation = True
-        If BackgroundWorker3.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy Or BackgroundWorker3.IsBusy Or BackgroundWorker4.IsBusy) Then
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "数据读取中"
             MyProgress1.GengXinWeiZhi()
@@ -204,7 +204,7 @@ Public Class 账单生成
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         BackgroundWorker4.WorkerReportsProgress = True
         BackgroundWorker4.WorkerSupportsCancellation = True
-        If BackgroundWorker4.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy Or BackgroundWorker3.IsBusy Or BackgroundWorker4.IsBusy) Then
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "数据读取中"
             MyProgress1.GengXinWeiZhi()
