@@ -155,7 +155,7 @@ Partial Public Class 账单核对
         BackgroundWorker3.WorkerReportsProgress = True
         BackgroundWorker3.WorkerSupportsCancellation = True
         '运行结束
-        If BackgroundWorker3.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy Or BackgroundWorker3.IsBusy) Then
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "提示"
             '给提示更新位置
@@ -200,7 +200,7 @@ Partial Public Class 账单核对
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
         '运行结束
-        If BackgroundWorker1.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy Or BackgroundWorker3.IsBusy) Then
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "提示"
             '给提示更新位置
