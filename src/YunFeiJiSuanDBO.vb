@@ -10,18 +10,22 @@ Public Class YunFeiJiSuanDBO
         Dim myReader As OleDbDataReader = mycommand.ExecuteReader
 
         Dim i As Long = -1
-        If myReader.HasRows Then
-            While myReader.Read
-                i = i + 1
-                ReDim Preserve mystr(i)
-                mystr(i) = myReader.GetValue(0)
-            End While
+        Try
+            If myReader.HasRows Then
+                While myReader.Read
+                    i = i + 1
+                    ReDim Preserve mystr(i)
+                    mystr(i) = myReader.GetValue(0)
+                End While
+                myReader.Close()
+                Return True
+            Else
+                myReader.Close()
+                Return False
+            End If
+        Finally
             myReader.Close()
-            Return True
-        Else
-            myReader.Close()
-            Return False
-        End If
+        End Try
     End Function
 
     Public Shared Function GetOneVal(ByRef mystr As String(), ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker, ByVal tiaojianstr As String) As Boolean
@@ -33,18 +37,22 @@ Public Class YunFeiJiSuanDBO
         Dim myReader As OleDbDataReader = mycommand.ExecuteReader
 
         Dim i As Long = -1
-        If myReader.HasRows Then
-            While myReader.Read
-                i = i + 1
-                ReDim Preserve mystr(i)
-                mystr(i) = myReader.GetValue(0)
-            End While
+        Try
+            If myReader.HasRows Then
+                While myReader.Read
+                    i = i + 1
+                    ReDim Preserve mystr(i)
+                    mystr(i) = myReader.GetValue(0)
+                End While
+                myReader.Close()
+                Return True
+            Else
+                myReader.Close()
+                Return False
+            End If
+        Finally
             myReader.Close()
-            Return True
-        Else
-            myReader.Close()
-            Return False
-        End If
+        End Try
     End Function
 
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
