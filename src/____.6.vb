@@ -144,7 +144,8 @@ Public Class 运费计算
         If tishiqueren.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The grid row is removed only after the database delete reports success, which keeps
             ' the grid in step with the stored data.
-            If ShouJianJiLuDBO.DeleteOneDanHao(Trim(danhao)) Then
+            Dim shanchu As Boolean = ShouJianJiLuDBO.DeleteOneDanHao(Trim(danhao))
+            If shanchu Then
                 ' Through the bound row, with no current cell: under Mono, Rows.RemoveAt leaves the
                 ' DataTable row in place, and a current cell on a deleted row breaks the next binding.
                 Dim hang As DataRowView = Me.DataGridView1.Rows(num).DataBoundItem
