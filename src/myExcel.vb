@@ -96,10 +96,13 @@ Public Class myExcel
     Public Shared Function SaveToFile(ByVal ms As MemoryStream, ByVal fileName As String)
         Dim fs As New FileStream(fileName, FileMode.Create, FileAccess.Write)
         Dim data As Byte() = ms.ToArray()
-        fs.Write(data, 0, data.Length)
-        fs.Flush()
-        fs.Close()
-        fs.Dispose()
+        Try
+            fs.Write(data, 0, data.Length)
+            fs.Flush()
+        Finally
+            fs.Close()
+            fs.Dispose()
+        End Try
         data = Nothing
     End Function
 
@@ -160,7 +163,8 @@ Public Class myExcel
                     While rows.MoveNext()
                         Dim row = CType(rows.Current, NPOI.XSSF.UserModel.XSSFRow)
                         Dim dr = dt.NewRow()
-                        For i = 0 To row.LastCellNum - 1
+                        ' A cell past the header row has no column and is not read.
+                        For i = 0 To Math.Min(row.LastCellNum, dt.Columns.Count) - 1
                             Dim cell = CType(row.GetCell(i), NPOI.XSSF.UserModel.XSSFCell)
                             ' Missing cells are left empty in the row.
                             If cell Is Nothing Then
@@ -196,7 +200,7 @@ Public Class myExcel
                     While rows.MoveNext()
                         Dim row = CType(rows.Current, NPOI.HSSF.UserModel.HSSFRow)
                         Dim dr = dt.NewRow()
-                        For i = 0 To row.LastCellNum - 1
+                        For i = 0 To Math.Min(row.LastCellNum, dt.Columns.Count) - 1
                             Dim cell = CType(row.GetCell(i), NPOI.HSSF.UserModel.HSSFCell)
                             If cell Is Nothing Then
                                 dr(i) = Nothing
