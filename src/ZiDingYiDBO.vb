@@ -34,9 +34,9 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim tablename As String
         mysqlconnection = Db.sqlConnection
-        cmdst = cmdchaxunbykehuming + kehuming + cmdwhere1
+        cmdst = cmdchaxunbykehuming
         tablename = "tempTable"
-        GetTableData = GetDataTable(cmdst, tablename, mysqlconnection)
+        GetTableData = GetDataTable(cmdst, tablename, mysqlconnection, kehuming)
     End Function
     '根据客户名称和目的地查询
     Public Shared Function GetTableData_mudi(ByVal kehuming As String, mudidi As String) As System.Data.DataTable
@@ -44,18 +44,21 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim tablename As String
         mysqlconnection = Db.sqlConnection
-        cmdst = cmdchaxunbykehuming + kehuming + cmdand1 + mudidi + cmdwhere1
+        cmdst = cmdchaxunbykehuming + cmdand1
         tablename = "tempTable"
-        GetTableData_mudi = GetDataTable(cmdst, tablename, mysqlconnection)
+        GetTableData_mudi = GetDataTable(cmdst, tablename, mysqlconnection, kehuming, mudidi)
     End Function
 
-    Public Shared Function GetDataTable(ByVal sqlcmd As String, ByVal tablename As String, ByVal sqlConnection As OleDbConnection) As System.Data.DataTable
+    Public Shared Function GetDataTable(ByVal sqlcmd As String, ByVal tablename As String, ByVal sqlConnection As OleDbConnection, ByVal ParamArray values() As String) As System.Data.DataTable
         Dim sqlDataadapter As New OleDbDataAdapter
         Dim sqlset As New DataSet
         Dim sqltable As New DataTable
         Dim cmdst As String
         cmdst = sqlcmd
         Dim sqlcommand As OleDbCommand = New OleDbCommand(cmdst, sqlConnection)
+        For Each v As String In values
+            sqlcommand.Parameters.AddWithValue("?", v)
+        Next
         Try
 
             sqlDataadapter.SelectCommand = sqlcommand
@@ -77,8 +80,12 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
 
         mysqlConnection = Db.sqlConnection
-        cmdst = cmdchaxunone + kehuming + cmdand1 + mudidi + cmdand4 + xiabiao + cmdand5 + shangbiao + cmdwhere1
+        cmdst = cmdchaxunone + cmdand1 + cmdand4 + cmdand5
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
+        mycmd.Parameters.AddWithValue("@客户名称", kehuming)
+        mycmd.Parameters.AddWithValue("@目的地", mudidi)
+        mycmd.Parameters.AddWithValue("@下标", xiabiao)
+        mycmd.Parameters.AddWithValue("@上标", shangbiao)
         myreader = mycmd.ExecuteReader
 
         '判断是否已在数据库中
@@ -98,8 +105,9 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
 
         mysqlConnection = Db.sqlConnection
-        cmdst = cmdchaxunone + kehuming + cmdwhere1
+        cmdst = cmdchaxunone
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
+        mycmd.Parameters.AddWithValue("@客户名称", kehuming)
         myreader = mycmd.ExecuteReader
 
         '判断是否已在数据库中
@@ -165,7 +173,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim params As OleDbParameter()
 
-        cmdst = cmdxiugai + myshougong.kehuming + cmdand1 + myshougong.mudidi + cmdand4 + myshougong.xiabiao + cmdand5 + myshougong.shangbiao + cmdwhere1
+        cmdst = cmdxiugai + cmdand1 + cmdand4 + cmdand5
         params = New OleDbParameter(8) {
                     New OleDbParameter("@客户名称", SqlDbType.VarChar),
                     New OleDbParameter("@目的地", SqlDbType.VarChar),
@@ -183,6 +191,10 @@ Public Class ZiDingYiDBO
         If Not params Is Nothing Then
             mycmd.Parameters.AddRange(params)
         End If
+        mycmd.Parameters.AddWithValue("@客户名称", myshougong.kehuming)
+        mycmd.Parameters.AddWithValue("@目的地", myshougong.mudidi)
+        mycmd.Parameters.AddWithValue("@下标", myshougong.xiabiao)
+        mycmd.Parameters.AddWithValue("@上标", myshougong.shangbiao)
 
         params(0).Value = myshougong.kehuming
         params(1).Value = myshougong.mudidi
@@ -211,7 +223,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim params As OleDbParameter()
 
-        cmdst = cmdchaxunbyxuhao + myshougong.xuhao + cmdwhere1
+        cmdst = cmdchaxunbyxuhao
         params = New OleDbParameter(8) {
                     New OleDbParameter("@客户名称", SqlDbType.VarChar),
                     New OleDbParameter("@目的地", SqlDbType.VarChar),
@@ -229,6 +241,7 @@ Public Class ZiDingYiDBO
         If Not params Is Nothing Then
             mycmd.Parameters.AddRange(params)
         End If
+        mycmd.Parameters.AddWithValue("@序号", myshougong.xuhao)
 
         params(0).Value = myshougong.kehuming
         params(1).Value = myshougong.mudidi
@@ -257,10 +270,14 @@ Public Class ZiDingYiDBO
         Dim mycmd As OleDbCommand
         Dim cmdst As String
 
-        cmdst = cmddeletonedanhao + kehuming + cmdand1 + mudidi + cmdand4 + xiabiao + cmdand5 + shangbiao + cmdwhere1
+        cmdst = cmddeletonedanhao + cmdand1 + cmdand4 + cmdand5
         mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
+        mycmd.Parameters.AddWithValue("@客户名称", kehuming)
+        mycmd.Parameters.AddWithValue("@目的地", mudidi)
+        mycmd.Parameters.AddWithValue("@下标", xiabiao)
+        mycmd.Parameters.AddWithValue("@上标", shangbiao)
 
         Dim iResult As Integer = 0
         iResult = mycmd.ExecuteNonQuery
@@ -276,10 +293,11 @@ Public Class ZiDingYiDBO
         Dim mycmd As OleDbCommand
         Dim cmdst As String
 
-        cmdst = cmddeletonedanhao + kehuming + cmdwhere1
+        cmdst = cmddeletonedanhao
         mysqlConnection = Db.sqlConnection
 
         mycmd = New OleDbCommand(cmdst, mysqlConnection)
+        mycmd.Parameters.AddWithValue("@客户名称", kehuming)
 
         Dim iResult As Integer = 0
         iResult = mycmd.ExecuteNonQuery
@@ -340,8 +358,12 @@ Public Class ZiDingYiDBO
         Dim mysqlconnection As OleDbConnection
 
         mysqlconnection = Db.sqlConnection
-        sqlcmd = cmdchaxunbyzhongliang + zhongliang + cmdand2 + zhongliang + cmdand3 + jifeimingcheng + cmdand1 + mudidi + cmdwhere1
+        sqlcmd = cmdchaxunbyzhongliang + cmdand2 + cmdand3 + cmdand1
         Dim mycmd As New OleDbCommand(sqlcmd, mysqlconnection)
+        mycmd.Parameters.AddWithValue("@下标", zhongliang)
+        mycmd.Parameters.AddWithValue("@上标", zhongliang)
+        mycmd.Parameters.AddWithValue("@客户名称", jifeimingcheng)
+        mycmd.Parameters.AddWithValue("@目的地", mudidi)
         myreader = mycmd.ExecuteReader
         If myreader.Read Then
             restr1.kehuming = myreader.GetValue(0)

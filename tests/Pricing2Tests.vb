@@ -131,6 +131,18 @@ Public Class Pricing2Tests
     End Sub
 
     <Fact>
+    Public Sub ZiDingYiNameWithAnApostropheIsFoundPricedAndDeleted()
+        TestDb.NewDatabase()
+        ZiDingYiDBO.Addonedata(New ZiDingYi With {.kehuming = "O'Brien", .mudidi = "华南", .xiabiao = "0", .shangbiao = "5", .shoufei = "10", .fujiadanjia = "0"})
+        Assert.True(ZiDingYiDBO.Isnothing_kehuming("O'Brien"))
+        Assert.True(ZiDingYiDBO.Isnothing("O'Brien", "华南", "0", "5"))
+        Assert.Equal(1, ZiDingYiDBO.GetTableData_mudi("O'Brien", "华南").Rows.Count)
+        Assert.Equal("10", Fee(New KeHuXinXi().kehujijialeixingZiDingYi, "O'Brien", "", "3"))
+        Assert.True(ZiDingYiDBO.Delete("O'Brien"))
+        Assert.Equal(0, ZiDingYiDBO.GetTableData("O'Brien").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Each优惠类型ChangesTheFeeAsYunFeiJiSuanGetsIt()
         TestDb.NewDatabase()
         Dim k As New KeHuXinXi
