@@ -14,7 +14,7 @@ Public Class ShiZhongDBO
             Do While myreader.Read()
                 i = i + 1
                 ReDim Preserve mystr(i)
-                mystr(i) = myreader.GetValue(0)
+                mystr(i) = myreader.GetValue(0) & ""
             Loop
 
             myreader.Close()
@@ -242,13 +242,13 @@ Public Class ShiZhongDBO
         Dim mycommand As OleDbCommand = New OleDbCommand("select [客户名称],[目的地],[金额],[估定价],[最低收费]  from 时效件 where (客户名称='" + Replace(jifeimingcheng, "'", "''") + "'AND [目的地]='" + Replace(mudidi, "'", "''") + "') ", sqlConnection)
         Dim myreader As OleDbDataReader = mycommand.ExecuteReader()
         Dim myshizhong As New ShiZhong
-        ' If no rate is found, the new ShiZhong is returned with its fields unset. Only the
-        ' minimum charge has a fallback.
+        ' If no rate is found, the new ShiZhong is returned with its fields unset. An empty cell
+        ' reads as "", the minimum charge as "0".
         If myreader.Read() Then
-            myshizhong.kehuming = myreader.GetValue(0)
-            myshizhong.mudidi = myreader.GetValue(1)
-            myshizhong.jine = myreader.GetValue(2)
-            myshizhong.gudingjie = myreader.GetValue(3)
+            myshizhong.kehuming = myreader.GetValue(0) & ""
+            myshizhong.mudidi = myreader.GetValue(1) & ""
+            myshizhong.jine = myreader.GetValue(2) & ""
+            myshizhong.gudingjie = myreader.GetValue(3) & ""
             Try
                 myshizhong.zuidingshoufei = myreader.GetValue(4)
             Catch ex As Exception

@@ -121,6 +121,13 @@ Public Class PricingOneTests
     End Sub
 
     <Fact>
+    Public Sub 实重计价表FeeOfARowWithEmptyCells()
+        TestDb.NewDatabase()
+        ShiZhongDBO.Addonedata(New ShiZhong With {.kehuming = "模板A", .mudidi = "华东", .jine = "3", .gudingjie = Nothing, .zuidingshoufei = Nothing})
+        Assert.Equal("6", ShiZhongDBO.JiSuanFeiYong("2", "华东", "模板A"))
+    End Sub
+
+    <Fact>
     Public Sub 首重续重计价表AndTemplateAddEditDeleteAndMakeTemplate()
         TestDb.NewDatabase()
         Run(Of 首重续重计价模板)(Sub(m As 首重续重计价模板)
