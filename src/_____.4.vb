@@ -14,6 +14,7 @@ Public Class 实重计价表
     Private strMuDiDi() As String
     Private strMuBanMingCheng() As String
     Private KeYiZhiXing(2) As Boolean
+    Private DaoRuZhong As Boolean
     Private Sub 实重计价表_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Form1.shizhongjijiabiao_mdi = False
 
@@ -98,6 +99,8 @@ Public Class 实重计价表
     End Sub
 
     Private Sub JuBuChuLiShuJu2(ByVal dt As DataTable, ByVal e As System.EventArgs)
+        ' While an import reads its rows from the grid, a load that comes meanwhile is skipped.
+        If DaoRuZhong Then Exit Sub
         DataGridView1.DataSource = dt
         Label4.Text = "共计" & DataGridView1.RowCount - 1
     End Sub
@@ -353,8 +356,9 @@ Public Class 实重计价表
     Private Sub DataGridView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragDrop
         Dim obj As Object = e.Data.GetData(DataFormats.FileDrop, False)
         Dim Filename() As String = obj
-        ' When several files are dropped, the drop is ignored without any message.
-        If Filename.Length > 1 Then
+        ' When several files are dropped, or a file while an import is running, the drop is ignored
+        ' without any message.
+        If Filename.Length > 1 Or DaoRuZhong Then
             Exit Sub
         Else
             ' The grid is the staging area: imported rows are read back from DataGridView1 through
@@ -382,6 +386,7 @@ Public Class 实重计价表
                         MyProgress1.Visible = True
 
                         Dim AllCount As Long = DataGridView1.RowCount - 1
+                        DaoRuZhong = True
                         ' The loop runs from 0 to RowCount - 1 inclusive, so every grid row is
                         ' read. For example, RowCount 5 gives AllCount 4 and reads rows 0 to 4.
                         ' Rows whose customer name comes back blank are skipped below.
@@ -389,7 +394,7 @@ Public Class 实重计价表
 
                             ' DoEvents keeps the progress overlay repainting because this loop
                             ' runs on the UI thread. It also lets clicks and other handlers run in
-                            ' the middle of the import.
+                            ' the middle of the import; DaoRuZhong keeps them from replacing the grid.
                             Application.DoEvents()
                             MyProgress1.SetJinDu(i, AllCount)
                             Dim customer As ShiZhong = New ShiZhong
@@ -410,6 +415,7 @@ Public Class 实重计价表
 
                             End If
                         Next
+                        DaoRuZhong = False
                         MyProgress1.Visible = False
                         BackgroundWorker1.WorkerReportsProgress = True
                         BackgroundWorker1.WorkerSupportsCancellation = True

@@ -121,6 +121,41 @@ Public Class PricingOneTests
     End Sub
 
     <Fact>
+    Public Sub 实重计价表ImportKeepsEveryRowWhenACustomerIsClickedMeanwhile()
+        TestDb.NewDatabase()
+        ShiZhongDBO.Addonedata(New ShiZhong With {.kehuming = "模板A", .mudidi = "华东", .jine = "1"})
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim wb As New NPOI.XSSF.UserModel.XSSFWorkbook()
+        Dim sh = wb.CreateSheet("Sheet1")
+        For r = 0 To 300
+            Dim v = If(r = 0, {"序号", "客户名称", "目的地", "基本价格", "固定价格", "最低收费"}, {CStr(r), "模板B", "地" & r, "1", "0", "0"})
+            Dim row = sh.CreateRow(r)
+            For c = 0 To 5
+                row.CreateCell(c).SetCellValue(v(c))
+            Next
+        Next
+        Using fs As New IO.FileStream(path, IO.FileMode.Create)
+            wb.Write(fs)
+        End Using
+        Run(Of 实重计价表)(Sub(f As 实重计价表)
+                              TestDb.WaitFor(Function() f.ListView1.Items.Count = 1)
+                              ' Once the import has written its first row, the user clicks 模板A in the list.
+                              Dim t As New Timer With {.Interval = 20}
+                              AddHandler t.Tick, Sub()
+                                                     If Not ShiZhongDBO.Isnothing_kehuming("模板B") Then Exit Sub
+                                                     t.Stop()
+                                                     f.ListView1.Items(0).Selected = True
+                                                     GetType(ListView).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ListView1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                                                 End Sub
+                              t.Start()
+                              Dim data As New DataObject(DataFormats.FileDrop, {path})
+                              GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DataGridView1, {New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+                              TestDb.WaitFor(Function() Not t.Enabled AndAlso Not f.BackgroundWorker2.IsBusy)
+                          End Sub)
+        Assert.Equal(300, ShiZhongDBO.GetTableData("模板B").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub 实重计价表FeeOfARowWithEmptyCells()
         TestDb.NewDatabase()
         ShiZhongDBO.Addonedata(New ShiZhong With {.kehuming = "模板A", .mudidi = "华东", .jine = "3", .gudingjie = Nothing, .zuidingshoufei = Nothing})
