@@ -445,8 +445,8 @@ Public Class 实重计价表
 
     Private Sub DataGridView1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-            ' Move only sets the drag cursor. The dropped file itself is only read.
-            e.Effect = DragDropEffects.Move
+            ' The dropped file is only read, so it is a copy.
+            e.Effect = DragDropEffects.Copy
         Else
             e.Effect = DragDropEffects.None
         End If
