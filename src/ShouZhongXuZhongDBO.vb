@@ -297,8 +297,9 @@ Public Class ShouZhongXuZhongDBO
         ' The first-weight price is always charged once, even when the weight is at or below the
         ' first weight.
         myjine = 1
-        ' This branch handles an excess over the first weight that is larger than one step.
-        If zhongliang - mshouzhongzhi > mxuzhongzhi Then
+        ' This branch handles an excess over the first weight that is larger than one step. With no
+        ' step weight (no rate row) it is skipped, so no division by zero makes the fee NaN.
+        If mxuzhongzhi > 0 And zhongliang - mshouzhongzhi > mxuzhongzhi Then
             ' Both sides are scaled by 1000 before Mod so the whole-multiple test works on
             ' thousandths rather than small fractions. On a whole multiple only the full steps are
             ' charged.
@@ -389,7 +390,7 @@ Public Class ShouZhongXuZhongDBO
         mxifenzhongliang = Val(shouzhong.xifenzhongliang)
         mxifenjine = Val(shouzhong.xifenjine)
         myjine = 1
-        If zhongliang - mshouzhongzhi > mxuzhongzhi Then
+        If mxuzhongzhi > 0 And zhongliang - mshouzhongzhi > mxuzhongzhi Then
             If ((zhongliang - mshouzhongzhi) * 1000 Mod (mxuzhongzhi * 1000)) = 0 Then
                 mybuchangzhong = Fix((zhongliang - mshouzhongzhi) / mxuzhongzhi)
             Else
