@@ -387,6 +387,7 @@ Public Class 实重计价表
 
                         Dim AllCount As Long = DataGridView1.RowCount - 1
                         DaoRuZhong = True
+                        Try
                         ' The loop runs from 0 to RowCount - 1 inclusive, so every grid row is
                         ' read. For example, RowCount 5 gives AllCount 4 and reads rows 0 to 4.
                         ' Rows whose customer name comes back blank are skipped below.
@@ -415,7 +416,9 @@ Public Class 实重计价表
 
                             End If
                         Next
-                        DaoRuZhong = False
+                        Finally
+                            DaoRuZhong = False
+                        End Try
                         MyProgress1.Visible = False
                         BackgroundWorker1.WorkerReportsProgress = True
                         BackgroundWorker1.WorkerSupportsCancellation = True
