@@ -1,6 +1,7 @@
 Public Class 自定义计价表
     Private strKehuMingCheng(), strMuDiDi(), strMuBanMingCheng() As String
     Private CurrName_customer, CurrMuDi As String
+    Private DaoRuZhong As Boolean
 
     Private Sub 自定义计价表_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Form1.zidingyijijiabiao_mdi = False
@@ -64,6 +65,8 @@ Public Class 自定义计价表
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
+        ' While an import reads its rows from the grid, a load that comes meanwhile is skipped.
+        If DaoRuZhong Then Exit Sub
         MyProgress1.Visible = False
         DataGridView1.DataSource = e.Result
         Label4.Text = "共计" & DataGridView1.RowCount
@@ -168,12 +171,12 @@ Public Class 自定义计价表
 
 #Region "Excel文档的导入"
     Private Sub DataGridView1_DragEnter(sender As Object, e As DragEventArgs) Handles DataGridView1.DragEnter
-        e.Effect = If(e.Data.GetDataPresent(DataFormats.FileDrop), DragDropEffects.Move, DragDropEffects.None)
+        e.Effect = If(e.Data.GetDataPresent(DataFormats.FileDrop), DragDropEffects.Copy, DragDropEffects.None)
     End Sub
 
     Private Sub DataGridView1_DragDrop(sender As Object, e As DragEventArgs) Handles DataGridView1.DragDrop
         Dim Filename() As String = e.Data.GetData(DataFormats.FileDrop, False)
-        If Filename.Length > 1 OrElse Not myExcel.DaoRuExcel(DataGridView1, Filename(0)) Then Exit Sub
+        If Filename.Length > 1 OrElse DaoRuZhong OrElse Not myExcel.DaoRuExcel(DataGridView1, Filename(0)) Then Exit Sub
         Label4.Text = "共计" & DataGridView1.RowCount
         If New 确认提示("导入信息成功，正在加入进数据库，是否覆盖原有记录？").ShowDialog() = DialogResult.OK Then
             If Not ExcelToDatabase() Then
@@ -186,19 +189,24 @@ Public Class 自定义计价表
                 MyProgress1.GengXinWeiZhi()
                 MyProgress1.Visible = True
                 Dim AllCount As Long = DataGridView1.RowCount - 1
-                For i As Long = 0 To AllCount
-                    Application.DoEvents()
-                    MyProgress1.SetJinDu(i, AllCount)
-                    Dim c As ZiDingYi = GetCustomer(i)
-                    MyProgress1.SetNeiRong = "正在导入客户 - " & c.kehuming & " - 到 " & c.mudidi & " ，第 " & i & "条，共计" & AllCount
-                    If c.kehuming <> "" Then
-                        If ZiDingYiDBO.Isnothing(c.kehuming, c.mudidi, c.xiabiao, c.shangbiao) Then
-                            ZiDingYiDBO.Editonedata(c)
-                        Else
-                            ZiDingYiDBO.Addonedata(c)
+                DaoRuZhong = True
+                Try
+                    For i As Long = 0 To AllCount
+                        Application.DoEvents()
+                        MyProgress1.SetJinDu(i, AllCount)
+                        Dim c As ZiDingYi = GetCustomer(i)
+                        MyProgress1.SetNeiRong = "正在导入客户 - " & c.kehuming & " - 到 " & c.mudidi & " ，第 " & i & "条，共计" & AllCount
+                        If c.kehuming <> "" Then
+                            If ZiDingYiDBO.Isnothing(c.kehuming, c.mudidi, c.xiabiao, c.shangbiao) Then
+                                ZiDingYiDBO.Editonedata(c)
+                            Else
+                                ZiDingYiDBO.Addonedata(c)
+                            End If
                         End If
-                    End If
-                Next
+                    Next
+                Finally
+                    DaoRuZhong = False
+                End Try
                 MyProgress1.Visible = False
                 LieBiao()
                 Call New 提示("导入数据信息完毕.").ShowDialog()
