@@ -388,34 +388,34 @@ Public Class 实重计价表
                         Dim AllCount As Long = DataGridView1.RowCount - 1
                         DaoRuZhong = True
                         Try
-                        ' The loop runs from 0 to RowCount - 1 inclusive, so every grid row is
-                        ' read. For example, RowCount 5 gives AllCount 4 and reads rows 0 to 4.
-                        ' Rows whose customer name comes back blank are skipped below.
-                        For i As Long = 0 To AllCount
+                            ' The loop runs from 0 to RowCount - 1 inclusive, so every grid row is
+                            ' read. For example, RowCount 5 gives AllCount 4 and reads rows 0 to 4.
+                            ' Rows whose customer name comes back blank are skipped below.
+                            For i As Long = 0 To AllCount
 
-                            ' DoEvents keeps the progress overlay repainting because this loop
-                            ' runs on the UI thread. It also lets clicks and other handlers run in
-                            ' the middle of the import; DaoRuZhong keeps them from replacing the grid.
-                            Application.DoEvents()
-                            MyProgress1.SetJinDu(i, AllCount)
-                            Dim customer As ShiZhong = New ShiZhong
+                                ' DoEvents keeps the progress overlay repainting because this loop
+                                ' runs on the UI thread. It also lets clicks and other handlers run in
+                                ' the middle of the import; DaoRuZhong keeps them from replacing the grid.
+                                Application.DoEvents()
+                                MyProgress1.SetJinDu(i, AllCount)
+                                Dim customer As ShiZhong = New ShiZhong
 
-                            customer = GetCustomer(i)
-                            MyProgress1.SetNeiRong = "正在导入客户 - " & customer.kehuming & " - 到 " & customer.mudidi & " ，第 " & i & "条，共计" & AllCount
+                                customer = GetCustomer(i)
+                                MyProgress1.SetNeiRong = "正在导入客户 - " & customer.kehuming & " - 到 " & customer.mudidi & " ，第 " & i & "条，共计" & AllCount
 
-                            If customer.kehuming <> "" Then
-                                ' An existing customer and destination pair is overwritten with
-                                ' the sheet's values; any other pair is added. Nothing from the
-                                ' grid is written unless the user confirmed the overwrite dialog
-                                ' above.
-                                If ShiZhongDBO.Isnothing(customer.kehuming, customer.mudidi) Then
-                                    ShiZhongDBO.Editonedata(customer)
-                                Else
-                                    ShiZhongDBO.Addonedata(customer)
+                                If customer.kehuming <> "" Then
+                                    ' An existing customer and destination pair is overwritten with
+                                    ' the sheet's values; any other pair is added. Nothing from the
+                                    ' grid is written unless the user confirmed the overwrite dialog
+                                    ' above.
+                                    If ShiZhongDBO.Isnothing(customer.kehuming, customer.mudidi) Then
+                                        ShiZhongDBO.Editonedata(customer)
+                                    Else
+                                        ShiZhongDBO.Addonedata(customer)
+                                    End If
+
                                 End If
-
-                            End If
-                        Next
+                            Next
                         Finally
                             DaoRuZhong = False
                         End Try
