@@ -201,27 +201,30 @@ Public Class YouHuiDBO
         Dim LResultReader As OleDb.OleDbDataReader = objCommand.ExecuteReader
         Dim i As Long = -1
         If LResultReader.HasRows = True Then
-            While LResultReader.Read() '读取当前记录（行）
-                Dim myyouhui As New YouHui
-                myyouhui.mudidi = LResultReader.GetValue(0) '''具体的列结果
-                myyouhui.xiabiao = LResultReader.GetValue(1) '''具体的列结果
-                myyouhui.shangbiao = LResultReader.GetValue(2) '''具体的列结果
-                myyouhui.youhuileixing = youhuileixing
-                myyouhui.youhuizhi = LResultReader.GetValue(4) '''具体的列结果
-                myyouhui.kehuming = kehuming
-                If youhuileixing = "首重续重" Then
-                    Dim jssz As String = ShouZhongXuZhongDBO.GetShouZhong(kehuming, myyouhui.mudidi)
-                    If Val(jssz) > 0 Then     '若首重存在，则用现在的首重覆盖老的优惠值，目的是为了保留老的续重折扣
-                        myyouhui.youhuizhi = jssz
+            Try
+                While LResultReader.Read() '读取当前记录（行）
+                    Dim myyouhui As New YouHui
+                    myyouhui.mudidi = LResultReader.GetValue(0) '''具体的列结果
+                    myyouhui.xiabiao = LResultReader.GetValue(1) '''具体的列结果
+                    myyouhui.shangbiao = LResultReader.GetValue(2) '''具体的列结果
+                    myyouhui.youhuileixing = youhuileixing
+                    myyouhui.youhuizhi = LResultReader.GetValue(4) '''具体的列结果
+                    myyouhui.kehuming = kehuming
+                    If youhuileixing = "首重续重" Then
+                        Dim jssz As String = ShouZhongXuZhongDBO.GetShouZhong(kehuming, myyouhui.mudidi)
+                        If Val(jssz) > 0 Then     '若首重存在，则用现在的首重覆盖老的优惠值，目的是为了保留老的续重折扣
+                            myyouhui.youhuizhi = jssz
+                        End If
                     End If
-                End If
-                If Isnothing(myyouhui.kehuming, myyouhui.mudidi, myyouhui.xiabiao, myyouhui.shangbiao) = True Then
-                    Editonedata(myyouhui)
-                Else
-                    Addonedata(myyouhui)
-                End If
-            End While
-            LResultReader.Close()
+                    If Isnothing(myyouhui.kehuming, myyouhui.mudidi, myyouhui.xiabiao, myyouhui.shangbiao) = True Then
+                        Editonedata(myyouhui)
+                    Else
+                        Addonedata(myyouhui)
+                    End If
+                End While
+            Finally
+                LResultReader.Close()
+            End Try
             Return True
         Else
             LResultReader.Close()
