@@ -322,27 +322,30 @@ Public Class ZiDingYiDBO
         m = -1
 
         If myreader.HasRows Then
-            While myreader.Read
-                Dim myziding As New ZiDingYi
-                myziding.mudidi = myreader.GetValue(0)
-                myziding.xiabiao = myreader.GetValue(1)
-                myziding.shangbiao = myreader.GetValue(2)
-                myziding.shoufei = myreader.GetValue(3)
-                myziding.dizengdian = myreader.GetValue(4)
-                myziding.dizengliang = myreader.GetValue(5)
-                myziding.dizengjiage = myreader.GetValue(6)
-                myziding.fujiadanjia = myreader.GetValue(7)
-                myziding.kehuming = kehuming
-                If Isnothing(myziding.kehuming, myziding.mudidi, myziding.xiabiao, myziding.shangbiao) Then
-                    '修改
-                    Editonedata(myziding)
-                Else
-                    '添加
-                    Addonedata(myziding)
-                End If
+            Try
+                While myreader.Read
+                    Dim myziding As New ZiDingYi
+                    myziding.mudidi = myreader.GetValue(0)
+                    myziding.xiabiao = myreader.GetValue(1)
+                    myziding.shangbiao = myreader.GetValue(2)
+                    myziding.shoufei = myreader.GetValue(3)
+                    myziding.dizengdian = myreader.GetValue(4)
+                    myziding.dizengliang = myreader.GetValue(5)
+                    myziding.dizengjiage = myreader.GetValue(6)
+                    myziding.fujiadanjia = myreader.GetValue(7)
+                    myziding.kehuming = kehuming
+                    If Isnothing(myziding.kehuming, myziding.mudidi, myziding.xiabiao, myziding.shangbiao) Then
+                        '修改
+                        Editonedata(myziding)
+                    Else
+                        '添加
+                        Addonedata(myziding)
+                    End If
 
-            End While
-            myreader.Close()
+                End While
+            Finally
+                myreader.Close()
+            End Try
             Return True
         Else
             myreader.Close()
