@@ -17,10 +17,8 @@ Public Class YunFeiJiSuanDBO
                     ReDim Preserve mystr(i)
                     mystr(i) = myReader.GetValue(0)
                 End While
-                myReader.Close()
                 Return True
             Else
-                myReader.Close()
                 Return False
             End If
         Finally
@@ -44,10 +42,8 @@ Public Class YunFeiJiSuanDBO
                     ReDim Preserve mystr(i)
                     mystr(i) = myReader.GetValue(0)
                 End While
-                myReader.Close()
                 Return True
             Else
-                myReader.Close()
                 Return False
             End If
         Finally
