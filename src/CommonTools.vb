@@ -8,7 +8,6 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.HSSF.Util
 Imports NPOI.XSSF.Model
 
-Namespace Global.wsoxf3lFMbeSCpe7Pn
 Module CommonTools
     Public InputPassword As String
     Public BoardSerial As String
@@ -479,4 +478,3 @@ ExportFailed:
     End Sub
 
 End Module
-End Namespace
