@@ -19,7 +19,7 @@ Public Class 实重计价表
         Form1.shizhongjijiabiao_mdi = False
 
     End Sub
-    Private Sub Form3_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub 实重计价表_Load(sender As Object, e As EventArgs) Handles Me.Load
         MyProgress1.Setobject(Panel4)
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
@@ -481,7 +481,7 @@ Public Class 实重计价表
 #End Region
 
 #Region "调整大小"
-    Private Sub Form3_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub 实重计价表_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         MyProgress1.GengXinWeiZhi()
     End Sub
 #End Region

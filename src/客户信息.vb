@@ -7,7 +7,7 @@ Imports System.ComponentModel
 Public Class 客户信息
     Dim mingcheng() As String
     Dim ismingcheng As Boolean
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub 客户信息_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
         ' RunWorkerAsync throws while the worker is busy, so a request made during a load is

@@ -8,10 +8,10 @@ Partial Public Class 账单核对
 
     Dim BoolTiaoJian As Boolean = False
 
-    Private Sub Form5_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub 账单核对_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Form1.zhangdanhedui_mdi = False
     End Sub
-    Private Sub Form5_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub 账单核对_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         '给进度条赋值
         MyProgress1.Setobject(Panel3)
 
@@ -498,7 +498,7 @@ Partial Public Class 账单核对
 
     End Sub
 
-    Private Sub Form5_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub 账单核对_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         ' Moves the progress prompt to its updated position whenever the form changes size.
         MyProgress1.GengXinWeiZhi()
     End Sub

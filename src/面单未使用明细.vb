@@ -127,7 +127,7 @@ Public Class 面单未使用明细
         End If
     End Sub
 
-    Private Sub MingDanBiao_KuWei_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub 面单未使用明细_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         MyProgress1.GengXinWeiZhi()
     End Sub
 End Class
