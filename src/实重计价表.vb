@@ -489,15 +489,15 @@ Public Class 实重计价表
 #Region "限制输入"
 
     Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
-        ' Only digits, backspace (8) and the period (46) get through. A second period, a leading
+        ' Only digits, backspace and the period get through. A second period, a leading
         ' period and a second "0" after a lone "0" are blocked. Because the check looks at the
         ' whole text and not the caret position, "05" is still accepted. Pasting is not seen by
         ' KeyPress; the designer turns shortcuts off for these boxes.
-        If Char.IsDigit(e.KeyChar) Or e.KeyChar = Chr(8) Or e.KeyChar = Chr(46) Then
-            If e.KeyChar = Chr(46) And InStr(TextBox3.Text, Chr(46)) > 0 Then
+        If Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c Then
+            If e.KeyChar = "."c And InStr(TextBox3.Text, ".") > 0 Then
                 e.Handled = True
             Else
-                If e.KeyChar = Chr(46) Then
+                If e.KeyChar = "."c Then
                     If TextBox3.Text.Length > 0 Then
                         e.Handled = False
                     Else
@@ -518,11 +518,11 @@ Public Class 实重计价表
     ''' Same rules as TextBox3.
     ''' </summary>
     Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
-        If Char.IsDigit(e.KeyChar) Or e.KeyChar = Chr(8) Or e.KeyChar = Chr(46) Then
-            If e.KeyChar = Chr(46) And InStr(TextBox4.Text, Chr(46)) > 0 Then
+        If Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c Then
+            If e.KeyChar = "."c And InStr(TextBox4.Text, ".") > 0 Then
                 e.Handled = True
             Else
-                If e.KeyChar = Chr(46) Then
+                If e.KeyChar = "."c Then
                     If TextBox4.Text.Length > 0 Then
                         e.Handled = False
                     Else
@@ -542,11 +542,11 @@ Public Class 实重计价表
     ''' Same rules as TextBox3.
     ''' </summary>
     Private Sub TextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
-        If Char.IsDigit(e.KeyChar) Or e.KeyChar = Chr(8) Or e.KeyChar = Chr(46) Then
-            If e.KeyChar = Chr(46) And InStr(TextBox5.Text, Chr(46)) > 0 Then
+        If Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c Then
+            If e.KeyChar = "."c And InStr(TextBox5.Text, ".") > 0 Then
                 e.Handled = True
             Else
-                If e.KeyChar = Chr(46) Then
+                If e.KeyChar = "."c Then
                     If TextBox5.Text.Length > 0 Then
                         e.Handled = False
                     Else

@@ -156,15 +156,14 @@ Public Class 客户月结款修改
     End Sub
 
     Private Sub TextBox7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox7.KeyPress
-        ' Keys.Back is backspace and ChrW(Keys.Delete) is character 46, the period. So only
-        ' digits, backspace and one decimal point get through, and pasting is off through
+        ' Only digits, backspace and one decimal point get through, and pasting is off through
         ' ShortcutsEnabled = False.
-        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(Keys.Back) Or e.KeyChar = ChrW(Keys.Delete)) Then '如果输入的是数字则执行。否则只能输入数字。  '
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(Keys.Back) Or e.KeyChar = "."c) Then '如果输入的是数字则执行。否则只能输入数字。  '
             ' The whole text is checked, not the caret position, so a second period is refused
             ' anywhere in the box.
-            If e.KeyChar = ChrW(Keys.Delete) And InStr(Me.TextBox7.Text, ChrW(Keys.Delete)) > 0 Then '如果已经存在一个小数点则不执行任何操作，否则将小数点添加到文本框中。 
+            If e.KeyChar = "."c And InStr(Me.TextBox7.Text, ".") > 0 Then '如果已经存在一个小数点则不执行任何操作，否则将小数点添加到文本框中。 
                 e.Handled = True
-            ElseIf e.KeyChar = ChrW(Keys.Delete) Then '如果该字符是小数点，并且第一位是数字则执行 
+            ElseIf e.KeyChar = "."c Then '如果该字符是小数点，并且第一位是数字则执行 
                 ' A period is refused in an empty box, so the value cannot start with one.
                 If (Me.TextBox7.Text.Length > 0) Then
                     e.Handled = False
@@ -185,10 +184,10 @@ Public Class 客户月结款修改
 
     Private Sub TextBox8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox8.KeyPress
         ' Same rules as TextBox7_KeyPress.
-        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(Keys.Back) Or e.KeyChar = ChrW(Keys.Delete)) Then '如果输入的是数字则执行。否则只能输入数字。  '
-            If e.KeyChar = ChrW(Keys.Delete) And InStr(Me.TextBox8.Text, ChrW(Keys.Delete)) > 0 Then '如果已经存在一个小数点则不执行任何操作，否则将小数点添加到文本框中。 
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(Keys.Back) Or e.KeyChar = "."c) Then '如果输入的是数字则执行。否则只能输入数字。  '
+            If e.KeyChar = "."c And InStr(Me.TextBox8.Text, ".") > 0 Then '如果已经存在一个小数点则不执行任何操作，否则将小数点添加到文本框中。 
                 e.Handled = True
-            ElseIf e.KeyChar = ChrW(Keys.Delete) Then '如果该字符是小数点，并且第一位是数字则执行 
+            ElseIf e.KeyChar = "."c Then '如果该字符是小数点，并且第一位是数字则执行 
                 If (Me.TextBox8.Text.Length > 0) Then
                     e.Handled = False
                 Else
@@ -206,10 +205,10 @@ Public Class 客户月结款修改
 
     Private Sub TextBox13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress
         ' Same rules as TextBox7_KeyPress.
-        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(Keys.Back) Or e.KeyChar = ChrW(Keys.Delete)) Then '如果输入的是数字则执行。否则只能输入数字。  '
-            If e.KeyChar = ChrW(Keys.Delete) And InStr(Me.TextBox13.Text, ChrW(Keys.Delete)) > 0 Then '如果已经存在一个小数点则不执行任何操作，否则将小数点添加到文本框中。 
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(Keys.Back) Or e.KeyChar = "."c) Then '如果输入的是数字则执行。否则只能输入数字。  '
+            If e.KeyChar = "."c And InStr(Me.TextBox13.Text, ".") > 0 Then '如果已经存在一个小数点则不执行任何操作，否则将小数点添加到文本框中。 
                 e.Handled = True
-            ElseIf e.KeyChar = ChrW(Keys.Delete) Then '如果该字符是小数点，并且第一位是数字则执行 
+            ElseIf e.KeyChar = "."c Then '如果该字符是小数点，并且第一位是数字则执行 
                 If (Me.TextBox13.Text.Length > 0) Then
                     e.Handled = False
                 Else

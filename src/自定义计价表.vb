@@ -231,10 +231,10 @@ Public Class 自定义计价表
     '限制输入：数字、退格和一个小数点
     Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress
         Dim t As String = sender.Text
-        If Char.IsDigit(e.KeyChar) Or e.KeyChar = Chr(8) Then
+        If Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Then
             e.Handled = t = "0" And e.KeyChar = "0"
         Else
-            e.Handled = Not (e.KeyChar = Chr(46) And t.Length > 0 And InStr(t, Chr(46)) = 0)
+            e.Handled = Not (e.KeyChar = "."c And t.Length > 0 And InStr(t, ".") = 0)
         End If
     End Sub
 End Class

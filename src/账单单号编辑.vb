@@ -190,7 +190,7 @@ Public Class 账单单号编辑
         ' Accepts digits, backspace and a single dot. A dot may not come first, and a second 0 is
         ' refused when the text is exactly "0". Paste is blocked because ShortcutsEnabled is
         ' False.
-        If Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = Keys.Back Or e.KeyChar = "." Then
+        If Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "." Then
 
             If e.KeyChar = "." And InStr(TextBox7.Text, ".") > 0 Then
                 e.Handled = True
@@ -217,7 +217,7 @@ Public Class 账单单号编辑
     Private Sub TextBox6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
 
         ' Same input rules as the amount box.
-        If Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = Keys.Back Or e.KeyChar = "." Then
+        If Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "." Then
             If e.KeyChar = "." And InStr(TextBox6.Text, ".") > 0 Then
                 e.Handled = True
                 Return

@@ -213,7 +213,7 @@ Partial Public Class 账单核对
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        TextBox1_KeyPress(TextBox1, New KeyPressEventArgs(Chr(13)))
+        TextBox1_KeyPress(TextBox1, New KeyPressEventArgs(ControlChars.Cr))
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
@@ -479,8 +479,8 @@ Partial Public Class 账单核对
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        ' Chr(13) is the Enter key. Any other key just types into the box.
-        If e.KeyChar = Chr(13) Then
+        ' ControlChars.Cr is the Enter key. Any other key just types into the box.
+        If e.KeyChar = ControlChars.Cr Then
             BackgroundWorker4.WorkerReportsProgress = True
             BackgroundWorker4.WorkerSupportsCancellation = True
             If BackgroundWorker4.IsBusy <> True Then

@@ -71,7 +71,7 @@ Public Class 首重续重计价模板
 
     Private Sub ShuZi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress
         Dim t As String = sender.Text
-        e.Handled = Not (Char.IsDigit(e.KeyChar) Or e.KeyChar = Chr(8) Or (e.KeyChar = "." And t <> "" And InStr(t, ".") = 0))
+        e.Handled = Not (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or (e.KeyChar = "." And t <> "" And InStr(t, ".") = 0))
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
