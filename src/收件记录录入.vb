@@ -41,14 +41,14 @@ Public Class 收件记录录入
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf FUNC3), ShouJianJiLuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), ShouJianJiLuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         MyProgress1.Visible = False
     End Sub
 
-    Private Sub FUNC3(ByVal _datatable As DataTable, ByVal e As EventArgs)
+    Private Sub ShowTableData(ByVal _datatable As DataTable, ByVal e As EventArgs)
         DataGridView1.DataSource = _datatable
         Label4.Text = "总行数：" & DataGridView1.RowCount
     End Sub

@@ -28,7 +28,7 @@ Public Class 账单导出
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         youkehu = ZhangDanDaoChuDBO.GetOneVal(kehuming, DateTimePicker2, DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -43,7 +43,7 @@ Public Class 账单导出
         MyProgress1.Visible = False
     End Sub
 
-    Private Sub FillEmpTable(ByVal table As System.Data.DataTable, ByVal a1 As System.EventArgs)
+    Private Sub ShowTableData(ByVal table As System.Data.DataTable, ByVal e As System.EventArgs)
         DataGridView1.DataSource = table
         Label4.Text = "共有数据：" & DataGridView1.RowCount - 1
     End Sub
@@ -60,7 +60,7 @@ Public Class 账单导出
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, dangqiankehu), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, dangqiankehu), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
@@ -96,7 +96,7 @@ Public Class 账单导出
             dangqiankehu = ListView1.Items(i).Text
             MyProgress1.SetJinDu(i, zongshu)
             MyProgress1.SetNeiRong = "正在导出：" & dangqiankehu & "  " & i + 1 & "/" & zongshu
-            FillEmpTable(ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, dangqiankehu), Nothing)
+            ShowTableData(ZhangDanDaoChuDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, dangqiankehu), Nothing)
             myExcel.DaoChuExcel_Path(DataGridView1, IO.Path.Combine(mulu, dangqiankehu & kuozhan))
         Next
         MyProgress1.Visible = False

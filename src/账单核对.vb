@@ -38,7 +38,7 @@ Partial Public Class 账单核对
     '开始将账单data表显示在DataGridView1
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         CunZaiBiaoMingBoolean = ZhangDanHeDuiDBO.GetOneVal(CunZaiBiaoMing, DateTimePicker2, DateTimePicker3)
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     '结束将账单data表显示在DataGridView1
@@ -60,7 +60,7 @@ Partial Public Class 账单核对
     ''' Invoke runs this on the UI thread and passes the DataTable as the first argument, so the
     ''' grid is always bound from the thread that owns it.
     ''' </summary>
-    Private Sub FillEmpTable(ByVal table As System.Data.DataTable, ByVal a1 As System.EventArgs)
+    Private Sub ShowTableData(ByVal table As System.Data.DataTable, ByVal e As System.EventArgs)
         Me.DataGridView1.DataSource = table
         ' Shows RowCount minus one. The delete-all check in Button2_Click uses the same "RowCount
         ' - 1 > 0" rule, so both must change together.
@@ -94,9 +94,9 @@ Partial Public Class 账单核对
         ' Clicking a customer therefore narrows whichever query ran last, by condition or by date
         ' only.
         If BoolTiaoJian Then
-            Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian, ChaXunNeiRong), EventArgs.Empty)
+            Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian, ChaXunNeiRong), EventArgs.Empty)
         Else
-            Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, ChaXunNeiRong), EventArgs.Empty)
+            Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, ChaXunNeiRong), EventArgs.Empty)
         End If
     End Sub
 
@@ -173,7 +173,7 @@ Partial Public Class 账单核对
     '开始将按照条件查询账单data表，并显示在DataGridView1
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         CunZaiBiaoMingBoolean = ZhangDanHeDuiDBO.GetOneVal(CunZaiBiaoMing, DateTimePicker2, DateTimePicker3, ChaXunTiaoJian)
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian), EventArgs.Empty)
     End Sub
 
     '结束将按照条件查询账单data表，并显示在DataGridView1
@@ -272,7 +272,7 @@ Partial Public Class 账单核对
     End Sub
     '开始将按照单号查询账单data表，并显示在DataGridView1
     Private Sub BackgroundWorker4_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
-        Me.Invoke(New EventHandler(AddressOf FillEmpTable), ZhangDanHeDuiDBO.GetAllTableData_danhao(ChaXunDanHao), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanHeDuiDBO.GetAllTableData_danhao(ChaXunDanHao), EventArgs.Empty)
     End Sub
 
     '结束将按照单号查询账单data表，并显示在DataGridView1

@@ -43,8 +43,8 @@ Public Class 运费计算
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ifcunzai_kehu = YunFeiJiSuanDBO.GetOneVal(kehulist, DateTimePicker2, DateTimePicker3)
         ' The table is passed through Me.Invoke, so the grid is bound on the UI thread and not on
-        ' the worker thread. The DataTable goes to FUNC3 as the sender, with EventArgs.Empty as e.
-        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
+        ' the worker thread. The DataTable goes to ShowTableData as the sender, with EventArgs.Empty as e.
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -66,7 +66,7 @@ Public Class 运费计算
     ''' 填充表格数据
     ''' </summary>
     ''' <param name="_datatable">表数据</param>
-    Private Sub FUNC3(ByVal _datatable As DataTable, ByVal e As EventArgs)
+    Private Sub ShowTableData(ByVal _datatable As DataTable, ByVal e As EventArgs)
         Me.DataGridView1.DataSource = _datatable
         Label4.Text = "总行数：" & Me.DataGridView1.RowCount - 1
     End Sub
@@ -107,9 +107,9 @@ Public Class 运费计算
         ' status filter from that click. After a Button3 query the customer's rows are loaded
         ' unfiltered.
         If jieguo_tiaojian Then
-            Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value, keyongvalue_tiaojian), EventArgs.Empty)
+            Me.Invoke(New EventHandler(AddressOf ShowTableData), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value, keyongvalue_tiaojian), EventArgs.Empty)
         Else
-            Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, keyongvalue_tiaojian), EventArgs.Empty)
+            Me.Invoke(New EventHandler(AddressOf ShowTableData), YunFeiJiSuanDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, keyongvalue_tiaojian), EventArgs.Empty)
         End If
 
     End Sub
@@ -426,7 +426,7 @@ Public Class 运费计算
     Private Sub BackgroundWorker4_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         ' Loads rows for the date range from GetAllTableData_ojine. The completed handler then
         ' prices them.
-        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_ojine(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), YunFeiJiSuanDBO.GetAllTableData_ojine(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
     Private Sub BackgroundWorker4_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker4.RunWorkerCompleted
         ' Pricing starts right after the rows with no amount have loaded, so one click both loads
@@ -548,7 +548,7 @@ Public Class 运费计算
         ' yunfei_zhuantai. The grid is filled through the same Invoke path that BackgroundWorker1
         ' uses.
         ifcunzai_kehu = YunFeiJiSuanDBO.GetOneVal(kehulist, DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value)
-        Me.Invoke(New EventHandler(AddressOf FUNC3), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf ShowTableData), YunFeiJiSuanDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, yunfei_zhuantai_value), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
