@@ -438,7 +438,7 @@ Public Class 运费计算
     ''' <summary>
     ''' This handler is wired to Button2 and runs the fee calculation over the rows currently shown.
     ''' </summary>
-    Private Sub 计算运费ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         JiSuanYunFei()
     End Sub
 
@@ -456,11 +456,11 @@ Public Class 运费计算
 
             Dim HangShu As Long = Me.DataGridView1.RowCount - 1
             Dim mudidishengfen As String
-            Dim mudidi As String
+            Dim yuanjine As String
             Dim jineleixing As String
-            Dim shifoudaizhi As String
+            Dim zhongliang As String
             Dim danhao As String
-            Dim yunfei As String
+            Dim kehumingcheng As String
             For i = 0 To HangShu
                 System.Windows.Forms.Application.DoEvents()
                 MyProgress1.SetJinDu(i, HangShu)
@@ -476,15 +476,15 @@ Public Class 运费计算
                 End Try
               
                 Try
-                    shifoudaizhi = Me.DataGridView1.Rows(i).Cells(5).Value
+                    zhongliang = Me.DataGridView1.Rows(i).Cells(5).Value
                 Catch ex As Exception
-                    shifoudaizhi = ""
+                    zhongliang = ""
                 End Try
 
                 Try
-                    mudidi = Me.DataGridView1.Rows(i).Cells(6).Value
+                    yuanjine = Me.DataGridView1.Rows(i).Cells(6).Value
                 Catch ex As Exception
-                    mudidi = ""
+                    yuanjine = ""
                 End Try
                 Try
                     jineleixing = Me.DataGridView1.Rows(i).Cells(7).Value
@@ -492,15 +492,15 @@ Public Class 运费计算
                     jineleixing = ""
                 End Try
                 Try
-                    yunfei = Me.DataGridView1.Rows(i).Cells(8).Value
+                    kehumingcheng = Me.DataGridView1.Rows(i).Cells(8).Value
                 Catch ex As Exception
-                    yunfei = ""
+                    kehumingcheng = ""
                 End Try
                 MyProgress1.SetNeiRong = "正在计算第" & danhao & "条（" & i & "）/共" & HangShu
-                If danhao <> "" And mudidishengfen <> "" And shifoudaizhi <> "" And yunfei <> "" Then
+                If danhao <> "" And mudidishengfen <> "" And zhongliang <> "" And kehumingcheng <> "" Then
                     ' Rows without an amount are priced; with CheckBox5 ticked, priced rows other than 到付 are recomputed too.
-                    If Val(mudidi) = 0 Or (Me.CheckBox5.Checked And jineleixing <> "到付") Then
-                        Dim jine As String = YunFeiJiSuanDBO.JiSuanFeiYong(yunfei, mudidishengfen, shifoudaizhi)
+                    If Val(yuanjine) = 0 Or (Me.CheckBox5.Checked And jineleixing <> "到付") Then
+                        Dim jine As String = YunFeiJiSuanDBO.JiSuanFeiYong(kehumingcheng, mudidishengfen, zhongliang)
                         ' An empty result (customer without pricing type) leaves the row unchanged.
                         If jine <> "" Then
                             YunFeiJiSuanDBO.Editonedata_SetJinE(danhao, jine)
