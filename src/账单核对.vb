@@ -1,7 +1,7 @@
 Partial Public Class 账单核对
 
-    Dim CunZaiBiaoMing As String()
-    Dim CunZaiBiaoMingBoolean As Boolean
+    Dim kehuming As String()
+    Dim youkehu As Boolean
     Dim ChaXunNeiRong As String
     Dim ChaXunTiaoJian As String
     Dim ChaXunDanHao As String
@@ -29,7 +29,7 @@ Partial Public Class 账单核对
         If BackgroundWorker1.IsBusy <> True Then
             ' Reset to a single slot before each date or condition query so the customer list is
             ' not carried over from an earlier run.
-            ReDim CunZaiBiaoMing(0)
+            ReDim kehuming(0)
             BackgroundWorker1.RunWorkerAsync()  ' 开始执行后台操作
         End If
 
@@ -37,7 +37,7 @@ Partial Public Class 账单核对
 
     '开始将账单data表显示在DataGridView1
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        CunZaiBiaoMingBoolean = ZhangDanHeDuiDBO.GetOneVal(CunZaiBiaoMing, DateTimePicker2, DateTimePicker3)
+        youkehu = ZhangDanHeDuiDBO.GetOneVal(kehuming, DateTimePicker2, DateTimePicker3)
         Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanHeDuiDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
@@ -46,10 +46,10 @@ Partial Public Class 账单核对
         ListView1.Items.Clear()
         ' The customer list is filled only when GetOneVal reported True. Each customer's count is
         ' a separate query run here on the UI thread, so many customers mean many queries.
-        If CunZaiBiaoMingBoolean = True Then
-            For kkk As Long = 0 To UBound(CunZaiBiaoMing)
-                Dim itm As New ListViewItem(CunZaiBiaoMing(kkk))
-                itm.SubItems.Add(ZhangDanHeDuiDBO.GetKeHuPiaoShu(CunZaiBiaoMing(kkk), DateTimePicker2, DateTimePicker3))
+        If youkehu = True Then
+            For kkk As Long = 0 To UBound(kehuming)
+                Dim itm As New ListViewItem(kehuming(kkk))
+                itm.SubItems.Add(ZhangDanHeDuiDBO.GetKeHuPiaoShu(kehuming(kkk), DateTimePicker2, DateTimePicker3))
                 ListView1.Items.Add(itm)
             Next
 
@@ -165,24 +165,24 @@ Partial Public Class 账单核对
             ' they were at the click.
             ChaXunTiaoJian = CheckBoxTiaoJian()
             BoolTiaoJian = True
-            ReDim CunZaiBiaoMing(0)
+            ReDim kehuming(0)
             BackgroundWorker3.RunWorkerAsync() ' 开始执行后台操作
         End If
     End Sub
 
     '开始将按照条件查询账单data表，并显示在DataGridView1
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
-        CunZaiBiaoMingBoolean = ZhangDanHeDuiDBO.GetOneVal(CunZaiBiaoMing, DateTimePicker2, DateTimePicker3, ChaXunTiaoJian)
+        youkehu = ZhangDanHeDuiDBO.GetOneVal(kehuming, DateTimePicker2, DateTimePicker3, ChaXunTiaoJian)
         Me.Invoke(New EventHandler(AddressOf ShowTableData), ZhangDanHeDuiDBO.GetAllTableData_tiaojian(DateTimePicker2, DateTimePicker3, ChaXunTiaoJian), EventArgs.Empty)
     End Sub
 
     '结束将按照条件查询账单data表，并显示在DataGridView1
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
         ListView1.Items.Clear()
-        If CunZaiBiaoMingBoolean = True Then
-            For kkk As Long = 0 To UBound(CunZaiBiaoMing)
-                Dim itm As New ListViewItem(CunZaiBiaoMing(kkk))
-                itm.SubItems.Add(ZhangDanHeDuiDBO.GetKeHuPiaoShu_tiaojian(CunZaiBiaoMing(kkk), DateTimePicker2, DateTimePicker3, ChaXunTiaoJian))
+        If youkehu = True Then
+            For kkk As Long = 0 To UBound(kehuming)
+                Dim itm As New ListViewItem(kehuming(kkk))
+                itm.SubItems.Add(ZhangDanHeDuiDBO.GetKeHuPiaoShu_tiaojian(kehuming(kkk), DateTimePicker2, DateTimePicker3, ChaXunTiaoJian))
                 ListView1.Items.Add(itm)
             Next
 
@@ -207,7 +207,7 @@ Partial Public Class 账单核对
             MyProgress1.GengXinWeiZhi()
             MyProgress1.Visible = True
             BoolTiaoJian = False
-            ReDim CunZaiBiaoMing(0)
+            ReDim kehuming(0)
             BackgroundWorker1.RunWorkerAsync() ' 开始执行后台操作
         End If
     End Sub
@@ -239,7 +239,7 @@ Partial Public Class 账单核对
                     MyProgress1.SetJinDu(kk, hang2)
                     Try
                         s1 = DataGridView1.Rows(kk).Cells(2).Value
-                    Catch a30 As Exception
+                    Catch ex As Exception
                         s1 = ""
                     End Try
                     MyProgress1.SetNeiRong = "正在删除单号：" & s1 & "  " & kk & "/" & hang2
@@ -282,7 +282,7 @@ Partial Public Class 账单核对
 
 
     '复制单号
-    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 复制单号ToolStripMenuItem.Click
+    Private Sub 复制单号ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 复制单号ToolStripMenuItem.Click
         Dim danhao As String
         ' Stays -1 when there is no current cell. Rows(-1) then throws and leaves danhao empty, so
         ' nothing is copied.
@@ -293,7 +293,7 @@ Partial Public Class 账单核对
         End If
         Try
             danhao = Me.DataGridView1.Rows(xuhao).Cells(2).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             danhao = ""
         End Try
         ' Clipboard.SetText throws on an empty string, so an empty number is never passed to it.
@@ -302,7 +302,7 @@ Partial Public Class 账单核对
         End If
     End Sub
     '删除
-    Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
+    Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
         On Error Resume Next
         Dim xuhao As Long = -1
         xuhao = Me.DataGridView1.CurrentCell.RowIndex
@@ -323,7 +323,7 @@ Partial Public Class 账单核对
         End If
     End Sub
     '点击显示菜单栏
-    Private Sub CellEndEdit_DataGridView1(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
+    Private Sub DataGridView1_CellMouseDown(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
         ' CurrentRow can be Nothing when the grid is empty, and the error is skipped here.
         On Error Resume Next
         ' Header cells have index -1 and are ignored. A right-click moves CurrentCell to the
@@ -341,135 +341,135 @@ Partial Public Class 账单核对
         Dim x As New ShouJianJiLu
         Try
             x.xuhao = Val(DataGridView1.Rows(xuhao).Cells(0).Value)
-        Catch a30 As Exception
+        Catch ex As Exception
             x.xuhao = 0
         End Try
         Try
             x.shoujianriqi = DataGridView1.Rows(xuhao).Cells(1).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shoujianriqi = Now
         End Try
         Try
             x.danhao = DataGridView1.Rows(xuhao).Cells(2).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.danhao = ""
         End Try
         Try
             x.mudidi = DataGridView1.Rows(xuhao).Cells(3).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.mudidi = ""
         End Try
         Try
             x.mudidishengfen = DataGridView1.Rows(xuhao).Cells(4).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.mudidishengfen = ""
         End Try
         Try
             x.zhongliang = Val(DataGridView1.Rows(xuhao).Cells(5).Value)
-        Catch a30 As Exception
+        Catch ex As Exception
             x.zhongliang = "0"
         End Try
         Try
             x.jine = Val(DataGridView1.Rows(xuhao).Cells(6).Value)
-        Catch a30 As Exception
+        Catch ex As Exception
             x.jine = "0"
         End Try
         Try
             x.jineleixing = DataGridView1.Rows(xuhao).Cells(7).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.jineleixing = "支出"
         End Try
         Try
             x.kehumingcheng = DataGridView1.Rows(xuhao).Cells(8).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.kehumingcheng = ""
         End Try
         Try
             x.kehudianhua = DataGridView1.Rows(xuhao).Cells(9).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.kehudianhua = ""
         End Try
         Try
             x.kehudizhi = DataGridView1.Rows(xuhao).Cells(10).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.kehudizhi = ""
         End Try
         Try
             x.shoujianrenmingcheng = DataGridView1.Rows(xuhao).Cells(11).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shoujianrenmingcheng = ""
         End Try
         Try
             x.shoujianrendianhua = DataGridView1.Rows(xuhao).Cells(12).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shoujianrendianhua = ""
         End Try
         Try
             x.shoujianrendizhi = DataGridView1.Rows(xuhao).Cells(13).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shoujianrendizhi = ""
         End Try
         Try
             x.yewuyuanxingming = DataGridView1.Rows(xuhao).Cells(14).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.yewuyuanxingming = ""
         End Try
         Try
             x.yewuyuangonghao = DataGridView1.Rows(xuhao).Cells(15).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.yewuyuangonghao = ""
         End Try
 
         Try
             x.shifoushengchengzd = DataGridView1.Rows(xuhao).Cells(16).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shifoushengchengzd = ""
         End Try
         Try
             x.shengchengzdriqi = DataGridView1.Rows(xuhao).Cells(17).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shengchengzdriqi = Now
         End Try
         Try
             x.zhangdanhaoma = DataGridView1.Rows(xuhao).Cells(18).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.zhangdanhaoma = ""
         End Try
         Try
             x.beizhu = DataGridView1.Rows(xuhao).Cells(19).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.beizhu = ""
         End Try
         Try
             x.shifoushengchengyjk = DataGridView1.Rows(xuhao).Cells(20).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shifoushengchengyjk = "否"
         End Try
         Try
             x.shengchengyjkriqi = DataGridView1.Rows(xuhao).Cells(21).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.shengchengyjkriqi = Now
         End Try
         Try
             x.yjkzhangdanhaoma = DataGridView1.Rows(xuhao).Cells(22).Value
-        Catch a30 As Exception
+        Catch ex As Exception
             x.yjkzhangdanhaoma = ""
         End Try
         Return x
     End Function
     '修改
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 修改ToolStripMenuItem.Click
+    Private Sub 修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 修改ToolStripMenuItem.Click
         Dim xuhao As Long = -1
-        Dim s1 As New ShouJianJiLu
+        Dim jilu As New ShouJianJiLu
         If Me.DataGridView1.CurrentCell IsNot Nothing Then
             xuhao = Me.DataGridView1.CurrentCell.RowIndex
         End If
         ' With xuhao -1 every read fails and danhao comes back "". That is what sends the user to
         ' the "select a row first" prompt below.
-        s1 = XiuGaiValou(xuhao)
-        If s1.danhao <> "" Then
+        jilu = XiuGaiValou(xuhao)
+        If jilu.danhao <> "" Then
             ' The row index is passed along with the record and this form.
-            Dim x As New 账单单号编辑(s1, Me, xuhao)
+            Dim x As New 账单单号编辑(jilu, Me, xuhao)
             x.ShowDialog()
         Else
             Dim x2 As New 提示("请先选择一条数据进行修改！", "提示")
