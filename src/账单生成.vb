@@ -17,15 +17,15 @@ Public Class 账单生成
     Private Sub 账单生成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MyProgress1.Setobject(Panel3)
         Dim dt As String = Format(DateTimePicker2.Value, "yyyy-MM")
-        DateTimePicker1.Value = CType(dt, String) + "-01"
-        DateTimePicker2.Value = CType(dt, String) + "-01"
+        DateTimePicker1.Value = dt + "-01"
+        DateTimePicker2.Value = dt + "-01"
         DateTimePicker3.Value = DateTimePicker2.Value.AddMonths(1).AddDays(-1)
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
         If BackgroundWorker1.IsBusy <> True Then
-            ' Gives billNames one element before the worker fills it, so UBound works before the
+            ' Gives customerNames one element before the worker fills it, so UBound works before the
             ' query returns.
-            ReDim billNames(0)
+            ReDim customerNames(0)
             billMode = "账单生成"
             BackgroundWorker1.RunWorkerAsync()
 
@@ -36,18 +36,18 @@ Public Class 账单生成
     End Sub
 
     ''' <summary>
-    ''' 账单名称数组
+    ''' 客户名称数组
     ''' </summary>
     ''' <remarks></remarks>
-    Dim billNames() As String
+    Dim customerNames() As String
     ''' <summary>
-    ''' 账单生成的 账单名称数组billNames初始化（账单生成时候，账单名称从数据库获取的名字记录在其中）
+    ''' 账单生成的 客户名称数组customerNames初始化（账单生成时候，客户名称从数据库获取的名字记录在其中）
     ''' </summary>
     ''' <remarks></remarks>
-    Dim hasBills As Boolean
+    Dim hasCustomers As Boolean
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         '得到根据时间条件查询的记录
-        hasBills = ZhangDanShengChengDBO.GetOneVal(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
+        hasCustomers = ZhangDanShengChengDBO.GetOneVal(customerNames, Me.DateTimePicker2, Me.DateTimePicker3)
         ' The query runs on the worker thread. The grid is only assigned through Invoke, on the UI
         ' thread.
         Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
@@ -63,16 +63,16 @@ Public Class 账单生成
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         ListView1.Items.Clear() '清空
 
-        ' When no bill names were found the list stays empty.
-        If hasBills = True Then
+        ' When no customer names were found the list stays empty.
+        If hasCustomers = True Then
 
             Dim startIndex As Int64 = 0
-            Dim endIndex As Int64 = Microsoft.VisualBasic.UBound(billNames)
+            Dim endIndex As Int64 = Microsoft.VisualBasic.UBound(customerNames)
             For i As Int64 = startIndex To endIndex
-                Dim item As New ListViewItem(billNames(i))
-                ' One count lookup per bill name. It runs on the UI thread, so a long list blocks
+                Dim item As New ListViewItem(customerNames(i))
+                ' One count lookup per customer name. It runs on the UI thread, so a long list blocks
                 ' the form while it loads.
-                item.SubItems.Add(ZhangDanShengChengDBO.GetKeHuPiaoShu(billNames(i), Me.DateTimePicker2, Me.DateTimePicker3))
+                item.SubItems.Add(ZhangDanShengChengDBO.GetKeHuPiaoShu(customerNames(i), Me.DateTimePicker2, Me.DateTimePicker3))
                 ListView1.Items.Add(item)
             Next
         End If
@@ -101,9 +101,9 @@ Public Class 账单生成
 
 
             ' Clearing the name makes Button6 require a fresh group click after every reload.
-            currentBillName = ""
+            currentCustomer = ""
             billMode = "账单生成"
-            ReDim billNames(0)
+            ReDim customerNames(0)
             Me.BackgroundWorker1.RunWorkerAsync()
 
         End If
@@ -112,9 +112,9 @@ Public Class 账单生成
     '查询每个客户的账单数据
     Private Sub ListView1_MouseClick(sender As Object, e As MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 Then
-            ' Column 0 holds the bill name. Which query loads its records depends on billMode from
+            ' Column 0 holds the customer name. Which query loads its records depends on billMode from
             ' the last list load.
-            currentBillName = ListView1.SelectedItems(0).SubItems(0).Text
+            currentCustomer = ListView1.SelectedItems(0).SubItems(0).Text
 
             BackgroundWorker2.WorkerReportsProgress = True
             BackgroundWorker2.WorkerSupportsCancellation = True
@@ -131,20 +131,20 @@ Public Class 账单生成
     End Sub
 
     ''' <summary>
-    ''' 账单名称
+    ''' 客户名称
     ''' </summary>
     ''' <remarks></remarks>
-    Dim currentBillName As String
+    Dim currentCustomer As String
     Private Sub BackgroundWorker2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         ' These strings must match the billMode values assigned in the button handlers exactly,
         ' including the space in the third one. An unmatched mode leaves the grid unchanged.
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
         End Select
     End Sub
 
@@ -163,10 +163,10 @@ Public Class 账单生成
             MyProgress1.GengXinWeiZhi()
             MyProgress1.Visible = True
 
-            '对账单名称进行初始化，为生成账单的结果保存在数组billNames中
-            currentBillName = ""
+            '对客户名称进行初始化，为生成账单的结果保存在数组customerNames中
+            currentCustomer = ""
             billMode = "诺成生成账单"
-            ReDim billNames(0)
+            ReDim customerNames(0)
             BackgroundWorker3.RunWorkerAsync()
 
         End If
@@ -177,7 +177,7 @@ Public Class 账单生成
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub BackgroundWorker3_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
-        hasBills = ZhangDanShengChengDBO.GetOneVal_zdysc(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
+        hasCustomers = ZhangDanShengChengDBO.GetOneVal_zdysc(customerNames, Me.DateTimePicker2, Me.DateTimePicker3)
         Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
     ''' <summary>
@@ -186,12 +186,12 @@ Public Class 账单生成
     ''' <remarks></remarks>
     Private Sub BackgroundWorker3_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
         ListView1.Items.Clear() '清空
-        If hasBills = True Then
+        If hasCustomers = True Then
             Dim startIndex As Int64 = 0
-            Dim endIndex As Int64 = Microsoft.VisualBasic.UBound(billNames)
+            Dim endIndex As Int64 = Microsoft.VisualBasic.UBound(customerNames)
             For i As Int64 = startIndex To endIndex
-                Dim item As New ListViewItem(billNames(i))
-                item.SubItems.Add(ZhangDanShengChengDBO.GetKeHuPiaoShu_zdysc(billNames(i), Me.DateTimePicker2, Me.DateTimePicker3))
+                Dim item As New ListViewItem(customerNames(i))
+                item.SubItems.Add(ZhangDanShengChengDBO.GetKeHuPiaoShu_zdysc(customerNames(i), Me.DateTimePicker2, Me.DateTimePicker3))
                 ListView1.Items.Add(item)
             Next
         End If
@@ -210,9 +210,9 @@ Public Class 账单生成
             MyProgress1.GengXinWeiZhi()
             MyProgress1.Visible = True
 
-            currentBillName = ""
+            currentCustomer = ""
             billMode = "诺成生成账单_未 付账单"
-            ReDim billNames(0)
+            ReDim customerNames(0)
             BackgroundWorker4.RunWorkerAsync()
 
         End If
@@ -220,18 +220,18 @@ Public Class 账单生成
 
 
     Private Sub BackgroundWorker4_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
-        hasBills = ZhangDanShengChengDBO.GetOneVal_zdwsc(billNames, Me.DateTimePicker2, Me.DateTimePicker3)
+        hasCustomers = ZhangDanShengChengDBO.GetOneVal_zdwsc(customerNames, Me.DateTimePicker2, Me.DateTimePicker3)
         Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker4_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker4.RunWorkerCompleted
         ListView1.Items.Clear() '清空
-        If hasBills = True Then
+        If hasCustomers = True Then
             Dim startIndex As Int64 = 0
-            Dim endIndex As Int64 = Microsoft.VisualBasic.UBound(billNames)
+            Dim endIndex As Int64 = Microsoft.VisualBasic.UBound(customerNames)
             For i As Int64 = startIndex To endIndex
-                Dim item As New ListViewItem(billNames(i))
-                item.SubItems.Add(ZhangDanShengChengDBO.GetKeHuPiaoShu_zdwsc(billNames(i), Me.DateTimePicker2, Me.DateTimePicker3))
+                Dim item As New ListViewItem(customerNames(i))
+                item.SubItems.Add(ZhangDanShengChengDBO.GetKeHuPiaoShu_zdwsc(customerNames(i), Me.DateTimePicker2, Me.DateTimePicker3))
                 ListView1.Items.Add(item)
             Next
         End If
@@ -253,7 +253,7 @@ Public Class 账单生成
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click '客户账单生成
         ' An empty name means no group has been clicked since the list was last loaded.
-        If currentBillName = "" Then
+        If currentCustomer = "" Then
             Dim tip As New 提示("请选择一个客户", "提示")
             tip.ShowDialog()
         Else
@@ -273,11 +273,11 @@ Public Class 账单生成
     Private Sub BackgroundWorker5_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker5.DoWork
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
         End Select
     End Sub
 
@@ -309,25 +309,25 @@ Public Class 账单生成
             Application.DoEvents()
             MyProgress1.SetJinDu(rowIndex, lastRow)
 
-            Dim customerNo As String
+            Dim danhao As String
             Try
                 ' Cell 2 is the waybill number. A missing or unconvertible value falls back to ""
                 ' and the row is skipped.
-                customerNo = DataGridView1.Rows(rowIndex).Cells(2).Value
+                danhao = DataGridView1.Rows(rowIndex).Cells(2).Value
             Catch ex As Exception
-                customerNo = ""
+                danhao = ""
             End Try
-            MyProgress1.SetNeiRong = "获取（编号：" & customerNo & ")的账单显示结果" & rowIndex & "共" & lastRow
-            If customerNo <> "" Then
-                ' With CheckBox1 ticked every customer is stamped. Otherwise only customers for
+            MyProgress1.SetNeiRong = "获取（编号：" & danhao & ")的账单显示结果" & rowIndex & "共" & lastRow
+            If danhao <> "" Then
+                ' With CheckBox1 ticked every waybill is stamped. Otherwise only waybills for
                 ' which Isnothing returns False are stamped.
                 If CheckBox1.Checked = True Then
                     'Checkbox1 为自动账单生成按键  勾中后为自动生成账单
-                    ZhangDanShengChengDBO.Editonedata_ShengChengZD(customerNo, billDate, billNo)
+                    ZhangDanShengChengDBO.Editonedata_ShengChengZD(danhao, billDate, billNo)
                 Else
                     'Checkbox1未勾中，则生成账单
-                    If ZhangDanShengChengDBO.Isnothing(customerNo) = False Then
-                        ZhangDanShengChengDBO.Editonedata_ShengChengZD(customerNo, billDate, billNo)
+                    If ZhangDanShengChengDBO.Isnothing(danhao) = False Then
+                        ZhangDanShengChengDBO.Editonedata_ShengChengZD(danhao, billDate, billNo)
                     End If
                 End If
             End If
@@ -339,7 +339,7 @@ Public Class 账单生成
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click '生成全部客户账单
-        If Not hasBills Then
+        If Not hasCustomers Then
             Dim tip As 提示 = New 提示("请先点击一条客户账单", "提示")
             tip.ShowDialog()
             Exit Sub
@@ -351,7 +351,7 @@ Public Class 账单生成
         ' Groups are processed in array order, one worker run each. Each completion starts the
         ' next group, as below.
         billIndex = 0
-        currentBillName = billNames(billIndex)
+        currentCustomer = customerNames(billIndex)
         BackgroundWorker6.WorkerReportsProgress = True
         BackgroundWorker6.WorkerSupportsCancellation = True
         If BackgroundWorker6.IsBusy <> True Then
@@ -370,11 +370,11 @@ Public Class 账单生成
     Private Sub BackgroundWorker6_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker6.DoWork
         Select Case billMode
             Case "账单生成"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
             Case "诺成生成账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdysc(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
             Case "诺成生成账单_未 付账单"
-                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentBillName), EventArgs.Empty})
+                Me.Invoke(New EventHandler(AddressOf ShowTableData), New Object() {ZhangDanShengChengDBO.GetAllTableData_zdwsc(Me.DateTimePicker2, Me.DateTimePicker3, currentCustomer), EventArgs.Empty})
         End Select
     End Sub
 
@@ -385,7 +385,7 @@ Public Class 账单生成
         ' A new bill number is made for each group, so customers in different groups of one run
         ' get different numbers.
         Dim billNo As String = "" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & r.Next(10000000, 99999999).ToString
-        ' The same placeholder-row rule applies here: a Nothing customer number compares equal to
+        ' The same placeholder-row rule applies here: a Nothing waybill number compares equal to
         ' "" and is skipped.
         Dim lastRow As Long = DataGridView1.RowCount - 1
         If CheckBox2.Checked Then
@@ -401,21 +401,21 @@ Public Class 账单生成
             Application.DoEvents()
             MyProgress1.SetJinDu(rowIndex, lastRow)
 
-            Dim customerNo As String
+            Dim danhao As String
             Try
-                customerNo = DataGridView1.Rows(rowIndex).Cells(2).Value
+                danhao = DataGridView1.Rows(rowIndex).Cells(2).Value
             Catch ex As Exception
-                customerNo = ""
+                danhao = ""
             End Try
-            MyProgress1.SetNeiRong = "获取（编号：" & customerNo & ")的账单显示结果" & rowIndex & "共" & lastRow
-            If customerNo <> "" Then
+            MyProgress1.SetNeiRong = "获取（编号：" & danhao & ")的账单显示结果" & rowIndex & "共" & lastRow
+            If danhao <> "" Then
                 If CheckBox1.Checked = True Then
                     'Checkbox1 为自动账单生成按键  勾中后为自动生成账单
-                    ZhangDanShengChengDBO.Editonedata_ShengChengZD(customerNo, billDate, billNo)
+                    ZhangDanShengChengDBO.Editonedata_ShengChengZD(danhao, billDate, billNo)
                 Else
                     'Checkbox1未勾中，则生成账单
-                    If ZhangDanShengChengDBO.Isnothing(customerNo) = False Then
-                        ZhangDanShengChengDBO.Editonedata_ShengChengZD(customerNo, billDate, billNo)
+                    If ZhangDanShengChengDBO.Isnothing(danhao) = False Then
+                        ZhangDanShengChengDBO.Editonedata_ShengChengZD(danhao, billDate, billNo)
                     End If
                 End If
             End If
@@ -425,13 +425,13 @@ Public Class 账单生成
         ' been processed.
         billIndex = billIndex + 1
 
-        If billIndex > Microsoft.VisualBasic.UBound(billNames) Then
+        If billIndex > Microsoft.VisualBasic.UBound(customerNames) Then
             MyProgress1.Visible = False
             Dim doneTip As 提示 = New 提示("账单生成完成～！（真实的请您在查询页面自己查看～⊙o⊙~）", "提示")
             doneTip.ShowDialog()
 
         Else
-            currentBillName = billNames(billIndex)
+            currentCustomer = customerNames(billIndex)
             BackgroundWorker6.WorkerReportsProgress = True
             BackgroundWorker6.WorkerSupportsCancellation = True
             ' By the time RunWorkerCompleted is raised the worker is no longer busy, so this
