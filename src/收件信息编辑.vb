@@ -40,27 +40,27 @@ Public Class 收件信息编辑
         combo.Text = text
     End Sub
 
-    Private Sub 得到显示数据(ByVal e As ShouJianJiLu)
-        TextBox1.Text = e.xuhao
-        TextBox2.Value = e.shoujianriqi
-        TextBox3.Text = e.danhao
-        TextBox4.Text = e.mudidi
-        TextBox5.Text = e.mudidishengfen
-        TextBox6.Text = e.zhongliang
-        TextBox7.Text = e.jine
-        TextBox8.Text = e.jineleixing
-        TextBox9.Text = e.kehumingcheng
-        TextBox10.Text = e.kehudianhua
-        TextBox11.Text = e.kehudizhi
-        TextBox12.Text = e.shoujianrenmingcheng
-        TextBox13.Text = e.shoujianrendianhua
-        TextBox14.Text = e.shoujianrendizhi
-        TextBox15.Text = e.yewuyuanxingming
-        TextBox16.Text = e.yewuyuangonghao
-        TextBox17.Text = e.shifoushengchengzd
-        TextBox18.Value = e.shengchengzdriqi
-        TextBox19.Text = e.zhangdanhaoma
-        TextBox20.Text = e.beizhu
+    Private Sub 得到显示数据(ByVal jilu As ShouJianJiLu)
+        TextBox1.Text = jilu.xuhao
+        TextBox2.Value = jilu.shoujianriqi
+        TextBox3.Text = jilu.danhao
+        TextBox4.Text = jilu.mudidi
+        TextBox5.Text = jilu.mudidishengfen
+        TextBox6.Text = jilu.zhongliang
+        TextBox7.Text = jilu.jine
+        TextBox8.Text = jilu.jineleixing
+        TextBox9.Text = jilu.kehumingcheng
+        TextBox10.Text = jilu.kehudianhua
+        TextBox11.Text = jilu.kehudizhi
+        TextBox12.Text = jilu.shoujianrenmingcheng
+        TextBox13.Text = jilu.shoujianrendianhua
+        TextBox14.Text = jilu.shoujianrendizhi
+        TextBox15.Text = jilu.yewuyuanxingming
+        TextBox16.Text = jilu.yewuyuangonghao
+        TextBox17.Text = jilu.shifoushengchengzd
+        TextBox18.Value = jilu.shengchengzdriqi
+        TextBox19.Text = jilu.zhangdanhaoma
+        TextBox20.Text = jilu.beizhu
     End Sub
 
     Private Function 得到一个ShouJianJiLu对象() As ShouJianJiLu
@@ -94,11 +94,11 @@ Public Class 收件信息编辑
             tishi.ShowDialog()
             Exit Sub
         End If
-        Dim e1 As ShouJianJiLu = 得到一个ShouJianJiLu对象()
-        If YunFeiJiSuanDBO.Editonedata1(e1) Then
+        Dim jilu As ShouJianJiLu = 得到一个ShouJianJiLu对象()
+        If YunFeiJiSuanDBO.Editonedata1(jilu) Then
             ' The cell indexes 0 to 19 follow the grid's columns (ShouJianJilu, SELECT *).
-            Dim zhi() As Object = {e1.xuhao, e1.shoujianriqi, e1.danhao, e1.mudidi, e1.mudidishengfen, e1.zhongliang, e1.jine, e1.jineleixing, e1.kehumingcheng, e1.kehudianhua,
-                e1.kehudizhi, e1.shoujianrenmingcheng, e1.shoujianrendianhua, e1.shoujianrendizhi, e1.yewuyuanxingming, e1.yewuyuangonghao, e1.shifoushengchengzd, e1.shengchengzdriqi, e1.zhangdanhaoma, e1.beizhu}
+            Dim zhi() As Object = {jilu.xuhao, jilu.shoujianriqi, jilu.danhao, jilu.mudidi, jilu.mudidishengfen, jilu.zhongliang, jilu.jine, jilu.jineleixing, jilu.kehumingcheng, jilu.kehudianhua,
+                jilu.kehudizhi, jilu.shoujianrenmingcheng, jilu.shoujianrendianhua, jilu.shoujianrendizhi, jilu.yewuyuanxingming, jilu.yewuyuangonghao, jilu.shifoushengchengzd, jilu.shengchengzdriqi, jilu.zhangdanhaoma, jilu.beizhu}
             For k As Integer = 0 To 19
                 myformguan.DataGridView1.Rows(myweizhi).Cells(k).Value = zhi(k)
             Next

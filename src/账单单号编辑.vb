@@ -3,7 +3,7 @@ Imports CreatingData_kdczy
 Public Class 账单单号编辑
     Dim shengfenming() As String
     Dim names() As String
-    Dim FinishOK As Boolean
+    Dim kehuOK As Boolean
     Dim shengfenOK As Boolean
     Dim xinguan As Double
     Dim mydataguan As ShouJianJiLu
@@ -39,7 +39,7 @@ Public Class 账单单号编辑
     End Sub
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
-        FinishOK = KeHuXinXiDBO.GetOneVal(names)
+        kehuOK = KeHuXinXiDBO.GetOneVal(names)
         shengfenOK = ShengFenDiQuDBO.GetOneVal(shengfenming)
 
     End Sub
@@ -58,7 +58,7 @@ Public Class 账单单号编辑
                 TextBox5.Items.Add(shengfenming(i))
             Next
         End If
-        If FinishOK = True Then
+        If kehuOK = True Then
             TextBox9.Items.Clear()
             For i As Long = 0 To UBound(names)
                 TextBox9.Items.Add(names(i))
@@ -71,29 +71,29 @@ Public Class 账单单号编辑
         Close()
 
     End Sub
-    Private Sub 得到显示数据(ByVal e As ShouJianJiLu)
-        TextBox1.Text = e.xuhao
-        TextBox2.Value = e.shoujianriqi
-        TextBox3.Text = e.danhao
-        TextBox4.Text = e.mudidi
-        TextBox5.Text = e.mudidishengfen
-        TextBox6.Text = e.zhongliang
-        TextBox7.Text = e.jine
-        TextBox8.Text = e.jineleixing
+    Private Sub 得到显示数据(ByVal jilu As ShouJianJiLu)
+        TextBox1.Text = jilu.xuhao
+        TextBox2.Value = jilu.shoujianriqi
+        TextBox3.Text = jilu.danhao
+        TextBox4.Text = jilu.mudidi
+        TextBox5.Text = jilu.mudidishengfen
+        TextBox6.Text = jilu.zhongliang
+        TextBox7.Text = jilu.jine
+        TextBox8.Text = jilu.jineleixing
         ' Setting TextBox9 fires its TextChanged lookup. TextBox10 and TextBox11 are assigned
         ' afterwards, so the record's own phone and address replace the looked-up ones.
-        TextBox9.Text = e.kehumingcheng
-        TextBox10.Text = e.kehudianhua
-        TextBox11.Text = e.kehudizhi
-        TextBox12.Text = e.shoujianrenmingcheng
-        TextBox13.Text = e.shoujianrendianhua
-        TextBox14.Text = e.shoujianrendizhi
-        TextBox15.Text = e.yewuyuanxingming
-        TextBox16.Text = e.yewuyuangonghao
-        TextBox17.Text = e.shifoushengchengzd
-        TextBox18.Value = e.shengchengzdriqi
-        TextBox19.Text = e.zhangdanhaoma
-        TextBox20.Text = e.beizhu
+        TextBox9.Text = jilu.kehumingcheng
+        TextBox10.Text = jilu.kehudianhua
+        TextBox11.Text = jilu.kehudizhi
+        TextBox12.Text = jilu.shoujianrenmingcheng
+        TextBox13.Text = jilu.shoujianrendianhua
+        TextBox14.Text = jilu.shoujianrendizhi
+        TextBox15.Text = jilu.yewuyuanxingming
+        TextBox16.Text = jilu.yewuyuangonghao
+        TextBox17.Text = jilu.shifoushengchengzd
+        TextBox18.Value = jilu.shengchengzdriqi
+        TextBox19.Text = jilu.zhangdanhaoma
+        TextBox20.Text = jilu.beizhu
     End Sub
     Private Function 得到一个ShouJianJiLu对象() As ShouJianJiLu
         Dim danju As New ShouJianJiLu
@@ -149,28 +149,28 @@ Public Class 账单单号编辑
             mytishi.ShowDialog()
         End If
     End Sub
-    Private Sub myformguan中更改显示数据(ByVal e As ShouJianJiLu)
+    Private Sub myformguan中更改显示数据(ByVal jilu As ShouJianJiLu)
         ' The cell indexes 0 to 19 must keep the same order as the grid's columns.
-        myformguan.DataGridView1.Rows(myweizhi).Cells(0).Value = e.xuhao
-        myformguan.DataGridView1.Rows(myweizhi).Cells(1).Value = e.shoujianriqi
-        myformguan.DataGridView1.Rows(myweizhi).Cells(2).Value = e.danhao
-        myformguan.DataGridView1.Rows(myweizhi).Cells(3).Value = e.mudidi
-        myformguan.DataGridView1.Rows(myweizhi).Cells(4).Value = e.mudidishengfen
-        myformguan.DataGridView1.Rows(myweizhi).Cells(5).Value = e.zhongliang
-        myformguan.DataGridView1.Rows(myweizhi).Cells(6).Value = e.jine
-        myformguan.DataGridView1.Rows(myweizhi).Cells(7).Value = e.jineleixing
-        myformguan.DataGridView1.Rows(myweizhi).Cells(8).Value = e.kehumingcheng
-        myformguan.DataGridView1.Rows(myweizhi).Cells(9).Value = e.kehudianhua
-        myformguan.DataGridView1.Rows(myweizhi).Cells(10).Value = e.kehudizhi
-        myformguan.DataGridView1.Rows(myweizhi).Cells(11).Value = e.shoujianrenmingcheng
-        myformguan.DataGridView1.Rows(myweizhi).Cells(12).Value = e.shoujianrendianhua
-        myformguan.DataGridView1.Rows(myweizhi).Cells(13).Value = e.shoujianrendizhi
-        myformguan.DataGridView1.Rows(myweizhi).Cells(14).Value = e.yewuyuanxingming
-        myformguan.DataGridView1.Rows(myweizhi).Cells(15).Value = e.yewuyuangonghao
-        myformguan.DataGridView1.Rows(myweizhi).Cells(16).Value = e.shifoushengchengzd
-        myformguan.DataGridView1.Rows(myweizhi).Cells(17).Value = e.shengchengzdriqi
-        myformguan.DataGridView1.Rows(myweizhi).Cells(18).Value = e.zhangdanhaoma
-        myformguan.DataGridView1.Rows(myweizhi).Cells(19).Value = e.beizhu
+        myformguan.DataGridView1.Rows(myweizhi).Cells(0).Value = jilu.xuhao
+        myformguan.DataGridView1.Rows(myweizhi).Cells(1).Value = jilu.shoujianriqi
+        myformguan.DataGridView1.Rows(myweizhi).Cells(2).Value = jilu.danhao
+        myformguan.DataGridView1.Rows(myweizhi).Cells(3).Value = jilu.mudidi
+        myformguan.DataGridView1.Rows(myweizhi).Cells(4).Value = jilu.mudidishengfen
+        myformguan.DataGridView1.Rows(myweizhi).Cells(5).Value = jilu.zhongliang
+        myformguan.DataGridView1.Rows(myweizhi).Cells(6).Value = jilu.jine
+        myformguan.DataGridView1.Rows(myweizhi).Cells(7).Value = jilu.jineleixing
+        myformguan.DataGridView1.Rows(myweizhi).Cells(8).Value = jilu.kehumingcheng
+        myformguan.DataGridView1.Rows(myweizhi).Cells(9).Value = jilu.kehudianhua
+        myformguan.DataGridView1.Rows(myweizhi).Cells(10).Value = jilu.kehudizhi
+        myformguan.DataGridView1.Rows(myweizhi).Cells(11).Value = jilu.shoujianrenmingcheng
+        myformguan.DataGridView1.Rows(myweizhi).Cells(12).Value = jilu.shoujianrendianhua
+        myformguan.DataGridView1.Rows(myweizhi).Cells(13).Value = jilu.shoujianrendizhi
+        myformguan.DataGridView1.Rows(myweizhi).Cells(14).Value = jilu.yewuyuanxingming
+        myformguan.DataGridView1.Rows(myweizhi).Cells(15).Value = jilu.yewuyuangonghao
+        myformguan.DataGridView1.Rows(myweizhi).Cells(16).Value = jilu.shifoushengchengzd
+        myformguan.DataGridView1.Rows(myweizhi).Cells(17).Value = jilu.shengchengzdriqi
+        myformguan.DataGridView1.Rows(myweizhi).Cells(18).Value = jilu.zhangdanhaoma
+        myformguan.DataGridView1.Rows(myweizhi).Cells(19).Value = jilu.beizhu
     End Sub
 
 
