@@ -101,9 +101,7 @@ Public Class YunFeiJiSuanDBO
         Ds = New DataSet
         dt = New DataTable
 
-        Dim sqlcmd1 As String
-        sqlcmd1 = sqlcmd
-        mycommand = New OleDbCommand(sqlcmd1, sqlConnection)
+        mycommand = New OleDbCommand(sqlcmd, sqlConnection)
         Try
             Da.SelectCommand = mycommand
             Da.Fill(Ds, tablename)
@@ -222,7 +220,7 @@ Public Class YunFeiJiSuanDBO
         Return mycommand.ExecuteNonQuery > 0
     End Function
 
-    Public Shared Function Editonedata_SetJinELeingXing(ByVal danhao As String, ByVal leixing As String) As Boolean
+    Public Shared Function Editonedata_SetJinELeiXing(ByVal danhao As String, ByVal leixing As String) As Boolean
         Dim sqlcmd As String = "update ShouJianJilu set jineleixing=? where danhao='" & Replace(danhao, "'", "''") & "';"
         Dim myparameter As OleDbParameter() = {
             New OleDbParameter("jineleixing", SqlDbType.VarChar)
@@ -235,7 +233,7 @@ Public Class YunFeiJiSuanDBO
     End Function
 
     Public Shared Function JiSuanFeiYong(ByVal kehuming As String, ByVal mudidi As String, ByVal zhongliang As String) As String
-        Dim x As String = "0"
+        Dim feiyong As String = "0"
         Dim mykehuxinxi As New KeHuXinXi
 
         '查询客户信息
@@ -243,11 +241,11 @@ Public Class YunFeiJiSuanDBO
 
         '检索重量是否属于措施区间，如果属于，就提取该措施区间的客户指定参数
         If mykehuxinxi.zhongliangqujian <> "" Then
-            Dim myhshangzhongliangjijia As New anzhongliangjijia
-            myhshangzhongliangjijia = anzhongliangjijiaDBO.GetOneData(mykehuxinxi.zhongliangqujian, zhongliang)
-            If myhshangzhongliangjijia.kehuming <> "" Then
-                mykehuxinxi.jijialeixing = myhshangzhongliangjijia.jijialeixing
-                mykehuxinxi.jijiamoban = myhshangzhongliangjijia.jijiamoban
+            Dim myanzhongliangjijia As New anzhongliangjijia
+            myanzhongliangjijia = anzhongliangjijiaDBO.GetOneData(mykehuxinxi.zhongliangqujian, zhongliang)
+            If myanzhongliangjijia.kehuming <> "" Then
+                mykehuxinxi.jijialeixing = myanzhongliangjijia.jijialeixing
+                mykehuxinxi.jijiamoban = myanzhongliangjijia.jijiamoban
             End If
         End If
 
@@ -256,35 +254,35 @@ Public Class YunFeiJiSuanDBO
             Select Case mykehuxinxi.jijialeixing
                 Case mykehuxinxi.kehujijialeixingShiZhong '实重计价
                     '如果是实重计价，则按照实重进行计费
-                    x = ShiZhongDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    feiyong = ShiZhongDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
                     If mykehuxinxi.youhuimoban <> "" Then
-                        x = YouHuiDBO.youhuijisuan_shizhong(x, mykehuxinxi.youhuimoban, mudidi, zhongliang, mykehuxinxi.jijiamoban)
+                        feiyong = YouHuiDBO.youhuijisuan_shizhong(feiyong, mykehuxinxi.youhuimoban, mudidi, zhongliang, mykehuxinxi.jijiamoban)
                     End If
                 Case mykehuxinxi.kehujijialeixingtongpiao '票数计价
                     '如果是票数计价，则按照目的地进行计费
-                    x = TongPiaoDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    feiyong = TongPiaoDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
                     If mykehuxinxi.youhuimoban <> "" Then
-                        x = YouHuiDBO.youhuijisuan_piaoshu(x, mykehuxinxi.youhuimoban, mudidi, zhongliang)
+                        feiyong = YouHuiDBO.youhuijisuan_piaoshu(feiyong, mykehuxinxi.youhuimoban, mudidi, zhongliang)
                     End If
                 Case mykehuxinxi.kehujijialeixingZiDingYi
 
-                    x = ZiDingYiDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    feiyong = ZiDingYiDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
                     If mykehuxinxi.youhuimoban <> "" Then
-                        x = YouHuiDBO.youhuijisuan_zidingyi(x, mykehuxinxi.youhuimoban, mudidi, zhongliang)
+                        feiyong = YouHuiDBO.youhuijisuan_zidingyi(feiyong, mykehuxinxi.youhuimoban, mudidi, zhongliang)
                     End If
 
                 Case mykehuxinxi.kehujijialeixingShouZhongXuZhong '首重续重计价
-                    x = ShouZhongXuZhongDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
+                    feiyong = ShouZhongXuZhongDBO.JiSuanFeiYong(zhongliang, mudidi, mykehuxinxi.jijiamoban)
                     If mykehuxinxi.youhuimoban <> "" Then
-                        x = YouHuiDBO.youhuijisuan_xuzhong(x, mykehuxinxi.youhuimoban, mudidi, zhongliang, mykehuxinxi.jijiamoban)
+                        feiyong = YouHuiDBO.youhuijisuan_xuzhong(feiyong, mykehuxinxi.youhuimoban, mudidi, zhongliang, mykehuxinxi.jijiamoban)
                     End If
                 Case Else
-                    x = ""
+                    feiyong = ""
             End Select
         Else
             Return ""
         End If
-        Return x
+        Return feiyong
     End Function
 
 End Class

@@ -504,7 +504,7 @@ Public Class 运费计算
                         ' An empty result (customer without pricing type) leaves the row unchanged.
                         If jine <> "" Then
                             YunFeiJiSuanDBO.Editonedata_SetJinE(danhao, jine)
-                            YunFeiJiSuanDBO.Editonedata_SetJinELeingXing(danhao, "现付")
+                            YunFeiJiSuanDBO.Editonedata_SetJinELeiXing(danhao, "现付")
                             Me.DataGridView1.Rows(i).Cells(6).Value = jine
                             Me.DataGridView1.Rows(i).Cells(7).Value = "现付"
                         End If
