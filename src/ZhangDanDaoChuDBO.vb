@@ -7,8 +7,8 @@ Public Class ZhangDanDaoChuDBO
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
         ' The bounds are the picked days as Jet #...# dates (midnight), and BETWEEN includes both ends.
-        Dim Access As String = "SELECT distinct kehumingcheng FROM ShouJianJilu GROUP BY kehumingcheng, shoujianriqi HAVING (shoujianriqi BETWEEN #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)"
-        Dim objcmd As New OleDb.OleDbCommand(Access, Db.sqlConnection)
+        Dim sqlcmd As String = "SELECT distinct kehumingcheng FROM ShouJianJilu GROUP BY kehumingcheng, shoujianriqi HAVING (shoujianriqi BETWEEN #" & Format(shijian1.Value, "yyyy-MM-dd") & "# AND #" & Format(shijian2.Value, "yyyy-MM-dd") & "#)"
+        Dim objcmd As New OleDb.OleDbCommand(sqlcmd, Db.sqlConnection)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         Dim i As Long = -1
         If dr.HasRows Then      '  ''有数据
@@ -52,20 +52,19 @@ Public Class ZhangDanDaoChuDBO
     ''' instead of Nothing.
     ''' </summary>
     Public Shared Function GetDataTable(ByVal sqlcmd As String, ByVal tablename As String, ByVal sqlConnection As OleDb.OleDbConnection) As DataTable
-        Dim dtr As New OleDb.OleDbDataAdapter()
-        Dim dts As New DataSet()
-        Dim editTable As New DataTable()
-        Dim sq As String = sqlcmd
-        Dim sqlcmda As New OleDb.OleDbCommand(sq, sqlConnection)
+        Dim da As New OleDb.OleDbDataAdapter()
+        Dim ds As New DataSet()
+        Dim dt As New DataTable()
+        Dim com As New OleDb.OleDbCommand(sqlcmd, sqlConnection)
         Try
-            dtr.SelectCommand = sqlcmda
-            dtr.Fill(dts, tablename)
-            editTable = dts.Tables(tablename)
+            da.SelectCommand = com
+            da.Fill(ds, tablename)
+            dt = ds.Tables(tablename)
 
-            Return editTable
-        Catch Exa As Exception
-            MsgBox(Exa.ToString())
-            Return editTable
+            Return dt
+        Catch ex As Exception
+            MsgBox(ex.ToString())
+            Return dt
         End Try
     End Function
 
@@ -75,19 +74,19 @@ Public Class ZhangDanDaoChuDBO
         ' stays at its default of 0 unless a read succeeded.
         On Error Resume Next
         Dim shuju As Long
-        Dim Access As String = "SELECT count(*) FROM ShouJianJilu where kehumingcheng = '" & Replace(kehuming, "'", "''") & "'  and  shoujianriqi between #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and #" & Format(shijian2.Value, "yyyy-MM-dd") & "#"
+        Dim sqlcmd As String = "SELECT count(*) FROM ShouJianJilu where kehumingcheng = '" & Replace(kehuming, "'", "''") & "'  and  shoujianriqi between #" & Format(shijian1.Value, "yyyy-MM-dd") & "# and #" & Format(shijian2.Value, "yyyy-MM-dd") & "#"
         Dim acon As OleDb.OleDbConnection = Db.sqlConnection
-        Dim objcmd As New OleDb.OleDbCommand(Access, acon)
-        Dim mydb As OleDb.OleDbDataReader = objcmd.ExecuteReader()
-        If mydb.Read() Then        ''依次循环取出数据
+        Dim objcmd As New OleDb.OleDbCommand(sqlcmd, acon)
+        Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
+        If dr.Read() Then        ''依次循环取出数据
             ' count(*) comes back as a 32-bit integer and is widened to Long.
-            shuju = mydb.GetInt32(0)
-            mydb.Close()          ' (关键，一定要有)
+            shuju = dr.GetInt32(0)
+            dr.Close()          ' (关键，一定要有)
             Return shuju
         Else
             ' If no row is read, the count is 0.
             shuju = 0
-            mydb.Close()
+            dr.Close()
             Return shuju
         End If
 
