@@ -121,8 +121,7 @@ Public Class ZhangDanShengChengDBO
         Dim sqlDataAdapter As OleDbDataAdapter = New OleDbDataAdapter()
         Dim ds As DataSet = New DataSet()
         Dim dt As DataTable = New DataTable()
-        Dim cmdText As String = sqlcmd
-        Dim command As OleDbCommand = New OleDbCommand(cmdText, sqlConnection)
+        Dim command As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
         Try
             sqlDataAdapter.SelectCommand = command
             sqlDataAdapter.Fill(ds, tablename)
