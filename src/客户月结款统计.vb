@@ -1,6 +1,6 @@
 Public Class 客户月结款统计
     Private kh() As String
-    Private _over As String
+    Private _kehu As String
     Private y1, y2 As String
 
     Private Sub 客户月结款统计_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -58,7 +58,7 @@ Public Class 客户月结款统计
 
     Private Sub ListView1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 AndAlso Me.BackgroundWorker2.IsBusy <> True Then
-            _over = ListView1.SelectedItems(0).Text
+            _kehu = ListView1.SelectedItems(0).Text
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "正在统计月结账款"
             MyProgress1.GengXinWeiZhi()
@@ -68,7 +68,7 @@ Public Class 客户月结款统计
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {TongJi(New String() {_over}), EventArgs.Empty})
+        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {TongJi(New String() {_kehu}), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted

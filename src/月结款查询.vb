@@ -1,7 +1,7 @@
 Public Class 月结款查询
     Private yf() As String
     Private _chazhao As Boolean
-    Private _over As String
+    Private _kehu As String
     Private y1, y2, tj As String
 
     Private Sub 月结款查询_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -49,7 +49,7 @@ Public Class 月结款查询
 
     Private Sub ListView1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 AndAlso Me.BackgroundWorker2.IsBusy <> True Then
-            _over = ListView1.SelectedItems(0).Text
+            _kehu = ListView1.SelectedItems(0).Text
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "正在查找月结账款信息"
             MyProgress1.GengXinWeiZhi()
@@ -59,7 +59,7 @@ Public Class 月结款查询
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanChaXunDBO.GetyuejiekuanTableData1(_over, y1, y2, tj), EventArgs.Empty})
+        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanChaXunDBO.GetyuejiekuanTableData1(_kehu, y1, y2, tj), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted

@@ -4,7 +4,7 @@ Public Class 月结款核对
     Private yf() As String
     Private _border As Boolean
     Private _chazhao As Boolean
-    Private _over As String
+    Private _kehu As String
     Private Sub 月结款核对_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '关闭窗体时调用
         Form1.yuejiekuanhedui_mdi = False
@@ -84,7 +84,7 @@ Public Class 月结款核对
             ' The filter uses the year and month selected now, which may differ from the month
             ' last loaded into the customer list.
             cx = ComboBox1.Text + ComboBox2.Text
-            _over = ListView1.SelectedItems(0).SubItems(0).Text
+            _kehu = ListView1.SelectedItems(0).SubItems(0).Text
             Me.BackgroundWorker2.WorkerReportsProgress = True
             Me.BackgroundWorker2.WorkerSupportsCancellation = True
             '开启后台线程
@@ -100,7 +100,7 @@ Public Class 月结款核对
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanHeDuiDBO.GetyuejiekuanTableData(cx, _over), EventArgs.Empty})
+        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanHeDuiDBO.GetyuejiekuanTableData(cx, _kehu), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted

@@ -2,7 +2,7 @@ Public Class 月结款生成
     Private kh() As String
     Private scKh() As String
     Private _chazhao As Boolean
-    Private _over As String
+    Private _kehu As String
     Private _jieguo As String
 
     Private Sub 月结款生成_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -53,7 +53,7 @@ Public Class 月结款生成
 
     Private Sub ListView1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 AndAlso Me.BackgroundWorker2.IsBusy <> True Then
-            _over = ListView1.SelectedItems(0).Text
+            _kehu = ListView1.SelectedItems(0).Text
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "正在查找收件记录"
             MyProgress1.GengXinWeiZhi()
@@ -63,7 +63,7 @@ Public Class 月结款生成
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanDBO.GetzhangdanTableData(DateTimePicker2, DateTimePicker3, _over), EventArgs.Empty})
+        Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanDBO.GetzhangdanTableData(DateTimePicker2, DateTimePicker3, _kehu), EventArgs.Empty})
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted

@@ -1,7 +1,7 @@
 Public Class 面单已使用明细
     Dim kehu() As String
     Dim qiguai As Boolean
-    Dim _over As String
+    Dim _kehu As String
 
     Private Sub 面单已使用明细_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Form1.miandanyishiyong_mdi = False
@@ -48,7 +48,7 @@ Public Class 面单已使用明细
 
     Private Sub ListView1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 AndAlso BackgroundWorker2.IsBusy = False Then
-            _over = ListView1.SelectedItems(0).SubItems(0).Text
+            _kehu = ListView1.SelectedItems(0).SubItems(0).Text
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "请稍后...."
             MyProgress1.GengXinWeiZhi()
@@ -58,7 +58,7 @@ Public Class 面单已使用明细
     End Sub
 
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanYiShiYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, _over), EventArgs.Empty)
+        Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanYiShiYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3, _kehu), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
