@@ -2,7 +2,7 @@ Imports CreatingData_kdczy
 Public Class 面单未使用明细
 
     Dim kehu() As String
-    Dim qiguai As Boolean
+    Dim _chazhao As Boolean
     Dim chulijindu As String
     Dim _kehu As String
 
@@ -29,7 +29,7 @@ Public Class 面单未使用明细
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        qiguai = KeHuXinXiDBO.GetOneVal(kehu)
+        _chazhao = KeHuXinXiDBO.GetOneVal(kehu)
         ' DoWork runs off the UI thread, so the grid is filled through Invoke.
         Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanWeiShiYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
@@ -38,7 +38,7 @@ Public Class 面单未使用明细
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         ' The customer list is rebuilt only when loading customers succeeded; otherwise it stays
         ' as it was.
-        If qiguai = True Then
+        If _chazhao = True Then
             ListView1.Items.Clear()
             For i As Long = 0 To UBound(kehu)
                 Dim aa As New ListViewItem(kehu(i))

@@ -1,6 +1,6 @@
 Public Class 面单领用
     Dim kehu() As String
-    Dim qiguai As Boolean
+    Dim _chazhao As Boolean
     Dim _kehu As String
 
     Private Sub 面单领用_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -27,12 +27,12 @@ Public Class 面单领用
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        qiguai = KeHuXinXiDBO.GetOneVal(kehu)
+        _chazhao = KeHuXinXiDBO.GetOneVal(kehu)
         Me.Invoke(New EventHandler(AddressOf 插入数据), MianDanLingYongDBO.GetAllTableData(DateTimePicker2, DateTimePicker3), EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        If qiguai = True Then
+        If _chazhao = True Then
             ListView1.Items.Clear()
             Dim t As String = ComboBox1.Text
             ComboBox1.Items.Clear()
