@@ -1,5 +1,5 @@
 Public Class 月结款查询
-    Private yf() As String
+    Private kh() As String
     Private _chazhao As Boolean
     Private _kehu As String
     Private y1, y2, tj As String
@@ -29,7 +29,7 @@ Public Class 月结款查询
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanChaXunDBO.GetyuejiekuanTableData1(y1, y2, tj), EventArgs.Empty})
-        _chazhao = KeHuYueJieKuanChaXunDBO.GetOneVal1(yf, y1, y2, tj)
+        _chazhao = KeHuYueJieKuanChaXunDBO.GetOneVal1(kh, y1, y2, tj)
     End Sub
 
     Private Sub LoadDataGridView1(ByVal _biao As DataTable, ByVal e As System.EventArgs)
@@ -41,7 +41,7 @@ Public Class 月结款查询
         MyProgress1.Visible = False
         ListView1.Items.Clear()
         If _chazhao Then
-            For Each k As String In yf
+            For Each k As String In kh
                 ListView1.Items.Add(k)
             Next
         End If

@@ -1,7 +1,7 @@
 Public Class 月结款核对
     Private _jizhe As Boolean
     Private cx As String
-    Private yf() As String
+    Private kh() As String
     Private _border As Boolean
     Private _chazhao As Boolean
     Private _kehu As String
@@ -33,7 +33,7 @@ Public Class 月结款核对
         Me.Invoke(New EventHandler(AddressOf LoadDataGridView1), New Object() {KeHuYueJieKuanHeDuiDBO.GetyuejiekuanTableData(cx), EventArgs.Empty})
         ' Read in RunWorkerCompleted: the customer list is rebuilt only when this is true,
         ' otherwise it keeps its previous items.
-        _chazhao = KeHuYueJieKuanHeDuiDBO.GetOneVal(yf, cx)
+        _chazhao = KeHuYueJieKuanHeDuiDBO.GetOneVal(kh, cx)
     End Sub
     ''' <summary>
     ''' Matches the EventHandler signature so Invoke can call it; the DataTable arrives in the
@@ -49,10 +49,10 @@ Public Class 月结款核对
         MyProgress1.Visible = False
         If _chazhao Then
             ListView1.Items.Clear()
-            ' yf is walked from index 0 to its upper bound, so it must hold at least one element
+            ' kh is walked from index 0 to its upper bound, so it must hold at least one element
             ' whenever _chazhao is true.
-            For I As Long = 0 To UBound(yf)
-                ListView1.Items.Add(yf(I))
+            For I As Long = 0 To UBound(kh)
+                ListView1.Items.Add(kh(I))
             Next
         End If
     End Sub
