@@ -5,7 +5,7 @@ Public Class 客户月结款修改
 
     Private xuanze As Long
     Private weiyiyuejiekuan As 月结款核对
-    Private Sub mengchengzuidadahua(ByVal sender As Object, _
+    Private Sub 客户月结款修改_Load(ByVal sender As Object, _
                                                   ByVal e As System.EventArgs) _
                                                   Handles MyBase.Load
         Me.FormBorderStyle = FormBorderStyle.FixedSingle ' 边框样式
@@ -18,11 +18,8 @@ Public Class 客户月结款修改
     Public Sub New(ByVal leixing As Long, ByVal weizhi As Long, ByVal mydata As KeHuYueJieKuan, ByVal myform As Form)
         ' 此调用是 Windows 窗体设计器所必需的。
         InitializeComponent()
-        '------1----
         Me.weizhi = weizhi
-        '----2
         Me.mydata = mydata
-        '----3
         Me.weiyiyuejiekuan = myform
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         数据显示()
@@ -132,9 +129,8 @@ Public Class 客户月结款修改
 
     Private Sub 表格数据更改(ByVal mydata As KeHuYueJieKuan)
 
-        ' Cell indexes 0 to 15 must follow the owner grid's column order, and CLng fails if xuhao
-        ' is not numeric.
-        weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(0).Value = CLng(mydata.xuhao)
+        ' Cell indexes 0 to 15 must follow the owner grid's column order.
+        weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(0).Value = mydata.xuhao
         weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(1).Value = mydata.zhangmuyuefen
         weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(2).Value = mydata.kuhumingcheng
         weiyiyuejiekuan.DataGridView1.Rows(weizhi).Cells(3).Value = mydata.qishiriqi
