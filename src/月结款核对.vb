@@ -117,7 +117,7 @@ Public Class 月结款核对
         On Error Resume Next
         Dim id As Long = -1
         id = DataGridView1.CurrentCell.RowIndex
-        Dim _xiugai As 客户月结款修改 = New 客户月结款修改(3, 0, GongOneBiao(id), Me)
+        Dim _xiugai As 客户月结款修改 = New 客户月结款修改(3, 0, GetYueJieKuan(id), Me)
         _xiugai.ShowDialog()
 
     End Sub
@@ -125,7 +125,7 @@ Public Class 月结款核对
     ''' Copies cells 0 to 16 and 18 by position, so the table's column order and count must match these
     ''' fields.
     ''' </summary>
-    Private Function GongOneBiao(ByVal id As Long) As KeHuYueJieKuan
+    Private Function GetYueJieKuan(ByVal id As Long) As KeHuYueJieKuan
         Dim _yield As New KeHuYueJieKuan
         _yield.IntLoad()
         _yield.xuhao = DataGridView1.Rows(id).Cells(0).Value
@@ -153,7 +153,7 @@ Public Class 月结款核对
         Dim id As Long = -1
         id = DataGridView1.CurrentCell.RowIndex
         ' Unlike the details view, editing passes the row index.
-        Dim _xiugai As 客户月结款修改 = New 客户月结款修改(1, id, GongOneBiao(id), Me)
+        Dim _xiugai As 客户月结款修改 = New 客户月结款修改(1, id, GetYueJieKuan(id), Me)
         _xiugai.ShowDialog()
     End Sub
 
