@@ -41,9 +41,9 @@ Public Class 面单未使用明细
         If _chazhao = True Then
             ListView1.Items.Clear()
             For i As Long = 0 To UBound(kehu)
-                Dim aa As New ListViewItem(kehu(i))
-                aa.SubItems.Add(CStr(MianDanWeiShiYongDBO.GetKeHuPiaoShu(kehu(i), DateTimePicker2, DateTimePicker3)))
-                ListView1.Items.Add(aa)
+                Dim item As New ListViewItem(kehu(i))
+                item.SubItems.Add(CStr(MianDanWeiShiYongDBO.GetKeHuPiaoShu(kehu(i), DateTimePicker2, DateTimePicker3)))
+                ListView1.Items.Add(item)
             Next
         End If
         MyProgress1.Visible = False
@@ -100,23 +100,23 @@ Public Class 面单未使用明细
                 MyProgress1.GengXinWeiZhi()
                 MyProgress1.Visible = True
                 Dim i As Long = DataGridView1.RowCount - 1
-                ' The loop also reaches the placeholder row; its empty fourth cell leaves aa
+                ' The loop also reaches the placeholder row; its empty fourth cell leaves danhao
                 ' empty, so no delete is sent for it.
                 For j As Long = 0 To i
                     ' The deletes run on the UI thread, so this lets the progress display repaint
                     ' between rows.
                     Application.DoEvents()
                     MyProgress1.SetJinDu(j, i)
-                    Dim aa As String
+                    Dim danhao As String
                     Try
                         ' The fourth column's value is the key passed to DeleteOneData; a missing
                         ' or unreadable cell becomes "" and is skipped.
-                        aa = DataGridView1.Rows(j).Cells(3).Value
+                        danhao = DataGridView1.Rows(j).Cells(3).Value
                     Catch ex As Exception
-                        aa = ""
+                        danhao = ""
                     End Try
-                    MyProgress1.SetNeiRong = "此条数据已变为：" & aa & " 已变为：" & j & " 共计：" & i
-                    If aa <> "" Then MianDanWeiShiYongDBO.DeleteOneData(aa)
+                    MyProgress1.SetNeiRong = "此条数据已变为：" & danhao & " 已变为：" & j & " 共计：" & i
+                    If danhao <> "" Then MianDanWeiShiYongDBO.DeleteOneData(danhao)
                 Next
                 MyProgress1.Visible = False
             End If
