@@ -204,9 +204,9 @@ Public Class MianDanLingYongDBO
         ' When the number is missing, an empty string comes back. If the number repeats, the first
         ' row read wins.
         If Reader.Read Then
-            Dim numStr As String = Reader.GetValue(0)
+            Dim kehuming As String = Reader.GetValue(0)
             Reader.Close()
-            Return numStr
+            Return kehuming
         Else
             Reader.Close()
             Return ""
