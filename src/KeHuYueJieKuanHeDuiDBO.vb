@@ -5,9 +5,9 @@ Public Class KeHuYueJieKuanHeDuiDBO
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal yuefen As String) As Boolean
         ' Single quotes in the month are doubled so the value stays inside the SQL literal.
-        Dim Access As String = "SELECT distinct 客户名称 FROM ZhangDanYueJieKuan WHERE (月份标识 = '" & Replace(yuefen, "'", "''") & "')"
+        Dim sqlcmd As String = "SELECT distinct 客户名称 FROM ZhangDanYueJieKuan WHERE (月份标识 = '" & Replace(yuefen, "'", "''") & "')"
 
-        Dim objcmd As New OleDb.OleDbCommand(Access, Db.sqlConnection)
+        Dim objcmd As New OleDb.OleDbCommand(sqlcmd, Db.sqlConnection)
         Dim dr As OleDb.OleDbDataReader = objcmd.ExecuteReader()
         Dim i As Long = -1
         If dr.HasRows Then      '  ''有数据
