@@ -64,10 +64,10 @@ Public Class KeHuYueJieKuanTongJiDBO
     Public Shared Function getshijian(ByVal yuefen As String) As String
         Dim shijian As New Date()
         shijian = CDate(yuefen)
-        Dim a1 As String = CStr(shijian.Year)
-        Dim b2 As String = CStr(shijian.Month)
+        Dim myyear As String = CStr(shijian.Year)
+        Dim mymonth As String = CStr(shijian.Month)
         ' Pads single-digit months so the key always has six characters.
-        If Len(b2) = 1 Then b2 = "0" + b2
-        Return a1 + b2
+        If Len(mymonth) = 1 Then mymonth = "0" + mymonth
+        Return myyear + mymonth
     End Function
 End Class
