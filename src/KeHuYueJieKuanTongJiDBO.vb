@@ -33,7 +33,7 @@ Public Class KeHuYueJieKuanTongJiDBO
             Return myyuejkshuju
         End If
     End Function
-    Public Shared Function GetTableWeiHeDuiZongJinE(ByVal kehuming As String, ByVal yuefen1 As String, ByVal yuefen2 As String) As String
+    Public Shared Function GetTableWeiZhiFuZongJinE(ByVal kehuming As String, ByVal yuefen1 As String, ByVal yuefen2 As String) As String
         Dim stcmd As String
         Dim sqlcon As OleDb.OleDbConnection
         sqlcon = Db.sqlConnection

@@ -37,7 +37,7 @@ Public Class 客户月结款统计
         Next
         For Each k As String In kehu
             Dim s As YueJieKuanTongJi = KeHuYueJieKuanTongJiDBO.GetTableZongJinE(k, y1, y2)
-            s.weizhifuzonge = KeHuYueJieKuanTongJiDBO.GetTableWeiHeDuiZongJinE(k, y1, y2)
+            s.weizhifuzonge = KeHuYueJieKuanTongJiDBO.GetTableWeiZhiFuZongJinE(k, y1, y2)
             t.Rows.Add(k, s.zhangmianzonge, s.heduizonge, s.yizhifuzonge, s.weizhifuzonge)
         Next
         Return t
