@@ -45,7 +45,7 @@ Public Class 客户月结款统计
 
     Private Sub LoadDataGridView1(ByVal _biao As DataTable, ByVal e As System.EventArgs)
         DataGridView1.DataSource = _biao
-        Label4.Text = "客户数：" & CInt(DataGridView1.RowCount) - 1
+        Label4.Text = "客户数：" & DataGridView1.RowCount - 1
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted

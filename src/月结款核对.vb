@@ -43,7 +43,7 @@ Public Class 月结款核对
         DataGridView1.DataSource = _biao
         ' Subtracts the blank new-row placeholder that the grid shows while adding rows is
         ' allowed, e.g. 10 records show 11 rows and the label reads 10.
-        Label4.Text = "总记录数：" & CInt(DataGridView1.RowCount) - 1
+        Label4.Text = "总记录数：" & DataGridView1.RowCount - 1
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         MyProgress1.Visible = False

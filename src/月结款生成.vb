@@ -38,7 +38,7 @@ Public Class 月结款生成
 
     Private Sub LoadDataGridView1(ByVal _biao As DataTable, ByVal e As System.EventArgs)
         DataGridView1.DataSource = _biao
-        Label4.Text = "总记录数：" & CInt(DataGridView1.RowCount) - 1
+        Label4.Text = "总记录数：" & DataGridView1.RowCount - 1
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
