@@ -126,11 +126,9 @@ Public Class KeHuYueJieKuanChaXunDBO
         Dim sqlAdapter As New OleDb.OleDbDataAdapter
         Dim SqlDataSet As New System.Data.DataSet
         Dim dt As New System.Data.DataTable
-        Dim sqlSelectCommand As String = ""
         Dim sqlComm As OleDb.OleDbCommand
 
-        sqlSelectCommand = sqlcmd
-        sqlComm = New OleDb.OleDbCommand(sqlSelectCommand, sqlConnection)
+        sqlComm = New OleDb.OleDbCommand(sqlcmd, sqlConnection)
         Try
 
 

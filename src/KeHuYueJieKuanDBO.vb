@@ -130,9 +130,7 @@ Public Class KeHuYueJieKuanDBO
         Dim MyDataSet As New DataSet
         Dim tables As New DataTable
 
-        Dim mysqlcmd As String = sqlcmd
-
-        Dim sqlCommand As New OleDbCommand(mysqlcmd, sqlConnection)
+        Dim sqlCommand As New OleDbCommand(sqlcmd, sqlConnection)
 
         Try
             sqlDataAdapter.SelectCommand = sqlCommand

@@ -58,8 +58,7 @@ Public Class KeHuYueJieKuanHeDuiDBO
         Dim dtr As New OleDb.OleDbDataAdapter()
         Dim dts As New DataSet()
         Dim editTable As New DataTable()
-        Dim sq As String = sqlcmd
-        Dim sqlcmda As New OleDb.OleDbCommand(sq, sqlConnection)
+        Dim sqlcmda As New OleDb.OleDbCommand(sqlcmd, sqlConnection)
         Try
             dtr.SelectCommand = sqlcmda
             dtr.Fill(dts, tablename)

@@ -32,8 +32,7 @@ Public Class MianDanLingYongDBO
         Dim ds As New DataSet()
         Dim tb As New DataTable()
 
-        Dim a As String = sqlcmd
-        Dim com As New OleDb.OleDbCommand(a, sqlConnection)
+        Dim com As New OleDb.OleDbCommand(sqlcmd, sqlConnection)
 
         Try
             da.SelectCommand = com

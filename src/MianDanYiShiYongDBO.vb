@@ -29,8 +29,7 @@ Public Class MianDanYiShiYongDBO
         Dim ds As New DataSet()
         Dim dt As New DataTable()
 
-        Dim testString As String = sqlcmd
-        Dim commd As New OleDbCommand(testString, sqlConnection)
+        Dim commd As New OleDbCommand(sqlcmd, sqlConnection)
         Try
             adapter.SelectCommand = commd
             adapter.Fill(ds, tablename)
