@@ -83,7 +83,6 @@ Public Class MianDanYiShiYongDBO
         Dim mycommand As OleDbCommand
         Dim strUpdateCommand As String
         Dim clsSqltemp As OleDbConnection
-        Dim prams As OleDbParameter()
 
         ' OleDb binds parameters by position and ignores the @names, so myParams must be added in
         ' the same order as the placeholders here.
@@ -92,14 +91,13 @@ Public Class MianDanYiShiYongDBO
         Dim myParams(1) As OleDbParameter
         myParams(0) = New OleDbParameter("@shiyongriqi", SqlDbType.DateTime)
         myParams(1) = New OleDbParameter("@shifoushiyong", SqlDbType.VarChar)
-        prams = myParams
 
         clsSqltemp = Db.sqlConnection
         mycommand = New OleDbCommand(strUpdateCommand, clsSqltemp)
-        If Not prams Is Nothing Then mycommand.Parameters.AddRange(prams)
+        If Not myParams Is Nothing Then mycommand.Parameters.AddRange(myParams)
 
-        prams(0).Value = myshougong.shiyongriqi
-        prams(1).Value = myshougong.shifoushiyong
+        myParams(0).Value = myshougong.shiyongriqi
+        myParams(1).Value = myshougong.shifoushiyong
 
         Return (mycommand.ExecuteNonQuery() > 0)
     End Function
