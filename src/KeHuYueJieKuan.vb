@@ -142,9 +142,7 @@ Public Class KeHuYueJieKuanChaXunDBO
         End Try
     End Function
     Public Shared Function getshijian(ByVal yuefen As String) As String
-        Dim myshijian As Date
-        myshijian = New Date
-        myshijian = CDate(yuefen)
+        Dim myshijian As Date = CDate(yuefen)
         Dim myyear As String = CStr(myshijian.Year)
         Dim mymonth As String = CStr(myshijian.Month)
         If Len(mymonth) = 1 Then

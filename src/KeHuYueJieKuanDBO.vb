@@ -278,9 +278,8 @@ Public Class KeHuYueJieKuanDBO
     '获取时间
     Public Shared Function getshijian(ByVal yuefen As String) As String
         Dim myyear, mymonth As String
-        Dim mydate As New Date
         ' CDate parses by the current culture and throws on text it cannot read.
-        mydate = CDate(yuefen)
+        Dim mydate As Date = CDate(yuefen)
         myyear = mydate.Year
         mymonth = mydate.Month
         If Len(mymonth) = 1 Then

@@ -62,8 +62,7 @@ Public Class KeHuYueJieKuanTongJiDBO
     ''' Text CDate cannot parse throws here.
     ''' </summary>
     Public Shared Function getshijian(ByVal yuefen As String) As String
-        Dim shijian As New Date()
-        shijian = CDate(yuefen)
+        Dim shijian As Date = CDate(yuefen)
         Dim myyear As String = CStr(shijian.Year)
         Dim mymonth As String = CStr(shijian.Month)
         ' Pads single-digit months so the key always has six characters.
