@@ -30,7 +30,7 @@ Public Class 领用记录导入
     Private Function ExcelToDatabase() As Boolean
         Dim biaoti() As String = {"序号", "领用日期", "使用日期", "单号", "客户名称", "是否使用"}
         Try
-            For k As Integer = 0 To 5
+            For k As Integer = 0 To UBound(biaoti)
                 If DataGridView1.Columns(k).HeaderText <> biaoti(k) Then Return False
             Next
             Return True
