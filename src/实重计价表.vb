@@ -10,9 +10,9 @@ Public Class 实重计价表
         ' 在 InitializeComponent() 调用之后添加任何初始化
     End Sub
 
+    Private strMuBanMingCheng() As String
     Private strKehuMingCheng() As String
     Private strMuDiDi() As String
-    Private strMuBanMingCheng() As String
     Private KeYiZhiXing(2) As Boolean
     Private DaoRuZhong As Boolean
     Private Sub 实重计价表_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -30,9 +30,9 @@ Public Class 实重计价表
 
 #Region "客户名称"
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        KeYiZhiXing(0) = ShiZhongDBO.GetOneVal(strKehuMingCheng)
-        KeYiZhiXing(1) = KeHuXinXiDBO.GetOneVal(strMuDiDi)
-        KeYiZhiXing(2) = ShiZhongMoBanDBO.GetOneVal(strMuBanMingCheng)
+        KeYiZhiXing(0) = ShiZhongDBO.GetOneVal(strMuBanMingCheng)
+        KeYiZhiXing(1) = KeHuXinXiDBO.GetOneVal(strKehuMingCheng)
+        KeYiZhiXing(2) = ShiZhongMoBanDBO.GetOneVal(strMuDiDi)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -45,20 +45,20 @@ Public Class 实重计价表
         On Error Resume Next
         ListView1.Items.Clear()
         If KeYiZhiXing(0) Then
-            For i As Long = LBound(strKehuMingCheng) To UBound(strKehuMingCheng)
-                ListView1.Items.Add(strKehuMingCheng(i))
+            For i As Long = LBound(strMuBanMingCheng) To UBound(strMuBanMingCheng)
+                ListView1.Items.Add(strMuBanMingCheng(i))
             Next
         End If
         TextBox1.Items.Clear()
         If KeYiZhiXing(1) Then
-            For i As Long = LBound(strMuDiDi) To UBound(strMuDiDi)
-                TextBox1.Items.Add(strMuDiDi(i))
+            For i As Long = LBound(strKehuMingCheng) To UBound(strKehuMingCheng)
+                TextBox1.Items.Add(strKehuMingCheng(i))
             Next
         End If
         TextBox2.Items.Clear()
         If KeYiZhiXing(2) Then
-            For i As Long = LBound(strMuBanMingCheng) To UBound(strMuBanMingCheng)
-                TextBox2.Items.Add(strMuBanMingCheng(i))
+            For i As Long = LBound(strMuDiDi) To UBound(strMuDiDi)
+                TextBox2.Items.Add(strMuDiDi(i))
             Next
         End If
     End Sub
@@ -152,7 +152,7 @@ Public Class 实重计价表
     ''' <summary>
     ''' 查询: reloads the grid for the name typed in TextBox1.
     ''' </summary>
-    Private Sub xiugaikehu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub chaxun_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
         CurrName_customer = TextBox1.Text
         BackgroundWorker2.WorkerReportsProgress = True
         BackgroundWorker2.WorkerSupportsCancellation = True
