@@ -118,7 +118,7 @@ Public Class 优惠计价表
     End Sub
 
 #Region "制作模板"
-    Private Sub AA_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub ZhiZuoMoBan_Click(sender As Object, e As EventArgs) Handles Button1.Click
         CurrName_customer = TextBox1.Text : CurrLeiXing = ComboBox1.Text
         If Trim(CurrName_customer) = "" Or CurrLeiXing = "" Then
             Call New 提示("请输入模板名称(客户名称)并选择优惠类型.").ShowDialog()

@@ -250,7 +250,7 @@ Public Class 实重计价表
 #End Region
 
 #Region "制作模板"
-    Private Sub AA_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub ZhiZuoMoBan_Click(sender As Object, e As EventArgs) Handles Button1.Click
         CurrName_customer = TextBox1.Text
         ' A name made only of spaces is refused, as is an empty one.
         If Not Trim(CurrName_customer) = "" Then

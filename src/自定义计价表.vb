@@ -131,7 +131,7 @@ Public Class 自定义计价表
     End Sub
 
 #Region "制作模板"
-    Private Sub AA_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub ZhiZuoMoBan_Click(sender As Object, e As EventArgs) Handles Button1.Click
         CurrName_customer = TextBox1.Text
         If Trim(CurrName_customer) = "" Then
             Call New 提示("请输入模板名称(客户名称).").ShowDialog()
