@@ -38,7 +38,7 @@ Public Class 客户信息
         End If
     End Sub
     ''' <summary>
-    ''' Field-to-control mapping must match zhuantaiArr exactly: TextBoxx10 is the address,
+    ''' Field-to-control mapping must match zhuangtaiArr exactly: TextBoxx10 is the address,
     ''' ComboBox1 the discount template, ComboBox2 the weight range.
     ''' </summary>
     Private Sub zhuangtaiVal(ByVal arr As KeHuXinXi)
@@ -61,7 +61,7 @@ Public Class 客户信息
     ''' Builds a new record from the current fields on every call, so each use in the button
     ''' handlers reads the fields afresh.
     ''' </summary>
-    Private Function zhuantaiArr() As KeHuXinXi
+    Private Function zhuangtaiArr() As KeHuXinXi
         Dim arr As New KeHuXinXi
         arr.kehumingcheng = TextBoxx1.Text
         arr.kehubianma = TextBoxx2.Text
@@ -77,13 +77,13 @@ Public Class 客户信息
         arr.zhongliangqujian = ComboBox2.Text
         Return arr
     End Function
-    Dim danhao As String
+    Dim kehuming As String
     Dim yuan As KeHuXinXi
     Private Sub ListView1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick
         If ListView1.SelectedItems.Count <> 0 Then
             ' Column 0 holds the customer name, which is the lookup key.
-            danhao = ListView1.SelectedItems.Item(0).SubItems(0).Text
-            zhuangtaiVal(KeHuXinXiDBO.GetOneKeHuXinXi(danhao))
+            kehuming = ListView1.SelectedItems.Item(0).SubItems(0).Text
+            zhuangtaiVal(KeHuXinXiDBO.GetOneKeHuXinXi(kehuming))
         End If
     End Sub
 
@@ -98,16 +98,16 @@ Public Class 客户信息
         If TextBoxx2.Text <> "" And TextBoxx1.Text <> "" Then
             Dim ism As Boolean
             ' When Isnothing returns True, the customer exists and the add is abandoned.
-            ism = KeHuXinXiDBO.Isnothing(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
+            ism = KeHuXinXiDBO.Isnothing(zhuangtaiArr.kehumingcheng, zhuangtaiArr.kehubianma)
             If ism = True Then
                 Dim f As New 提示("客户信息已经存在,不可重复增加.", "提示")
                 f.ShowDialog()
                 Exit Sub
             End If
             Dim iscun As Boolean
-            iscun = KeHuXinXiDBO.Addonedata(zhuantaiArr)
+            iscun = KeHuXinXiDBO.Addonedata(zhuangtaiArr)
             If iscun = True Then
-                yuan = zhuantaiArr
+                yuan = zhuangtaiArr
                 ' The list reloads after a successful add. If a reload is already running, this
                 ' one is skipped.
                 BackgroundWorker1.WorkerReportsProgress = True
@@ -132,14 +132,14 @@ Public Class 客户信息
         Dim ism As Boolean
         ' Here True from Isnothing1 is the condition to proceed. A name and code that no record has
         ' are a change of the record last shown, added or saved, found by its original name and code.
-        ism = KeHuXinXiDBO.Isnothing1(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
-        Dim yuanArr As KeHuXinXi = If(ism Or yuan Is Nothing, zhuantaiArr, yuan)
+        ism = KeHuXinXiDBO.Isnothing1(zhuangtaiArr.kehumingcheng, zhuangtaiArr.kehubianma)
+        Dim yuanArr As KeHuXinXi = If(ism Or yuan Is Nothing, zhuangtaiArr, yuan)
         If ism = False Then ism = KeHuXinXiDBO.Isnothing1(yuanArr.kehumingcheng, yuanArr.kehubianma)
         If ism = True Then
             Dim iscun As Boolean
-            iscun = KeHuXinXiDBO.Editonedata(zhuantaiArr, yuanArr.kehumingcheng, yuanArr.kehubianma)
+            iscun = KeHuXinXiDBO.Editonedata(zhuangtaiArr, yuanArr.kehumingcheng, yuanArr.kehubianma)
             If iscun = True Then
-                yuan = zhuantaiArr
+                yuan = zhuangtaiArr
                 Dim f As New 提示("数据修改完成", "提示")
                 f.ShowDialog()
             Else
@@ -154,11 +154,11 @@ Public Class 客户信息
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim ism As Boolean
-        ism = KeHuXinXiDBO.Isnothing1(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
+        ism = KeHuXinXiDBO.Isnothing1(zhuangtaiArr.kehumingcheng, zhuangtaiArr.kehubianma)
         If ism = True Then
             Dim iscun As Boolean
             ' Deletes by the name and code in the fields, not by the list selection.
-            iscun = KeHuXinXiDBO.DeleteOneDanHao(zhuantaiArr.kehumingcheng, zhuantaiArr.kehubianma)
+            iscun = KeHuXinXiDBO.DeleteOneDanHao(zhuangtaiArr.kehumingcheng, zhuangtaiArr.kehubianma)
             If iscun = True Then
                 BackgroundWorker1.WorkerReportsProgress = True
                 BackgroundWorker1.WorkerSupportsCancellation = True
@@ -185,7 +185,7 @@ Public Class 客户信息
     ''' TextBoxx8 is a DropDownList with four fixed items, so its text is one of the Select Case
     ''' labels or empty.
     ''' </summary>
-    Private Sub TextBoxx8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxx8.SelectedIndexChanged
+    Private Sub TextBoxx8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxx8.SelectedIndexChanged
         BackgroundWorker2.WorkerReportsProgress = True
         BackgroundWorker2.WorkerSupportsCancellation = True
         If BackgroundWorker2.IsBusy <> True Then
