@@ -223,19 +223,19 @@ Public Class ShouZhongXuZhongDBO
         Dim i As Long = -1
         If sqlReader.HasRows Then
             While sqlReader.Read
-                Dim ssss As ShouZhongXuZhong = New ShouZhongXuZhong
-                ssss.mudidi = sqlReader.GetValue(0)
-                ssss.shouzhong = sqlReader.GetValue(1)
-                ssss.xuzhong = sqlReader.GetValue(2)
-                ssss.shouzhongzhi = sqlReader.GetValue(3)
-                ssss.xuzhongzhi = sqlReader.GetValue(4)
-                ssss.xifenzhongliang = sqlReader.GetValue(5)
-                ssss.xifenjine = sqlReader.GetValue(6)
-                ssss.kehuming = kehuming
-                If Isnothing(ssss.kehuming, ssss.mudidi) Then
-                    Editonedata(ssss)
+                Dim myshouzhong As ShouZhongXuZhong = New ShouZhongXuZhong
+                myshouzhong.mudidi = sqlReader.GetValue(0)
+                myshouzhong.shouzhong = sqlReader.GetValue(1)
+                myshouzhong.xuzhong = sqlReader.GetValue(2)
+                myshouzhong.shouzhongzhi = sqlReader.GetValue(3)
+                myshouzhong.xuzhongzhi = sqlReader.GetValue(4)
+                myshouzhong.xifenzhongliang = sqlReader.GetValue(5)
+                myshouzhong.xifenjine = sqlReader.GetValue(6)
+                myshouzhong.kehuming = kehuming
+                If Isnothing(myshouzhong.kehuming, myshouzhong.mudidi) Then
+                    Editonedata(myshouzhong)
                 Else
-                    Addonedata(ssss)
+                    Addonedata(myshouzhong)
                 End If
             End While
             sqlReader.Close()
@@ -276,8 +276,8 @@ Public Class ShouZhongXuZhongDBO
     ''' first price 10, step 1 and step price 5: weight 3 gives 10 + 2 * 5 = 20.00.
     ''' </summary>
     Public Shared Function JiSuanFeiYong(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String) As String
-        Dim shouzhong As New ShouZhongXuZhong
-        shouzhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
+        Dim myshouzhong As New ShouZhongXuZhong
+        myshouzhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
         Dim mshouzhong As Double
         Dim mxuzhong As Double
         Dim mshouzhongzhi As Double
@@ -287,13 +287,13 @@ Public Class ShouZhongXuZhongDBO
         Dim myjine As Double
         Dim mybuchangzhong As Double
         Dim mybuchangzhongjine As Double
-        Dim mytempjine As Double
-        mshouzhong = Val(shouzhong.shouzhong)
-        mxuzhong = Val(shouzhong.xuzhong)
-        mshouzhongzhi = Val(shouzhong.shouzhongzhi)
-        mxuzhongzhi = Val(shouzhong.xuzhongzhi)
-        mxifenzhongliang = Val(shouzhong.xifenzhongliang)
-        mxifenjine = Val(shouzhong.xifenjine)
+        Dim myyuzhong As Double
+        mshouzhong = Val(myshouzhong.shouzhong)
+        mxuzhong = Val(myshouzhong.xuzhong)
+        mshouzhongzhi = Val(myshouzhong.shouzhongzhi)
+        mxuzhongzhi = Val(myshouzhong.xuzhongzhi)
+        mxifenzhongliang = Val(myshouzhong.xifenzhongliang)
+        mxifenjine = Val(myshouzhong.xifenjine)
         ' The first-weight price is always charged once, even when the weight is at or below the
         ' first weight.
         myjine = 1
@@ -313,23 +313,23 @@ Public Class ShouZhongXuZhongDBO
                 Else
                     mybuchangzhong = Fix((zhongliang - mshouzhongzhi) / mxuzhongzhi)
                     ' The part step left after the full steps is charged in fine steps.
-                    mytempjine = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
+                    myyuzhong = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
                     ' A remainder that is not a whole number of fine steps is rounded up to the
                     ' next fine step.
-                    If mytempjine Mod mxifenzhongliang = 0 Then
-                        mybuchangzhongjine = (mytempjine / mxifenzhongliang) * mxifenjine
+                    If myyuzhong Mod mxifenzhongliang = 0 Then
+                        mybuchangzhongjine = (myyuzhong / mxifenzhongliang) * mxifenjine
                         ' Fine-step charges never exceed one full step price.
                         If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
                         ' If one fine step or less is left before the next full step, the full
                         ' step price is charged instead. With step 1, fine step 0.5, fine charge 3
                         ' and step price 5, an excess of 2.3 adds 3 for a fee of 23.00, while 2.6
                         ' adds 5 (capped) for 25.00.
-                        If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                        If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
                     Else
                         ' Fix plus one counts the partly used fine step.
-                        mybuchangzhongjine = ((Fix(mytempjine / mxifenzhongliang)) + 1) * mxifenjine
+                        mybuchangzhongjine = ((Fix(myyuzhong / mxifenzhongliang)) + 1) * mxifenjine
                         If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
-                        If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                        If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
                     End If
                 End If
             End If
@@ -343,16 +343,16 @@ Public Class ShouZhongXuZhongDBO
                 ' Fix gives 0 here, except when the excess equals the step exactly. In that case
                 ' it gives 1 and the remainder is 0, so no fine charge is added.
                 mybuchangzhong = Fix((zhongliang - mshouzhongzhi) / mxuzhongzhi)
-                mytempjine = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
-                If mytempjine Mod mxifenzhongliang = 0 Then
-                    mybuchangzhongjine = (mytempjine / mxifenzhongliang) * mxifenjine
+                myyuzhong = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
+                If myyuzhong Mod mxifenzhongliang = 0 Then
+                    mybuchangzhongjine = (myyuzhong / mxifenzhongliang) * mxifenjine
                     If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
-                    If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                    If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
 
                 Else
-                    mybuchangzhongjine = ((Fix(mytempjine / mxifenzhongliang)) + 1) * mxifenjine
+                    mybuchangzhongjine = ((Fix(myyuzhong / mxifenzhongliang)) + 1) * mxifenjine
                     If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
-                    If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                    If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
                 End If
 
             End If
@@ -368,8 +368,8 @@ Public Class ShouZhongXuZhongDBO
     ''' Same fee rules as JiSuanFeiYong, except that the extra-step price is multiplied by zhekoulv.
     ''' </summary>
     Public Shared Function JiSuanFeiYong_XuZhongZheKou(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String, ByVal zhekoulv As String) As String
-        Dim shouzhong As New ShouZhongXuZhong
-        shouzhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
+        Dim myshouzhong As New ShouZhongXuZhong
+        myshouzhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
         Dim mshouzhong As Double
         Dim mxuzhong As Double
         Dim mshouzhongzhi As Double
@@ -379,16 +379,16 @@ Public Class ShouZhongXuZhongDBO
         Dim myjine As Double
         Dim mybuchangzhong As Double
         Dim mybuchangzhongjine As Double
-        Dim mytempjine As Double
-        mshouzhong = Val(shouzhong.shouzhong)
+        Dim myyuzhong As Double
+        mshouzhong = Val(myshouzhong.shouzhong)
         ' Only the step price is discounted. Fine-step charges are not scaled, but they are capped
         ' at the discounted step price. Step price 5 with zhekoulv 0.8 gives 4 per step. Val
         ' returns 0 for text that does not start with a number, which makes extra steps free.
-        mxuzhong = Val(shouzhong.xuzhong) * Val(zhekoulv)
-        mshouzhongzhi = Val(shouzhong.shouzhongzhi)
-        mxuzhongzhi = Val(shouzhong.xuzhongzhi)
-        mxifenzhongliang = Val(shouzhong.xifenzhongliang)
-        mxifenjine = Val(shouzhong.xifenjine)
+        mxuzhong = Val(myshouzhong.xuzhong) * Val(zhekoulv)
+        mshouzhongzhi = Val(myshouzhong.shouzhongzhi)
+        mxuzhongzhi = Val(myshouzhong.xuzhongzhi)
+        mxifenzhongliang = Val(myshouzhong.xifenzhongliang)
+        mxifenjine = Val(myshouzhong.xifenjine)
         myjine = 1
         If mxuzhongzhi > 0 And zhongliang - mshouzhongzhi > mxuzhongzhi Then
             If ((zhongliang - mshouzhongzhi) * 1000 Mod (mxuzhongzhi * 1000)) = 0 Then
@@ -398,15 +398,15 @@ Public Class ShouZhongXuZhongDBO
                     mybuchangzhong = Fix((zhongliang - mshouzhongzhi) / mxuzhongzhi) + 1
                 Else
                     mybuchangzhong = Fix((zhongliang - mshouzhongzhi) / mxuzhongzhi)
-                    mytempjine = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
-                    If mytempjine Mod mxifenzhongliang = 0 Then
-                        mybuchangzhongjine = (mytempjine / mxifenzhongliang) * mxifenjine
+                    myyuzhong = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
+                    If myyuzhong Mod mxifenzhongliang = 0 Then
+                        mybuchangzhongjine = (myyuzhong / mxifenzhongliang) * mxifenjine
                         If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
-                        If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                        If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
                     Else
-                        mybuchangzhongjine = ((Fix(mytempjine / mxifenzhongliang)) + 1) * mxifenjine
+                        mybuchangzhongjine = ((Fix(myyuzhong / mxifenzhongliang)) + 1) * mxifenjine
                         If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
-                        If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                        If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
                     End If
                 End If
             End If
@@ -416,16 +416,16 @@ Public Class ShouZhongXuZhongDBO
                 mybuchangzhong = 1
             Else
                 mybuchangzhong = Fix((zhongliang - mshouzhongzhi) / mxuzhongzhi)
-                mytempjine = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
-                If mytempjine Mod mxifenzhongliang = 0 Then
-                    mybuchangzhongjine = (mytempjine / mxifenzhongliang) * mxifenjine
+                myyuzhong = (zhongliang - mshouzhongzhi) Mod mxuzhongzhi
+                If myyuzhong Mod mxifenzhongliang = 0 Then
+                    mybuchangzhongjine = (myyuzhong / mxifenzhongliang) * mxifenjine
                     If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
-                    If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                    If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
 
                 Else
-                    mybuchangzhongjine = ((Fix(mytempjine / mxifenzhongliang)) + 1) * mxifenjine
+                    mybuchangzhongjine = ((Fix(myyuzhong / mxifenzhongliang)) + 1) * mxifenjine
                     If mybuchangzhongjine > mxuzhong Then mybuchangzhongjine = mxuzhong
-                    If mxifenzhongliang >= (mxuzhongzhi - mytempjine) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
+                    If mxifenzhongliang >= (mxuzhongzhi - myyuzhong) And mybuchangzhongjine > 0 Then mybuchangzhongjine = mxuzhong
                 End If
             End If
         Else
