@@ -264,30 +264,30 @@ Public Class ShiZhongDBO
     '2020.8.22
     '计算时效件运费
     Public Shared Function JiSuanFeiYong(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String) As String
-        Dim yundongjian As New ShiZhong
-        yundongjian = GetShiZhongData(jifeimingcheng, mudidi)
+        Dim myshizhong As New ShiZhong
+        myshizhong = GetShiZhongData(jifeimingcheng, mudidi)
         Dim st As Double
         ' Val reads only a leading number with '.' as the decimal point and gives 0 for text.
         ' Rounding happens before the minimum check, and the fixed fee is added after it. Example:
         ' rate 3.5, weight 2.3 gives 8.05; a minimum of 10 raises it to 10; a fixed fee of 2 gives
         ' 12.
-        st = Math.Round(Val(yundongjian.jine) * Val(zhongliang), 2)
-        If st < Val(yundongjian.zuidingshoufei) Then
-            st = Val(yundongjian.zuidingshoufei)
+        st = Math.Round(Val(myshizhong.jine) * Val(zhongliang), 2)
+        If st < Val(myshizhong.zuidingshoufei) Then
+            st = Val(myshizhong.zuidingshoufei)
         End If
-        Return st + Val(yundongjian.gudingjie)
+        Return st + Val(myshizhong.gudingjie)
     End Function
     'shizhongyouhui
     Public Shared Function JiSuanFeiYong_ShiZhongYouHui(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String, ByVal youhuizhi As String) As String
-        Dim yundongjian As New ShiZhong
-        yundongjian = GetShiZhongData(jifeimingcheng, mudidi)
+        Dim myshizhong As New ShiZhong
+        myshizhong = GetShiZhongData(jifeimingcheng, mudidi)
         Dim st As Double
         ' The discount scales the rate, and the minimum is applied afterwards, so a discount never
         ' takes the charge below the minimum. Example: 3.5 × 0.8 × 2.3 = 6.44.
-        st = Math.Round(Val(yundongjian.jine) * Val(youhuizhi) * Val(zhongliang), 2)
-        If st < Val(yundongjian.zuidingshoufei) Then
-            st = Val(yundongjian.zuidingshoufei)
+        st = Math.Round(Val(myshizhong.jine) * Val(youhuizhi) * Val(zhongliang), 2)
+        If st < Val(myshizhong.zuidingshoufei) Then
+            st = Val(myshizhong.zuidingshoufei)
         End If
-        Return st + Val(yundongjian.gudingjie)
+        Return st + Val(myshizhong.gudingjie)
     End Function
 End Class
