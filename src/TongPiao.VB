@@ -211,9 +211,9 @@ Public Class TongPiaoDBO
         Return returndata
     End Function
     Public Shared Function JiSuanFeiYong(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String) As String
-        Dim point As New TongPiao
+        Dim mytongpiao As New TongPiao
         '先取统票码单价
-        point = GetPiaoShuData(jifeimingcheng, mudidi)
-        JiSuanFeiYong = Val(point.jine)
+        mytongpiao = GetPiaoShuData(jifeimingcheng, mudidi)
+        JiSuanFeiYong = Val(mytongpiao.jine)
     End Function
 End Class
