@@ -33,7 +33,7 @@ Public Class KeHuXinXiDBO
     ''' matching row is read, in whatever order the database returns it.
     ''' </summary>
     Public Shared Function GetOneKeHuXinXi(ByVal kehuming As String) As KeHuXinXi
-        Dim nothing1 As New KeHuXinXi
+        Dim mykehu As New KeHuXinXi
         Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand("select * from 客户信息 where 客户名称=@客户名称", sqlConnection)
         ' A Nothing name is sent as an empty string, so the parameter always carries a value.
@@ -42,33 +42,33 @@ Public Class KeHuXinXiDBO
         If (dataReader.Read) Then
             ' Fields are read by column position, so they depend on the column order of 客户信息. Note
             ' that 优惠模板 is at 11 and 重量区间 is at 12.
-            nothing1.xuhao = dataReader.GetValue(0)
-            nothing1.kehumingcheng = dataReader.GetValue(1)
-            nothing1.kehubianma = dataReader.GetValue(2)
-            nothing1.lianxidianhua = dataReader.GetValue(3)
-            nothing1.kehuleixing = dataReader.GetValue(4)
-            nothing1.qitamingcheng = dataReader.GetValue(5)
-            nothing1.yewuyuan = dataReader.GetValue(6)
-            nothing1.gongsitaitou = dataReader.GetValue(7)
-            nothing1.jijialeixing = dataReader.GetValue(8)
-            nothing1.jijiamoban = dataReader.GetValue(9)
-            nothing1.kehudizhi = dataReader.GetValue(10)
+            mykehu.xuhao = dataReader.GetValue(0)
+            mykehu.kehumingcheng = dataReader.GetValue(1)
+            mykehu.kehubianma = dataReader.GetValue(2)
+            mykehu.lianxidianhua = dataReader.GetValue(3)
+            mykehu.kehuleixing = dataReader.GetValue(4)
+            mykehu.qitamingcheng = dataReader.GetValue(5)
+            mykehu.yewuyuan = dataReader.GetValue(6)
+            mykehu.gongsitaitou = dataReader.GetValue(7)
+            mykehu.jijialeixing = dataReader.GetValue(8)
+            mykehu.jijiamoban = dataReader.GetValue(9)
+            mykehu.kehudizhi = dataReader.GetValue(10)
             ' Columns 12 and 11 fall back to "" if reading them fails for any reason. The other
             ' columns have no such fallback.
             Try
-                nothing1.zhongliangqujian = dataReader.GetValue(12)
+                mykehu.zhongliangqujian = dataReader.GetValue(12)
             Catch ex As Exception
-                nothing1.zhongliangqujian = ""
+                mykehu.zhongliangqujian = ""
             End Try
             Try
-                nothing1.youhuimoban = dataReader.GetValue(11)
+                mykehu.youhuimoban = dataReader.GetValue(11)
             Catch ex As Exception
-                nothing1.youhuimoban = ""
+                mykehu.youhuimoban = ""
             End Try
-            GetOneKeHuXinXi = nothing1
+            GetOneKeHuXinXi = mykehu
             dataReader.Close()
         Else
-            GetOneKeHuXinXi = nothing1
+            GetOneKeHuXinXi = mykehu
             dataReader.Close()
         End If
     End Function
@@ -79,37 +79,37 @@ Public Class KeHuXinXiDBO
     ''' share a name, the row with the highest 序号 is returned.
     ''' </summary>
     Public Shared Function ChaXunOneKeHuXinXi(ByVal kehuming As String) As KeHuXinXi
-        Dim nothing1 As New KeHuXinXi
+        Dim mykehu As New KeHuXinXi
         Dim sqlConnection As OleDb.OleDbConnection = Db.sqlConnection
         Dim SqlCommand As New OleDb.OleDbCommand("select * from 客户信息 where 客户名称=@客户名称 order by 序号 desc", sqlConnection)
         SqlCommand.Parameters.AddWithValue("@客户名称", If(kehuming, ""))
         Dim dataReader As OleDb.OleDbDataReader = SqlCommand.ExecuteReader
         If (dataReader.Read) Then
-            nothing1.xuhao = dataReader.GetValue(0)
-            nothing1.kehumingcheng = dataReader.GetValue(1)
-            nothing1.kehubianma = dataReader.GetValue(2)
-            nothing1.lianxidianhua = dataReader.GetValue(3)
-            nothing1.kehuleixing = dataReader.GetValue(4)
-            nothing1.qitamingcheng = dataReader.GetValue(5)
-            nothing1.yewuyuan = dataReader.GetValue(6)
-            nothing1.gongsitaitou = dataReader.GetValue(7)
-            nothing1.jijialeixing = dataReader.GetValue(8)
-            nothing1.jijiamoban = dataReader.GetValue(9)
-            nothing1.kehudizhi = dataReader.GetValue(10)
+            mykehu.xuhao = dataReader.GetValue(0)
+            mykehu.kehumingcheng = dataReader.GetValue(1)
+            mykehu.kehubianma = dataReader.GetValue(2)
+            mykehu.lianxidianhua = dataReader.GetValue(3)
+            mykehu.kehuleixing = dataReader.GetValue(4)
+            mykehu.qitamingcheng = dataReader.GetValue(5)
+            mykehu.yewuyuan = dataReader.GetValue(6)
+            mykehu.gongsitaitou = dataReader.GetValue(7)
+            mykehu.jijialeixing = dataReader.GetValue(8)
+            mykehu.jijiamoban = dataReader.GetValue(9)
+            mykehu.kehudizhi = dataReader.GetValue(10)
             Try
-                nothing1.zhongliangqujian = dataReader.GetValue(12)
+                mykehu.zhongliangqujian = dataReader.GetValue(12)
             Catch ex As Exception
-                nothing1.zhongliangqujian = ""
+                mykehu.zhongliangqujian = ""
             End Try
             Try
-                nothing1.youhuimoban = dataReader.GetValue(11)
+                mykehu.youhuimoban = dataReader.GetValue(11)
             Catch ex As Exception
-                nothing1.youhuimoban = ""
+                mykehu.youhuimoban = ""
             End Try
-            ChaXunOneKeHuXinXi = nothing1
+            ChaXunOneKeHuXinXi = mykehu
             dataReader.Close()
         Else
-            ChaXunOneKeHuXinXi = nothing1
+            ChaXunOneKeHuXinXi = mykehu
             dataReader.Close()
         End If
     End Function
