@@ -355,7 +355,7 @@ Public Class ZiDingYiDBO
     End Function
     '根据(客户名称，重量，目的地)查询反馈自定义费用信息
     Public Shared Function GetZiDingYiData(ByVal jifeimingcheng As String, ByVal mudidi As String, ByVal zhongliang As String) As ZiDingYi
-        Dim restr1 As New ZiDingYi
+        Dim myziding As New ZiDingYi
         Dim sqlcmd As String
         Dim myreader As OleDbDataReader
         Dim mysqlconnection As OleDbConnection
@@ -369,20 +369,20 @@ Public Class ZiDingYiDBO
         mycmd.Parameters.AddWithValue("@目的地", mudidi)
         myreader = mycmd.ExecuteReader
         If myreader.Read Then
-            restr1.kehuming = myreader.GetValue(0)
-            restr1.mudidi = myreader.GetValue(1)
-            restr1.xiabiao = myreader.GetValue(2)
-            restr1.shangbiao = myreader.GetValue(3)
-            restr1.shoufei = myreader.GetValue(4)
-            restr1.dizengdian = myreader.GetValue(5)
-            restr1.dizengliang = myreader.GetValue(6)
-            restr1.dizengjiage = myreader.GetValue(7)
-            restr1.fujiadanjia = myreader.GetValue(8)
+            myziding.kehuming = myreader.GetValue(0)
+            myziding.mudidi = myreader.GetValue(1)
+            myziding.xiabiao = myreader.GetValue(2)
+            myziding.shangbiao = myreader.GetValue(3)
+            myziding.shoufei = myreader.GetValue(4)
+            myziding.dizengdian = myreader.GetValue(5)
+            myziding.dizengliang = myreader.GetValue(6)
+            myziding.dizengjiage = myreader.GetValue(7)
+            myziding.fujiadanjia = myreader.GetValue(8)
             myreader.Close()
-            Return restr1
+            Return myziding
         Else
             myreader.Close()
-            Return restr1
+            Return myziding
         End If
     End Function
     '根据(客户名称，重量，目的地)计算费用
