@@ -356,7 +356,7 @@ Public Class ShengFenDiQuDBO
     ''' destination must be non-empty, because Mid with a start position of 0 throws.
     ''' </summary>
     Public Shared Function GetMuDiShenFen(ByVal mudidi As String) As String
-        Dim shenfenshuliang As String = ""
+        Dim quyuhuafen As String = ""
         Dim temp As String
         Dim myshougong As ShengFenDiQu
         Dim num As Long = Len(mudidi)
@@ -377,32 +377,32 @@ Public Class ShengFenDiQuDBO
         ' A lookup counts as found only when the returned province is non-empty. A row whose
         ' province is blank is treated as no match, even if it has a zone.
         If Not (myshougong.sheng = "") Then
-            shenfenshuliang = myshougong.quyuhuafen
+            quyuhuafen = myshougong.quyuhuafen
         Else
 
             myshougong = GetJinZhunShi(mudidi)
             If Not (myshougong.sheng = "") Then
-                shenfenshuliang = myshougong.quyuhuafen
+                quyuhuafen = myshougong.quyuhuafen
             Else
 
 
                 myshougong = GetJinZhunXian(mudidi)
                 If Not (myshougong.sheng = "") Then
-                    shenfenshuliang = myshougong.quyuhuafen
+                    quyuhuafen = myshougong.quyuhuafen
                 Else
 
 
                     myshougong = GetMoHuSheng1(mudidi)
                     If Not (myshougong.sheng = "") Then
-                        shenfenshuliang = myshougong.quyuhuafen
+                        quyuhuafen = myshougong.quyuhuafen
                     Else
                         myshougong = GetMoHuShi(mudidi)
                         If Not (myshougong.sheng = "") Then
-                            shenfenshuliang = myshougong.quyuhuafen
+                            quyuhuafen = myshougong.quyuhuafen
                         Else
                             myshougong = GetMoHuXian(mudidi)
                             If Not (myshougong.sheng = "") Then
-                                shenfenshuliang = myshougong.quyuhuafen
+                                quyuhuafen = myshougong.quyuhuafen
                             Else
                                 ' This retry only runs when the name is still longer than two
                                 ' characters. For example, a five-character destination with no
@@ -413,15 +413,15 @@ Public Class ShengFenDiQuDBO
 
                                     myshougong = GetMoHuSheng1(mudidi)
                                     If Not (myshougong.sheng = "") Then
-                                        shenfenshuliang = myshougong.quyuhuafen
+                                        quyuhuafen = myshougong.quyuhuafen
                                     Else
                                         myshougong = GetMoHuShi(mudidi)
                                         If Not (myshougong.sheng = "") Then
-                                            shenfenshuliang = myshougong.quyuhuafen
+                                            quyuhuafen = myshougong.quyuhuafen
                                         Else
                                             myshougong = GetMoHuXian(mudidi)
                                             If Not (myshougong.sheng = "") Then
-                                                shenfenshuliang = myshougong.quyuhuafen
+                                                quyuhuafen = myshougong.quyuhuafen
                                             Else
 
                                             End If
@@ -438,6 +438,6 @@ Public Class ShengFenDiQuDBO
             End If
         End If
         ' Stays "" when every lookup fails, so callers must treat "" as no zone found.
-        Return shenfenshuliang
+        Return quyuhuafen
     End Function
 End Class
