@@ -126,7 +126,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim params As OleDbParameter()
 
-        cmdst = cmdchaxunallkehuming
+        cmdst = cmdcharu
         params = New OleDbParameter(8) {
                     New OleDbParameter("@客户名称", SqlDbType.VarChar),
                     New OleDbParameter("@目的地", SqlDbType.VarChar),
@@ -223,7 +223,7 @@ Public Class ZiDingYiDBO
         Dim cmdst As String
         Dim params As OleDbParameter()
 
-        cmdst = cmdchaxunbyxuhao
+        cmdst = cmdgengxinbyxuhao
         params = New OleDbParameter(8) {
                     New OleDbParameter("@客户名称", SqlDbType.VarChar),
                     New OleDbParameter("@目的地", SqlDbType.VarChar),
