@@ -35,9 +35,9 @@ Public Class ZiDingYiMoBanDBO
     Public Shared Function GetAllTableData() As Data.DataTable
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         ' Newest records come first, by descending xuhao.
-        Dim getconstcommand As String = "select * from kd_shoufei_ziding order by kd_shoufei_ziding.xuhao desc"
+        Dim sqlcmd As String = "select * from kd_shoufei_ziding order by kd_shoufei_ziding.xuhao desc"
         Dim tablename As String = "kd_shoufei_ziding"
-        Return GetDataTable(getconstcommand, tablename, sqlConnection)
+        Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
     Public Shared Function GetDataTable(ByVal sqlcmd As String, ByVal tablename As String, ByVal sqlConnection As OleDbConnection) As Data.DataTable
         Dim sqlAdapter As New OleDbDataAdapter
@@ -61,11 +61,11 @@ Public Class ZiDingYiMoBanDBO
     Public Shared Function Isnothing(ByVal mudidi As String) As Boolean
 
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
-        Dim IsinOko_cmd As String = "select xuhao from kd_shoufei_ziding where kd_shoufei_ziding.mudidi =?"
+        Dim sqlcmd As String = "select xuhao from kd_shoufei_ziding where kd_shoufei_ziding.mudidi =?"
 
-        Dim OleDbCommand As New OleDbCommand(IsinOko_cmd, sqlConnection)
-        OleDbCommand.Parameters.AddWithValue("@mudidi", If(mudidi, String.Empty))
-        Dim sqlDataReader As OleDbDataReader = OleDbCommand.ExecuteReader
+        Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
+        cmd.Parameters.AddWithValue("@mudidi", If(mudidi, String.Empty))
+        Dim sqlDataReader As OleDbDataReader = cmd.ExecuteReader
         If sqlDataReader.Read() Then
             sqlDataReader.Close()
             Return True
@@ -80,66 +80,66 @@ Public Class ZiDingYiMoBanDBO
         sqlcmd = "insert into kd_shoufei_ziding (mudidi,xiabiao,shangbiao,shoufei,dizengdian,dizengliang,dizengjiage,fujiadanjia)values(?,?,?,?,?,?,?,?)"
         ' Eight slots, 0 to 7, in the same order as the column list and the ? placeholders. Both
         ' lists must change together.
-        Dim StuParams As OleDbParameter() = New OleDbParameter(7) {}
-        StuParams(0) = New OleDbParameter("@mudidi", SqlDbType.VarChar)
-        StuParams(1) = New OleDbParameter("@xiabiao", SqlDbType.VarChar)
-        StuParams(2) = New OleDbParameter("@shangbiao", SqlDbType.VarChar)
-        StuParams(3) = New OleDbParameter("@shoufei", SqlDbType.VarChar)
-        StuParams(4) = New OleDbParameter("@dizengdian", SqlDbType.VarChar)
-        StuParams(5) = New OleDbParameter("@dizengliang", SqlDbType.VarChar)
-        StuParams(6) = New OleDbParameter("@dizengjiage", SqlDbType.VarChar)
-        StuParams(7) = New OleDbParameter("@fujiadanjia", SqlDbType.VarChar)
+        Dim params As OleDbParameter() = New OleDbParameter(7) {}
+        params(0) = New OleDbParameter("@mudidi", SqlDbType.VarChar)
+        params(1) = New OleDbParameter("@xiabiao", SqlDbType.VarChar)
+        params(2) = New OleDbParameter("@shangbiao", SqlDbType.VarChar)
+        params(3) = New OleDbParameter("@shoufei", SqlDbType.VarChar)
+        params(4) = New OleDbParameter("@dizengdian", SqlDbType.VarChar)
+        params(5) = New OleDbParameter("@dizengliang", SqlDbType.VarChar)
+        params(6) = New OleDbParameter("@dizengjiage", SqlDbType.VarChar)
+        params(7) = New OleDbParameter("@fujiadanjia", SqlDbType.VarChar)
 
-        Dim stuConnection = Db.sqlConnection
-        Dim OleDbCommand As New OleDbCommand(sqlcmd, stuConnection)
-        If Not StuParams Is Nothing Then
+        Dim sqlConnection = Db.sqlConnection
+        Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
+        If Not params Is Nothing Then
 
-            OleDbCommand.Parameters.AddRange(StuParams)
+            cmd.Parameters.AddRange(params)
         End If
-        StuParams(0).Value = myshougong.mudidi
-        StuParams(1).Value = myshougong.xiabiao
-        StuParams(2).Value = myshougong.shangbiao
-        StuParams(3).Value = myshougong.shoufei
-        StuParams(4).Value = myshougong.dizengdian
-        StuParams(5).Value = myshougong.dizengliang
-        StuParams(6).Value = myshougong.dizengjiage
-        StuParams(7).Value = myshougong.fujiadanjia
-        Return (OleDbCommand.ExecuteNonQuery > 0)
+        params(0).Value = myshougong.mudidi
+        params(1).Value = myshougong.xiabiao
+        params(2).Value = myshougong.shangbiao
+        params(3).Value = myshougong.shoufei
+        params(4).Value = myshougong.dizengdian
+        params(5).Value = myshougong.dizengliang
+        params(6).Value = myshougong.dizengjiage
+        params(7).Value = myshougong.fujiadanjia
+        Return (cmd.ExecuteNonQuery > 0)
     End Function
     '修改数据
     Public Shared Function Editonedata1(ByVal myshougong As ZiDingYi) As Boolean
         Dim sqlcmd As String
         sqlcmd = "update kd_shoufei_ziding set mudidi =?,xiabiao =?,shangbiao =?,shoufei =?,dizengdian =?,dizengliang =?," & _
         "dizengjiage =?,fujiadanjia =? where xuhao=?"
-        Dim StuParams As OleDbParameter() = New OleDbParameter(7) {}
-        StuParams(0) = New OleDbParameter("@mudidi", SqlDbType.VarChar)
-        StuParams(1) = New OleDbParameter("@xiabiao", SqlDbType.VarChar)
-        StuParams(2) = New OleDbParameter("@shangbiao", SqlDbType.VarChar)
-        StuParams(3) = New OleDbParameter("@shoufei", SqlDbType.VarChar)
-        StuParams(4) = New OleDbParameter("@dizengdian", SqlDbType.VarChar)
-        StuParams(5) = New OleDbParameter("@dizengliang", SqlDbType.VarChar)
-        StuParams(6) = New OleDbParameter("@dizengjiage", SqlDbType.VarChar)
-        StuParams(7) = New OleDbParameter("@fujiadanjia", SqlDbType.VarChar)
+        Dim params As OleDbParameter() = New OleDbParameter(7) {}
+        params(0) = New OleDbParameter("@mudidi", SqlDbType.VarChar)
+        params(1) = New OleDbParameter("@xiabiao", SqlDbType.VarChar)
+        params(2) = New OleDbParameter("@shangbiao", SqlDbType.VarChar)
+        params(3) = New OleDbParameter("@shoufei", SqlDbType.VarChar)
+        params(4) = New OleDbParameter("@dizengdian", SqlDbType.VarChar)
+        params(5) = New OleDbParameter("@dizengliang", SqlDbType.VarChar)
+        params(6) = New OleDbParameter("@dizengjiage", SqlDbType.VarChar)
+        params(7) = New OleDbParameter("@fujiadanjia", SqlDbType.VarChar)
 
-        Dim stuConnection = Db.sqlConnection
-        Dim OleDbCommand As New OleDbCommand(sqlcmd, stuConnection)
-        If Not StuParams Is Nothing Then
+        Dim sqlConnection = Db.sqlConnection
+        Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
+        If Not params Is Nothing Then
 
-            OleDbCommand.Parameters.AddRange(StuParams)
+            cmd.Parameters.AddRange(params)
         End If
         ' OLE DB binds parameters by position, not by name. This one is added after the eight
         ' field values, so it fills the last ? in the WHERE clause. Moving it earlier would shift
         ' every value into the wrong column.
-        OleDbCommand.Parameters.AddWithValue("@xuhao", If(myshougong.xuhao, String.Empty))
-        StuParams(0).Value = myshougong.mudidi
-        StuParams(1).Value = myshougong.xiabiao
-        StuParams(2).Value = myshougong.shangbiao
-        StuParams(3).Value = myshougong.shoufei
-        StuParams(4).Value = myshougong.dizengdian
-        StuParams(5).Value = myshougong.dizengliang
-        StuParams(6).Value = myshougong.dizengjiage
-        StuParams(7).Value = myshougong.fujiadanjia
-        Return (OleDbCommand.ExecuteNonQuery > 0)
+        cmd.Parameters.AddWithValue("@xuhao", If(myshougong.xuhao, String.Empty))
+        params(0).Value = myshougong.mudidi
+        params(1).Value = myshougong.xiabiao
+        params(2).Value = myshougong.shangbiao
+        params(3).Value = myshougong.shoufei
+        params(4).Value = myshougong.dizengdian
+        params(5).Value = myshougong.dizengliang
+        params(6).Value = myshougong.dizengjiage
+        params(7).Value = myshougong.fujiadanjia
+        Return (cmd.ExecuteNonQuery > 0)
     End Function
     ''' <summary>
     ''' Removes every row with this destination. It returns True if at least one row was deleted.
@@ -147,11 +147,11 @@ Public Class ZiDingYiMoBanDBO
     Public Shared Function DeleteOneDanHao(ByVal mudidi As String) As Boolean
         Dim sqlcmd As String
         sqlcmd = "delete from kd_shoufei_ziding where kd_shoufei_ziding.mudidi =?"
-        Dim stuConnection = Db.sqlConnection
-        Dim OleDbCommand As New OleDbCommand(sqlcmd, stuConnection)
-        OleDbCommand.Parameters.AddWithValue("@mudidi", If(mudidi, String.Empty))
+        Dim sqlConnection = Db.sqlConnection
+        Dim cmd As New OleDbCommand(sqlcmd, sqlConnection)
+        cmd.Parameters.AddWithValue("@mudidi", If(mudidi, String.Empty))
 
-        Return (OleDbCommand.ExecuteNonQuery > 0)
+        Return (cmd.ExecuteNonQuery > 0)
 
     End Function
 
