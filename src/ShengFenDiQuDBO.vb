@@ -50,8 +50,7 @@ Public Class ShengFenDiQuDBO
         Dim mySet As New DataSet
         Dim myTable As New DataTable
         Dim myCommand As OleDbCommand
-        Dim strSql As String = sqlcmd
-        myCommand = New OleDbCommand(strSql, sqlConnection)
+        myCommand = New OleDbCommand(sqlcmd, sqlConnection)
         Try
             mydataadapter.SelectCommand = myCommand
             mydataadapter.Fill(mySet, tablename)

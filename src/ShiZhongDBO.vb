@@ -38,8 +38,7 @@ Public Class ShiZhongDBO
         Dim sqlDataAdapter1 As OleDbDataAdapter = New OleDbDataAdapter()
         Dim mydataset1 As DataSet = New DataSet()
         Dim mydatatable As DataTable = New DataTable()
-        Dim msgstr As String = sqlcmd
-        Dim mycommand1 As OleDbCommand = New OleDbCommand(msgstr, sqlConnection)
+        Dim mycommand1 As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
 
         Try
             '执行sql 查询

@@ -51,8 +51,7 @@ Public Class ShiZhongMoBanDBO
         Dim myDataAdapter As New OleDbDataAdapter()
         Dim myDataSet As New DataSet()
         Dim myDataTable As New DataTable()
-        Dim cmd As String = sqlcmd
-        Dim myComd As New OleDbCommand(cmd, sqlConnection)
+        Dim myComd As New OleDbCommand(sqlcmd, sqlConnection)
         Try
             myDataAdapter.SelectCommand = myComd
             myDataAdapter.Fill(myDataSet, tablename)

@@ -41,8 +41,7 @@ Public Class ShouZhongXuZhongDBO
         Dim da As New OleDbDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim str As String = sqlcmd
-        sqlComm = New OleDbCommand(str, sqlConnection)
+        sqlComm = New OleDbCommand(sqlcmd, sqlConnection)
         Try
             da.SelectCommand = sqlComm
             da.Fill(ds, tablename)

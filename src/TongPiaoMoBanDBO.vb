@@ -50,9 +50,7 @@ Public Class TongPiaoMoBanDBO
         Dim sda As New OleDbDataAdapter()
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim cmdsearch As String
-        cmdsearch = sqlcmd
-        Dim oleDBCommand As New OleDbCommand(cmdsearch, sqlConnection)
+        Dim oleDBCommand As New OleDbCommand(sqlcmd, sqlConnection)
         Try
             sda.SelectCommand = oleDBCommand
             ' Filling under tablename is what lets ds.Tables(tablename) find the result on the

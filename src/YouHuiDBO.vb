@@ -38,9 +38,7 @@ Public Class YouHuiDBO
         Dim da As New OleDb.OleDbDataAdapter '数据适配器
         Dim ds As New DataSet   '数据集
         Dim dbDatatable As New DataTable   '数据表
-        Dim strSelect As String
-        strSelect = sqlcmd
-        Dim SelectCommand As New OleDb.OleDbCommand(strSelect, sqlConnection)  '定义连接的命令
+        Dim SelectCommand As New OleDb.OleDbCommand(sqlcmd, sqlConnection)  '定义连接的命令
         Try
             da.SelectCommand = SelectCommand
             da.Fill(ds, tablename)

@@ -53,9 +53,7 @@ Public Class ZiDingYiDBO
         Dim sqlDataadapter As New OleDbDataAdapter
         Dim sqlset As New DataSet
         Dim sqltable As New DataTable
-        Dim cmdst As String
-        cmdst = sqlcmd
-        Dim sqlcommand As OleDbCommand = New OleDbCommand(cmdst, sqlConnection)
+        Dim sqlcommand As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
         For Each v As String In values
             sqlcommand.Parameters.AddWithValue("?", v)
         Next

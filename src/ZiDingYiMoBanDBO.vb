@@ -43,10 +43,8 @@ Public Class ZiDingYiMoBanDBO
         Dim sqlAdapter As New OleDbDataAdapter
         Dim sqlDataSet As New DataSet
         Dim myDataTable As New DataTable
-        Dim getOneRiQi_cmd As String
-        getOneRiQi_cmd = sqlcmd
         Dim sqlComm As OleDbCommand
-        sqlComm = New OleDbCommand(getOneRiQi_cmd, sqlConnection)
+        sqlComm = New OleDbCommand(sqlcmd, sqlConnection)
         Try
             sqlAdapter.SelectCommand = sqlComm
             sqlAdapter.Fill(sqlDataSet, tablename)

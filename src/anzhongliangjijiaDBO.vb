@@ -43,8 +43,7 @@ Public Class anzhongliangjijiaDBO
         Dim da As New OleDb.OleDbDataAdapter
         Dim ds As New DataSet
         Dim myDataTable As New DataTable
-        Dim strCmd As String = sqlcmd
-        Dim cmd As OleDb.OleDbCommand = New OleDb.OleDbCommand(strCmd, sqlConnection)
+        Dim cmd As OleDb.OleDbCommand = New OleDb.OleDbCommand(sqlcmd, sqlConnection)
 
         Try
             da.SelectCommand = cmd
