@@ -171,7 +171,6 @@ Public Class 实重计价表
     Private Sub ZengJiaShuJu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim customer As ShiZhong
         If TextBox1.Text <> "" And TextBox2.Text <> "" Then
-            customer = New ShiZhong
             customer = GetCustomer()
             ' Isnothing returns True when the customer and destination pair already exists. That
             ' pair identifies one entry, so a duplicate is refused.
@@ -204,8 +203,7 @@ Public Class 实重计价表
 
 #Region "修改"
     Private Sub bianjikehu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim customer As ShiZhong = New ShiZhong
-        customer = GetCustomer()
+        Dim customer As ShiZhong = GetCustomer()
         If ShiZhongDBO.Editonedata1(customer) Then
             CurrName_customer = TextBox1.Text
             BackgroundWorker2.WorkerReportsProgress = True
@@ -224,9 +222,7 @@ Public Class 实重计价表
 
 #Region "删除"
     Private Sub shanchukehu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim customer As ShiZhong
-        customer = New ShiZhong
-        customer = GetCustomer()
+        Dim customer As ShiZhong = GetCustomer()
         ' Deletion requires the pair typed in the boxes to exist. Otherwise nothing is sent to the
         ' database.
         If ShiZhongDBO.Isnothing(customer.kehuming, customer.mudidi) Then
@@ -398,9 +394,7 @@ Public Class 实重计价表
                                 ' the middle of the import; DaoRuZhong keeps them from replacing the grid.
                                 Application.DoEvents()
                                 MyProgress1.SetJinDu(i, AllCount)
-                                Dim customer As ShiZhong = New ShiZhong
-
-                                customer = GetCustomer(i)
+                                Dim customer As ShiZhong = GetCustomer(i)
                                 MyProgress1.SetNeiRong = "正在导入客户 - " & customer.kehuming & " - 到 " & customer.mudidi & " ，第 " & i & "条，共计" & AllCount
 
                                 If customer.kehuming <> "" Then
