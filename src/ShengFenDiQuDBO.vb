@@ -370,8 +370,6 @@ Public Class ShengFenDiQuDBO
 
             End If
         End If
-        myshougong = New ShengFenDiQu
-
         myshougong = GetJinZhunSheng(mudidi)
         ' A lookup counts as found only when the returned province is non-empty. A row whose
         ' province is blank is treated as no match, even if it has a zone.

@@ -263,8 +263,7 @@ Public Class ShiZhongDBO
     '2020.8.22
     '计算时效件运费
     Public Shared Function JiSuanFeiYong(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String) As String
-        Dim myshizhong As New ShiZhong
-        myshizhong = GetShiZhongData(jifeimingcheng, mudidi)
+        Dim myshizhong As ShiZhong = GetShiZhongData(jifeimingcheng, mudidi)
         Dim st As Double
         ' Val reads only a leading number with '.' as the decimal point and gives 0 for text.
         ' Rounding happens before the minimum check, and the fixed fee is added after it. Example:
@@ -278,8 +277,7 @@ Public Class ShiZhongDBO
     End Function
     'shizhongyouhui
     Public Shared Function JiSuanFeiYong_ShiZhongYouHui(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String, ByVal youhuizhi As String) As String
-        Dim myshizhong As New ShiZhong
-        myshizhong = GetShiZhongData(jifeimingcheng, mudidi)
+        Dim myshizhong As ShiZhong = GetShiZhongData(jifeimingcheng, mudidi)
         Dim st As Double
         ' The discount scales the rate, and the minimum is applied afterwards, so a discount never
         ' takes the charge below the minimum. Example: 3.5 × 0.8 × 2.3 = 6.44.

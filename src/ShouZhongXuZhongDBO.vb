@@ -275,8 +275,7 @@ Public Class ShouZhongXuZhongDBO
     ''' first price 10, step 1 and step price 5: weight 3 gives 10 + 2 * 5 = 20.00.
     ''' </summary>
     Public Shared Function JiSuanFeiYong(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String) As String
-        Dim myshouzhong As New ShouZhongXuZhong
-        myshouzhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
+        Dim myshouzhong As ShouZhongXuZhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
         Dim mshouzhong As Double
         Dim mxuzhong As Double
         Dim mshouzhongzhi As Double
@@ -367,8 +366,7 @@ Public Class ShouZhongXuZhongDBO
     ''' Same fee rules as JiSuanFeiYong, except that the extra-step price is multiplied by zhekoulv.
     ''' </summary>
     Public Shared Function JiSuanFeiYong_XuZhongZheKou(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String, ByVal zhekoulv As String) As String
-        Dim myshouzhong As New ShouZhongXuZhong
-        myshouzhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
+        Dim myshouzhong As ShouZhongXuZhong = GetShouZhongXuZhongData(jifeimingcheng, mudidi)
         Dim mshouzhong As Double
         Dim mxuzhong As Double
         Dim mshouzhongzhi As Double

@@ -211,9 +211,8 @@ Public Class TongPiaoDBO
         Return returndata
     End Function
     Public Shared Function JiSuanFeiYong(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String) As String
-        Dim mytongpiao As New TongPiao
         '先取统票码单价
-        mytongpiao = GetPiaoShuData(jifeimingcheng, mudidi)
+        Dim mytongpiao As TongPiao = GetPiaoShuData(jifeimingcheng, mudidi)
         JiSuanFeiYong = Val(mytongpiao.jine)
     End Function
 End Class

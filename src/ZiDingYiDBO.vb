@@ -387,8 +387,7 @@ Public Class ZiDingYiDBO
     Public Shared Function JiSuanFeiYong(ByVal zhongliang As String, ByVal mudidi As String, ByVal jifeimingcheng As String) As String
         ' 客户名称,目的地, 下标, 上标, 首重费用, 递增点, 递增量, 递增价格, 附加单价
 
-        Dim myzi As New ZiDingYi
-        myzi = GetZiDingYiData(jifeimingcheng, mudidi, zhongliang)
+        Dim myzi As ZiDingYi = GetZiDingYiData(jifeimingcheng, mudidi, zhongliang)
         Dim yushu As Long
         If myzi.dizengdian <> "" Then
             '有递增点
