@@ -1,4 +1,4 @@
-''' <summary>The 实重 template (石重模板) that 制作模板 of 实重计价表 copies into a template name. Model: 实重计价表.</summary>
+''' <summary>The 实重 template (石重模板) that 制作模板 of 实重计价表 copies into a template name.</summary>
 Public Class 实重计价表模板
     Private strMuDiDi() As String
     Private KeYiZhiXing As Boolean

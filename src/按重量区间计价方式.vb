@@ -1,5 +1,5 @@
 ''' <summary>
-''' Weight-band rules (按重量计价), modelled on 实重计价表: a rule (规则名称, chosen as 重量区间 in 客户信息) has bands
+''' Weight-band rules (按重量计价): a rule (规则名称, chosen as 重量区间 in 客户信息) has bands
 ''' 下表 &lt;= weight &lt; 上表, each with its own 计价类型 and 计价模板 (listed by type as in 客户信息).
 ''' </summary>
 Public Class 按重量区间计价方式

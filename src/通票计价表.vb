@@ -1,4 +1,4 @@
-''' <summary>通票 rates per template name (统票码单价.客户名), modelled on 实重计价表: one 金额 per destination.</summary>
+''' <summary>通票 rates per template name (统票码单价.客户名): one 金额 per destination.</summary>
 Public Class 通票计价表
     Private strKehuMingCheng(), strKeHu(), strMuDiDi() As String
     Private KeYiZhiXing(2) As Boolean

@@ -1,5 +1,5 @@
 ''' <summary>
-''' 首重续重 rates per template name (ShouZhongXuZhongBiao.快递名称), modelled on 实重计价表. The fields are labelled by
+''' 首重续重 rates per template name (ShouZhongXuZhongBiao.快递名称). The fields are labelled by
 ''' what ShouZhongXuZhongDBO.JiSuanFeiYong does with them: 首重 = first-weight price, 首重价 = first weight,
 ''' 续重 = step price, 续重价 = step weight, 续费重量/续费价 = fine step weight/price.
 ''' </summary>
