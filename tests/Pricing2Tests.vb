@@ -12,7 +12,7 @@ Public Class Pricing2Tests
         c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
-    Private Shared ReadOnly Klick As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+    Private Shared ReadOnly LeftClick As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
 
     <Fact>
     Public Sub ZiDingYiFormAddsEditsDeletesBandsMakesTemplateAndDeletesName()
@@ -37,7 +37,7 @@ Public Class Pricing2Tests
                     Assert.Equal("该重量区间已经存在,不可重复增加.", TestDb.Answered.Last())
                     TestDb.WaitFor(Function() f.DataGridView1.RowCount = 2 AndAlso f.ListView1.Items.Count = 1)
                     f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
-                    Raise(f.DataGridView1, "OnMouseClick", Klick)
+                    Raise(f.DataGridView1, "OnMouseClick", LeftClick)
                     Assert.Equal("12", f.TextBox5.Text)
                     f.TextBox5.Text = "13"
                     f.Button3.PerformClick()
@@ -97,7 +97,7 @@ Public Class Pricing2Tests
                     Put(boxes, "华南", "1", "5", "12") : f.Button2.PerformClick()
                     TestDb.WaitFor(Function() Not f.BackgroundWorker1.IsBusy AndAlso f.DataGridView1.RowCount = 2 AndAlso f.TextBox2.Items.Count = 1)
                     f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(0)
-                    Raise(f.DataGridView1, "OnMouseClick", Klick)
+                    Raise(f.DataGridView1, "OnMouseClick", LeftClick)
                     Assert.Equal("12", f.TextBox5.Text)
                     f.TextBox5.Text = "15"
                     f.Button3.PerformClick()
@@ -183,7 +183,7 @@ Public Class Pricing2Tests
                     Put(boxes, "优惠甲", "华南", "1", "5", "金额", "2") : f.Button2.PerformClick()
                     TestDb.WaitFor(Function() f.DataGridView1.RowCount = 2 AndAlso f.ListView1.Items.Count = 1)
                     f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
-                    Raise(f.DataGridView1, "OnMouseClick", Klick)
+                    Raise(f.DataGridView1, "OnMouseClick", LeftClick)
                     Assert.Equal("2", f.TextBox5.Text)
                     f.ComboBox1.Text = "续重折扣" : f.TextBox5.Text = "0.9"
                     f.Button3.PerformClick()
@@ -221,7 +221,7 @@ Public Class Pricing2Tests
                     Put(boxes, "华南", "1", "5", "金额", "2") : f.Button2.PerformClick()
                     TestDb.WaitFor(Function() Not f.BackgroundWorker1.IsBusy AndAlso f.DataGridView1.RowCount = 2)
                     f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
-                    Raise(f.DataGridView1, "OnMouseClick", Klick)
+                    Raise(f.DataGridView1, "OnMouseClick", LeftClick)
                     f.TextBox5.Text = "4"
                     f.Button3.PerformClick()
                     Assert.Equal("修改模板信息成功.", TestDb.Answered.Last())

@@ -1,4 +1,4 @@
-''' <summary>[pricing-1]: 客户信息, the 实重 / 首重续重 / 通票 tables and templates, 按重量区间计价方式, and the fee of each type.</summary>
+''' <summary>客户信息, the 实重 / 首重续重 / 通票 tables and templates, 按重量区间计价方式, and the fee of each type.</summary>
 <Collection("db")>
 Public Class PricingOneTests
 
