@@ -1,5 +1,5 @@
 <Collection("db")>
-Public Class Pricing2Tests
+Public Class CustomBandsAndDiscountsTests
 
     Private Shared Sub Put(ByVal boxes() As Control, ParamArray v() As String)
         For i As Integer = 0 To v.Length - 1

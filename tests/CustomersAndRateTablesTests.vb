@@ -1,6 +1,6 @@
 ''' <summary>客户信息, the 实重 / 首重续重 / 通票 tables and templates, 按重量区间计价方式, and the fee of each type.</summary>
 <Collection("db")>
-Public Class PricingOneTests
+Public Class CustomersAndRateTablesTests
 
     Private Shared Sub Run(Of T As {Form, New})(ByVal steps As Action(Of T))
         TestDb.OnUi(Sub()
