@@ -16,8 +16,8 @@ Public Class Form1
     End Sub
 
 
-    '启动系统时，打开首页
-    Public shouye_mdi As Boolean
+    '启动系统时，打开功能导航
+    Public gongnengdaohang_mdi As Boolean
     Public shengfendiqu_mdi As Boolean
     ''' <summary>
     ''' Each _mdi flag pairs with the _tabpack field below it. The flag says the tab is open, and
@@ -156,12 +156,12 @@ Public Class Form1
 
         ' Only the navigation tab is guarded. The home tab below is added on every Load, with no
         ' flag.
-        If shouye_mdi = False Then
+        If gongnengdaohang_mdi = False Then
 
 
             Dim form As New 功能导航
             Me.TabControl1.TabPages.Add(form)
-            shouye_mdi = True
+            gongnengdaohang_mdi = True
         End If
 
         Dim form2 As New 首页
@@ -247,7 +247,7 @@ Public Class Form1
     ''' <summary>
     ''' Created together with the form and used only by Timer2 for the upgrade check.
     ''' </summary>
-    Private dtp As New CreatingData_kdczy.CreatingData_kdczy
+    Private creatingData As New CreatingData_kdczy.CreatingData_kdczy
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
 
@@ -267,7 +267,7 @@ Public Class Form1
         End If
 
         ' The upgrade dialog opens only when ISUPDATA returns True.
-        If dtp.ISUPDATA(str) Then
+        If creatingData.ISUPDATA(str) Then
 
             更新数据库.ShowDialog()
 
@@ -592,7 +592,7 @@ Public Class Form1
         form.ShowDialog()
     End Sub
 
-    Private Sub 首重续重计价表模板ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开首重续重计价表模板ToolStripMenuItem1.Click
+    Private Sub 打开首重续重计价表模板ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开首重续重计价表模板ToolStripMenuItem1.Click
 
         On Error Resume Next
 
@@ -612,7 +612,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub 自定义计价表模板ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开自定义计价表模板ToolStripMenuItem.Click
+    Private Sub 打开自定义计价表模板ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开自定义计价表模板ToolStripMenuItem.Click
 
         On Error Resume Next
 
@@ -631,7 +631,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub 通票计价表模板ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开通票计价表模板ToolStripMenuItem1.Click
+    Private Sub 打开通票计价表模板ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开通票计价表模板ToolStripMenuItem1.Click
 
         On Error Resume Next
 
@@ -650,7 +650,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub 实重计价表模板ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开实重计价表模板ToolStripMenuItem1.Click
+    Private Sub 打开实重计价表模板ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开实重计价表模板ToolStripMenuItem1.Click
         On Error Resume Next
 
         Err.Number = 0
@@ -726,7 +726,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub 优惠计价表ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 优惠计价表ToolStripMenuItem.Click
+    Private Sub 优惠计价表ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 优惠计价表ToolStripMenuItem.Click
         If youhuijijiabiao_mdi = False Then
             Dim show As New 优惠计价表
             Me.youhuijijiabiao_mdi_tabpack = Me.TabControl1.TabPages.Add(show)
