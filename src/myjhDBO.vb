@@ -4,7 +4,7 @@ Imports CreatingData_kdczy
 Public Class myjhDBO
 
     Private lujing1 As String = "\data\快递出账易数据库.mdb"
-    Private jhDBO As String = "Password"
+    Private mimaKey As String = "Password"
 
     Private table As Long
 
@@ -17,22 +17,22 @@ Public Class myjhDBO
     Private mdb_pwd As String
     Private connectjhdb As String
 
-    Private systemini As String
+    Private mima As String
     Private datapath As String
-    Private DataInipath As String
+    Private mdbEn As String
     Public Sub New()
         '初始化时候执行
         datapath = Ini.GetINI("Database", "MdbPath", "")
-        systemini = Ini.GetINI("Database", "Password", "")
-        DataInipath = Ini.GetINI("Database", "MdbEn", "")
+        mima = Ini.GetINI("Database", "Password", "")
+        mdbEn = Ini.GetINI("Database", "MdbEn", "")
         ' When MdbEn is "Enable" (数据库设置 left on the default), the database path is built from the
         ' application folder instead of the MdbPath setting.
-        If DataInipath = "Enable" Then
+        If mdbEn = "Enable" Then
             datapath = Application.StartupPath & lujing1
         End If
-        systemini = Decrypt(systemini, jhDBO)
+        mima = Decrypt(mima, mimaKey)
         ' The ACE 12.0 OLE DB provider must be installed for this connection string to open.
-        connectjhdb = "Provider=Microsoft.Ace.OleDb.12.0;Persist Security Info=False;" & "Data Source=" & datapath & ";Jet OLEDB:Database Password=" & systemini & ";"
+        connectjhdb = "Provider=Microsoft.Ace.OleDb.12.0;Persist Security Info=False;" & "Data Source=" & datapath & ";Jet OLEDB:Database Password=" & mima & ";"
     End Sub
 
     ''' <summary>
@@ -40,8 +40,8 @@ Public Class myjhDBO
     ''' </summary>
     Public Function GetDataPath() As String
         datapath = Ini.GetINI("Database", "MdbPath", "")
-        DataInipath = Ini.GetINI("Database", "MdbEn", "")
-        If DataInipath = "Enable" Then
+        mdbEn = Ini.GetINI("Database", "MdbEn", "")
+        If mdbEn = "Enable" Then
             datapath = Application.StartupPath & lujing1
         End If
         Return datapath
