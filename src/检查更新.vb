@@ -5,7 +5,7 @@ Imports System.ComponentModel
 Public Class 检查更新
   Dim DirectoryUpdate As String
   Dim UpdateXMLFilePath As String
-  Dim XmlHttp As XmlDocument
+  Dim UpdateXml As XmlDocument
   Dim ServersURL As String
   Dim UpdatePath As String
   Dim dl As Long
@@ -18,7 +18,7 @@ Public Class 检查更新
     Version = Ini.GetINI("参数设置", "程序版本", "")
   End Sub
   Sub New()
-    XmlHttp = New XmlDocument
+    UpdateXml = New XmlDocument
     ServersURL = ""
     UpdatePath = ""
     InitializeComponent()
@@ -33,8 +33,8 @@ Public Class 检查更新
       Exit Sub
     End If
     Try
-      XmlHttp.Load(UpdateXMLFilePath)
-      ServersURL = XmlHttp.SelectNodes("/UpdateInfo/ServersUrl").Item(0).InnerText & Version & "/"
+      UpdateXml.Load(UpdateXMLFilePath)
+      ServersURL = UpdateXml.SelectNodes("/UpdateInfo/ServersUrl").Item(0).InnerText & Version & "/"
       BackgroundWorker2.WorkerSupportsCancellation = True
       BackgroundWorker2.CancelAsync()
       BackgroundWorker2.RunWorkerAsync()
@@ -76,7 +76,7 @@ Public Class 检查更新
     End If
   End Sub
   Public Sub RunThread() '开始更新
-    If XmlHttp.SelectNodes("/UpdateInfo/File").Count <= 0 Then
+    If UpdateXml.SelectNodes("/UpdateInfo/File").Count <= 0 Then
       Label1.Text = "无相关更新数据！"
     End If
     Try
@@ -100,13 +100,13 @@ Public Class 检查更新
   End Sub
   Private Sub UpdateThread(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
     Dim Counter As Integer = 0
-    For Counter = 0 To XmlHttp.SelectNodes("/UpdateInfo/File").Count - 1
-      ProgressBarFile(XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value, Counter)
+    For Counter = 0 To UpdateXml.SelectNodes("/UpdateInfo/File").Count - 1
+      DownloadFile(UpdateXml.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value, Counter)
     Next
     Me.Invoke(New EventHandler(AddressOf UpdateComplete), Me, EventArgs.Empty)
     GC.Collect()
-    Dim psi As System.Diagnostics.Process = System.Diagnostics.Process.GetCurrentProcess
-    psi.MinWorkingSet = New IntPtr(5)
+    Dim current As System.Diagnostics.Process = System.Diagnostics.Process.GetCurrentProcess
+    current.MinWorkingSet = New IntPtr(5)
   End Sub
   Private Function IsInsideFolder(ByVal baseFolder As String, ByVal target As String) As Boolean
     Try
@@ -118,12 +118,12 @@ Public Class 检查更新
       Return False
     End Try
   End Function
-  Private Sub ProgressBarFile(ByVal StrFlies As String, ByVal ListNumber As Integer)
+  Private Sub DownloadFile(ByVal filePath As String, ByVal ListNumber As Integer)
     Dim dl As Long = 0
     Try
-      If Not IsInsideFolder(UpdatePath, UpdatePath & StrFlies.Replace("/", "\")) Then Exit Sub
-      StrFlies = UpName(StrFlies.Replace("\", "/"))
-      Dim request As WebRequest = WebRequest.Create(ServersURL + StrFlies)
+      If Not IsInsideFolder(UpdatePath, UpdatePath & filePath.Replace("/", "\")) Then Exit Sub
+      filePath = UpName(filePath.Replace("\", "/"))
+      Dim request As WebRequest = WebRequest.Create(ServersURL + filePath)
       Dim response As WebResponse = request.GetResponse()
       dl = response.ContentLength '得到文件大小
       If dl <= 0 Then '列表
@@ -160,11 +160,11 @@ Public Class 检查更新
       End While
       If pos < buffer.Length Then '连接提前断开，文件不完整
         response.Close()
-        Throw New WebException("文件未下载完整：" & StrFlies)
+        Throw New WebException("文件未下载完整：" & filePath)
       End If
-      StrFlies = StrFlies.Replace("/", "\")
-      CreateDirectory(UpdatePath & StrFlies)
-      Dim fs As New System.IO.FileStream(UpdatePath & StrFlies, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+      filePath = filePath.Replace("/", "\")
+      CreateDirectory(UpdatePath & filePath)
+      Dim fs As New System.IO.FileStream(UpdatePath & filePath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
       fs.Write(buffer, 0, buffer.Length)
       stream.Close()
       streamReader.Close()
@@ -174,18 +174,18 @@ Public Class 检查更新
       Throw '下载失败则不再继续更新
     End Try
   End Sub
-  Private Function UpName(ByVal StrFlies As String) As String '服务器上 .EXE/.DLL 存为 .UPX/.DLA
-    If Microsoft.VisualBasic.Right(UCase(StrFlies), 4) = ".EXE" Then StrFlies = StrFlies.ToUpper.Replace(".EXE", ".UPX")
-    If Microsoft.VisualBasic.Right(UCase(StrFlies), 4) = ".DLL" Then StrFlies = StrFlies.ToUpper.Replace(".DLL", ".DLA")
-    Return StrFlies
+  Private Function UpName(ByVal filePath As String) As String '服务器上 .EXE/.DLL 存为 .UPX/.DLA
+    If Microsoft.VisualBasic.Right(UCase(filePath), 4) = ".EXE" Then filePath = filePath.ToUpper.Replace(".EXE", ".UPX")
+    If Microsoft.VisualBasic.Right(UCase(filePath), 4) = ".DLL" Then filePath = filePath.ToUpper.Replace(".DLL", ".DLA")
+    Return filePath
   End Function
   Public Sub UpdateComplete(ByVal sender As System.Object, ByVal e As System.EventArgs)
     Me.Cursor = Cursors.Default
     Dim FilePath As String = ""
     Dim Counter As Integer = 0
-    For Counter = 0 To XmlHttp.SelectNodes("/UpdateInfo/File").Count - 1
-      FilePath = Me.DirectoryUpdate & XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value
-      Dim SourceFile As String = UpdatePath & UpName(XmlHttp.SelectNodes("/UpdateInfo/File")(Counter).Attributes("Path").Value)
+    For Counter = 0 To UpdateXml.SelectNodes("/UpdateInfo/File").Count - 1
+      FilePath = Me.DirectoryUpdate & UpdateXml.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value
+      Dim SourceFile As String = UpdatePath & UpName(UpdateXml.SelectNodes("/UpdateInfo/File")(Counter).Attributes("Path").Value)
       If Not IsInsideFolder(Me.DirectoryUpdate, FilePath) OrElse Not IsInsideFolder(UpdatePath, SourceFile) Then Continue For
       CopyFile(SourceFile, FilePath)
     Next
@@ -231,7 +231,7 @@ Public Class 检查更新
       Dim ListStr() As String = Split(sender.ToString, "|")
       If ListStr.Length > 1 Then
         If CDbl(ListStr(0)) >= 0 Then
-          ListView1.Items(CInt(ListStr(0))).SubItems(2).Text = ListStr(1).ToString
+          ListView1.Items(CInt(ListStr(0))).SubItems(2).Text = ListStr(1)
         End If
       End If
     Catch ex As Exception
@@ -247,33 +247,33 @@ Public Class 检查更新
       Exit Sub
     End Try
   End Sub
-  Private Sub UpdateTo(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
+  Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
     If ServersURL = "" Then Exit Sub
-    ProgressBarFile("ServerUpdateInfo.xml", -1)
+    DownloadFile("ServerUpdateInfo.xml", -1)
   End Sub
-  Private Sub Updateb2(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
+  Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
     Button2.Enabled = True
     Label1.Text = "数据检查完毕"
     If Not FileTrue(UpdatePath & "ServerUpdateInfo.xml") Then
       Label1.Text = "请检查服务器地址！"
       Exit Sub
     End If
-    XmlHttp.Load(UpdatePath & "ServerUpdateInfo.xml")
+    UpdateXml.Load(UpdatePath & "ServerUpdateInfo.xml")
     ListView1.Items.Clear()
     Dim Item As String() = New String(2) {}
     Dim Counter As Integer = 0
-    For Counter = 0 To XmlHttp.SelectNodes("/UpdateInfo/File").Count - 1
-      Item(0) = XmlHttp.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value
+    For Counter = 0 To UpdateXml.SelectNodes("/UpdateInfo/File").Count - 1
+      Item(0) = UpdateXml.SelectNodes("/UpdateInfo/File").Item(Counter).Attributes("Path").Value
       Item(1) = "等待下载！"
       Item(2) = ""
       ListView1.Items.Add(New ListViewItem(Item))
     Next
-    UpdateVal = XmlHttp.SelectNodes("/UpdateInfo/NewVersion").Item(0).InnerText
+    UpdateVal = UpdateXml.SelectNodes("/UpdateInfo/NewVersion").Item(0).InnerText
     Label3.Text = "最新版本：" & UpdateVal
     Button1.Enabled = True
-    Dim str() As String
-    str = Environment.GetCommandLineArgs
-    If Not str.Length < 2 Then
+    Dim args() As String
+    args = Environment.GetCommandLineArgs
+    If Not args.Length < 2 Then
       RunThread()
     End If
   End Sub
