@@ -50,11 +50,11 @@ Module CommonTools
     Public Db As myjhDBO
 
 
-    Public Function ExportToExcel(ByVal id As DataGridView) As Boolean
+    Public Function ExportToExcel(ByVal grid As DataGridView) As Boolean
 
         ' Any COM or grid error (Excel missing included) ends the export, which then returns False.
         On Error GoTo ExportFailed
-        If id.Rows.Count > 0 = False Then
+        If grid.Rows.Count = 0 Then
             MessageBox.Show("没有数据导导出", "系统提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         End If
@@ -70,28 +70,28 @@ Module CommonTools
         objBooksXLS.Add()
         r = 0
         c = 0
-        For i = 1 To id.Columns.Count
-            objBooksXLS.Item(1).Worksheets.Item(1).Cells(1, i) = id.Columns(i - 1).HeaderCell.Value
+        For i = 1 To grid.Columns.Count
+            objBooksXLS.Item(1).Worksheets.Item(1).Cells(1, i) = grid.Columns(i - 1).HeaderCell.Value
         Next
         ' A 0-based rows×columns array, written to the sheet in one COM call below instead of cell
         ' by cell.
-        ReDim str(id.Rows.Count - 1, id.Columns.Count - 1)
-        For r = 1 To id.Rows.Count
-            For c = 1 To id.Columns.Count
-                If Not IsDBNull(id.Item(c - 1, r - 1).Value) Then
+        ReDim str(grid.Rows.Count - 1, grid.Columns.Count - 1)
+        For r = 1 To grid.Rows.Count
+            For c = 1 To grid.Columns.Count
+                If Not IsDBNull(grid.Item(c - 1, r - 1).Value) Then
 
-                    str(r - 1, c - 1) = (id.Item(c - 1, r - 1).Value)
+                    str(r - 1, c - 1) = (grid.Item(c - 1, r - 1).Value)
                 Else
 
                     ' DBNull becomes its string form "", so the array holds no DBNull.
-                    str(r - 1, c - 1) = id.Item(c - 1, r - 1).Value.ToString
+                    str(r - 1, c - 1) = grid.Item(c - 1, r - 1).Value.ToString
 
                 End If
 
             Next
         Next
 
-        objBooksXLS.Item(1).Worksheets.Item(1).Range("A2").Resize(id.Rows.Count, id.Columns.Count).Value = str
+        objBooksXLS.Item(1).Worksheets.Item(1).Range("A2").Resize(grid.Rows.Count, grid.Columns.Count).Value = str
         objBooksXLS.Item(1).Worksheets.Item(1).Columns.Autofit()
         objAppXLS.Visible = True
 
@@ -407,10 +407,10 @@ ExportFailed:
             Return ""
         End Try
     End Function
-    Public Function FileIsValid(ByVal strUrl As String) As Boolean    ''检查文件是不是0k
+    Public Function FileIsValid(ByVal filePath As String) As Boolean    ''检查文件是不是0k
         Try
-            If System.IO.File.Exists(strUrl) Then
-                Dim fi As System.IO.FileInfo = New System.IO.FileInfo(strUrl)
+            If System.IO.File.Exists(filePath) Then
+                Dim fi As System.IO.FileInfo = New System.IO.FileInfo(filePath)
                 ' A missing or zero-length file counts as invalid.
                 If fi.Length <= 0 Then
                     FileIsValid = False
@@ -432,16 +432,16 @@ ExportFailed:
         If System.IO.File.Exists(filePath) = False Then
 
             Dim n As Integer
-            Dim SystemStr() As String = filePath.Split("\"c)
-            Dim url As String = String.Empty
+            Dim parts() As String = filePath.Split("\"c)
+            Dim folder As String = String.Empty
             ' Stops before the last segment, which is treated as the file name. Each folder level
             ' is created in turn.
-            For n = 0 To SystemStr.Length - 2
+            For n = 0 To parts.Length - 2
 
-                url = url + SystemStr(n).Trim() + "\"
-                If System.IO.Directory.Exists(url) = False Then
+                folder = folder + parts(n).Trim() + "\"
+                If System.IO.Directory.Exists(folder) = False Then
 
-                    System.IO.Directory.CreateDirectory(url)
+                    System.IO.Directory.CreateDirectory(folder)
                 End If
 
             Next
