@@ -13,8 +13,8 @@ Public Class myExcel
         Dim saveDialog As New SaveFileDialog()
         dttemp = datagrid.DataSource
         If dttemp Is Nothing Then
-            Dim xx31 As New 提示("没有数据需要导出", "提示")
-            xx31.ShowDialog()
+            Dim tishi As New 提示("没有数据需要导出", "提示")
+            tishi.ShowDialog()
             Return False
         End If
         If dttemp.Rows.Count > 0 Then
@@ -31,23 +31,23 @@ Public Class myExcel
                 End If
             End With
             '导出路径
-            Dim filename As String
+            Dim kuozhan As String
             ' The last four characters tell the format: "a.xls" gives ".xls", "a.xlsx" gives
             ' "xlsx". If the dialog is cancelled, path0 stays empty, this gives "", and the
             ' function returns False.
-            filename = Right(path0, 4)
-            If filename = "" Then
+            kuozhan = Right(path0, 4)
+            If kuozhan = "" Then
                 Exit Function
             Else
-                If filename = ".xls" Or filename = "xlsx" Then
+                If kuozhan = ".xls" Or kuozhan = "xlsx" Then
                     Return DaoChuExcel_NPOI(datagrid.DataSource, path0)
                 Else
                     Return False
                 End If
             End If
         Else
-            Dim xx31 As New 提示("没有数据需要导出", "提示")
-            xx31.ShowDialog()
+            Dim tishi As New 提示("没有数据需要导出", "提示")
+            tishi.ShowDialog()
             Return False
         End If
     End Function
@@ -109,19 +109,19 @@ Public Class myExcel
     ''' <summary>
     ''' 从excel里读出数据到datagridview
     ''' </summary>
-    Public Shared Function DaoRuExcel(ByVal datagrid As DataGridView, ByVal mypath As String) As Boolean
+    Public Shared Function DaoRuExcel(ByVal datagrid As DataGridView, ByVal lujing As String) As Boolean
 
         ' If binding the table to the grid throws, the file is read once more and the grid
         ' rebound. Any error from that second try reaches the caller.
         Try
-            Dim onfoo As Boolean
+            Dim chenggong As Boolean
 
-            datagrid.DataSource = GetTabelFromExcel(mypath, onfoo)
-            Return onfoo
+            datagrid.DataSource = GetTableFromExcel(lujing, chenggong)
+            Return chenggong
         Catch ex As Exception
-            Dim onfoo As Boolean
-            datagrid.DataSource = GetTabelFromExcel(mypath, onfoo)
-            Return onfoo
+            Dim chenggong As Boolean
+            datagrid.DataSource = GetTableFromExcel(lujing, chenggong)
+            Return chenggong
         End Try
 
     End Function
@@ -129,16 +129,13 @@ Public Class myExcel
     ''' <summary>
     ''' 从excel获取到datatable
     ''' </summary>
-    Public Shared Function GetTabelFromExcel(ByVal lofile As String, ByRef onfoo As Boolean) As DataTable
+    Public Shared Function GetTableFromExcel(ByVal lofile As String, ByRef chenggong As Boolean) As DataTable
         Dim dt As DataTable
-        onfoo = False
+        chenggong = False
         Dim path As String = lofile
         Dim extension As String
         extension = IO.Path.GetExtension(lofile)
         Try
-            Dim guid As String = System.Guid.NewGuid().ToString()
-            Dim lofile1 As String = lofile
-            path = lofile1
             ' The extension check is case-sensitive, so ".XLS" or ".XLSX" goes to the unsupported
             ' branch.
             If extension = ".xlsx" Then
@@ -177,13 +174,13 @@ Public Class myExcel
                     End While
                     '删除第一行
                     dt.Rows.RemoveAt(0)
-                    onfoo = True
+                    chenggong = True
                     Return dt
 
                 Catch ex As Exception
-                    onfoo = False
-                    Dim xx12 As New 提示("请用微软excel2003以上版本软件关闭正在读取的excel，再读取！", "提示")
-                    xx12.ShowDialog()
+                    chenggong = False
+                    Dim tishi As New 提示("请用微软excel2003以上版本软件关闭正在读取的excel，再读取！", "提示")
+                    tishi.ShowDialog()
                 End Try
             ElseIf extension = ".xls" Then
                 Try
@@ -212,24 +209,24 @@ Public Class myExcel
                     End While
                     '删除第一行
                     dt.Rows.RemoveAt(0)
-                    onfoo = True
+                    chenggong = True
                     Return dt
 
                 Catch ex As Exception
-                    onfoo = False
-                    Dim xx12 As New 提示("请用微软excel2003以上版本软件关闭正在读取的excel，再读取！", "提示")
-                    xx12.ShowDialog()
+                    chenggong = False
+                    Dim tishi As New 提示("请用微软excel2003以上版本软件关闭正在读取的excel，再读取！", "提示")
+                    tishi.ShowDialog()
                 End Try
             Else
-                onfoo = False
-                Dim xx12 As New 提示("只能选择office 2003以上版本的excel表格，不支持wps！", "提示")
-                xx12.ShowDialog()
+                chenggong = False
+                Dim tishi As New 提示("只能选择office 2003以上版本的excel表格，不支持wps！", "提示")
+                tishi.ShowDialog()
 
             End If
         Catch ex As Exception
-            onfoo = False
-            Dim xx12 As New 提示("只能选择office 2003以上版本的excel表格，不支持wps！", "提示")
-            xx12.ShowDialog()
+            chenggong = False
+            Dim tishi As New 提示("只能选择office 2003以上版本的excel表格，不支持wps！", "提示")
+            tishi.ShowDialog()
         Finally
 
         End Try

@@ -170,10 +170,10 @@ Public Class BillsTests
             End Sub)
         For Each kz In {".xls", ".xlsx"}
             Dim ok As Boolean
-            Dim t As DataTable = myExcel.GetTabelFromExcel(IO.Path.Combine(dir, "甲" & kz), ok)
+            Dim t As DataTable = myExcel.GetTableFromExcel(IO.Path.Combine(dir, "甲" & kz), ok)
             Assert.True(ok)
             Assert.Equal({"A1", "A2"}, t.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("danhao"))).ToArray())
-            Assert.Equal(1, myExcel.GetTabelFromExcel(IO.Path.Combine(dir, "乙" & kz), ok).Rows.Count)
+            Assert.Equal(1, myExcel.GetTableFromExcel(IO.Path.Combine(dir, "乙" & kz), ok).Rows.Count)
         Next
         Assert.Equal(CByte(AscW("P")), IO.File.ReadAllBytes(IO.Path.Combine(dir, "甲.xlsx"))(0))
         Assert.Equal(&HD0, CInt(IO.File.ReadAllBytes(IO.Path.Combine(dir, "甲.xls"))(0)))
