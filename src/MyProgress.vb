@@ -2,7 +2,7 @@ Public Class MyProgress
     Private nameGE As String = "提示:"
     Private neirongGE As String
     Private leixingGE As Long
-    Private ShuJuObject
+    Private rongqi
     Private CHzidongdian As Boolean
     Public Overridable Property SetName() As String
         Get
@@ -39,8 +39,8 @@ Public Class MyProgress
         End Set
     End Property
 
-    Public Sub Setobject(ByVal meobject)
-        ShuJuObject = meobject
+    Public Sub Setobject(ByVal rongqi)
+        Me.rongqi = rongqi
     End Sub
     Public Sub SetJinDu(ByVal dqjindu As Long, ByVal zongjindu As Long)
         ' Ignored unless 0 < current <= total; the range is applied once per visible session.
@@ -111,8 +111,8 @@ Public Class MyProgress
         Try
             ' Host 800x600 and panel 380x120 give Left 210, Top 240. Any failure, such as no host
             ' set, leaves the position unchanged.
-            Me.Left = (ShuJuObject.Width - Me.Width) / 2
-            Me.Top = (ShuJuObject.Height - Me.Height) / 2
+            Me.Left = (rongqi.Width - Me.Width) / 2
+            Me.Top = (rongqi.Height - Me.Height) / 2
         Catch ex As Exception
         End Try
 
