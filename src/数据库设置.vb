@@ -63,12 +63,12 @@ Public Class 数据库设置
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
-        Dim FileDialog As New OpenFileDialog
-        FileDialog.Filter = "MDB文件|*.mdb"
-        FileDialog.FilterIndex = 2
-        FileDialog.RestoreDirectory = True
-        If FileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            TextBox1.Text = (FileDialog.FileName)
+        Dim dialog As New OpenFileDialog
+        dialog.Filter = "MDB文件|*.mdb"
+        dialog.FilterIndex = 2
+        dialog.RestoreDirectory = True
+        If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            TextBox1.Text = (dialog.FileName)
         End If
     End Sub
 
