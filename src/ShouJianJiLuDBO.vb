@@ -69,12 +69,11 @@ Public Class ShouJianJiLuDBO
     Public Shared Function Addonedata(ByVal myshougong As ShouJianJiLu) As Boolean
         Dim Rn As Integer
         Dim sqlcmd As String
-        Dim Params() As OleDbParameter
         sqlcmd = "insert into ShouJianJilu(shoujianriqi,danhao,mudidi,mudidishengfen,zhongliang,jine,jineleixing,kehumingcheng,kehudianhua,kehudizhi,shoujianrenmingcheng,shoujianrendianhua,shoujianrendizhi,yewuyuanxingming,yewuyuangonghao,shifoushengchengzd,shengchengzdriqi,zhangdanhaoma,beizhu,shifoushengchengyjk,shengchengyjkriqi,yjkzhangdanhaoma)"
         sqlcmd = sqlcmd & " values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
         ' OLE DB binds "?" by position, not by name, so this array must stay in the same order as
         ' the column list above.
-        Dim ParamCustom() As OleDbParameter = {New OleDbParameter("@shoujianriqi", SqlDbType.DateTime), _
+        Dim Params() As OleDbParameter = {New OleDbParameter("@shoujianriqi", SqlDbType.DateTime), _
                                            New OleDbParameter("@danhao", SqlDbType.VarChar), _
                                            New OleDbParameter("@mudidi", SqlDbType.VarChar), _
                                            New OleDbParameter("@mudidishengfen", SqlDbType.VarChar), _
@@ -96,7 +95,6 @@ Public Class ShouJianJiLuDBO
                                            New OleDbParameter("@shifoushengchengyjk", SqlDbType.VarChar), _
                                            New OleDbParameter("@shengchengyjkriqi", SqlDbType.DateTime), _
                                            New OleDbParameter("@yjkzhangdanhaoma", SqlDbType.VarChar)}
-        Params = ParamCustom
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim com As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
         If (Params IsNot Nothing) Then com.Parameters.AddRange(Params)
@@ -135,14 +133,13 @@ Public Class ShouJianJiLuDBO
     Public Shared Function Editonedata(ByVal myshougong As ShouJianJiLu) As Boolean
         Dim Rn As Integer
         Dim sqlcmd As String
-        Dim Params() As OleDbParameter
         ' The three yjk columns are not in the SET list, so an edit leaves their stored values as
         ' they were.
         sqlcmd = "update ShouJianJilu set shoujianriqi=?,danhao=?,mudidi=?,mudidishengfen=?,zhongliang=?,jine=?,jineleixing=?,kehumingcheng=?,kehudianhua=?,kehudizhi=?,shoujianrenmingcheng=?,shoujianrendianhua=?,shoujianrendizhi=?,yewuyuanxingming=?,yewuyuangonghao=?,shifoushengchengzd=?,shengchengzdriqi=?,zhangdanhaoma=?,beizhu=?"
         ' The single WHERE placeholder comes after the 19 SET placeholders, so its parameter must
         ' be added last.
         sqlcmd = sqlcmd & " where danhao=?"
-        Dim ParamCustom() As OleDbParameter = {New OleDbParameter("@shoujianriqi", SqlDbType.DateTime), _
+        Dim Params() As OleDbParameter = {New OleDbParameter("@shoujianriqi", SqlDbType.DateTime), _
                                            New OleDbParameter("@danhao", SqlDbType.VarChar), _
                                            New OleDbParameter("@mudidi", SqlDbType.VarChar), _
                                            New OleDbParameter("@mudidishengfen", SqlDbType.VarChar), _
@@ -161,7 +158,6 @@ Public Class ShouJianJiLuDBO
                                            New OleDbParameter("@shengchengzdriqi", SqlDbType.DateTime), _
                                            New OleDbParameter("@zhangdanhaoma", SqlDbType.VarChar), _
                                            New OleDbParameter("@beizhu", SqlDbType.VarChar)}
-        Params = ParamCustom
         Dim sqlConnection As OleDbConnection = Db.sqlConnection
         Dim com As OleDbCommand = New OleDbCommand(sqlcmd, sqlConnection)
         If (Params IsNot Nothing) Then com.Parameters.AddRange(Params)
