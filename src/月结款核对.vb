@@ -126,27 +126,27 @@ Public Class 月结款核对
     ''' fields.
     ''' </summary>
     Private Function GetYueJieKuan(ByVal id As Long) As KeHuYueJieKuan
-        Dim _yield As New KeHuYueJieKuan
-        _yield.IntLoad()
-        _yield.xuhao = DataGridView1.Rows(id).Cells(0).Value
-        _yield.zhangmuyuefen = DataGridView1.Rows(id).Cells(1).Value
-        _yield.kuhumingcheng = DataGridView1.Rows(id).Cells(2).Value
-        _yield.qishiriqi = DataGridView1.Rows(id).Cells(3).Value
-        _yield.jieshuriqi = DataGridView1.Rows(id).Cells(4).Value
-        _yield.zhifuleixing = DataGridView1.Rows(id).Cells(5).Value
-        _yield.zhangmianjine = DataGridView1.Rows(id).Cells(6).Value
-        _yield.heduijinge = DataGridView1.Rows(id).Cells(7).Value
-        _yield.dayinfapiaoshijian = DataGridView1.Rows(id).Cells(8).Value
-        _yield.fapiaosongchuren = DataGridView1.Rows(id).Cells(9).Value
-        _yield.fapiaoquerenjieshou = DataGridView1.Rows(id).Cells(10).Value
-        _yield.yujizhifushijian = DataGridView1.Rows(id).Cells(11).Value
-        _yield.kehuzhifujine = DataGridView1.Rows(id).Cells(12).Value
-        _yield.kehuzhifushijian = DataGridView1.Rows(id).Cells(13).Value
-        _yield.shifouwanjie = DataGridView1.Rows(id).Cells(14).Value
-        _yield.beizhu = DataGridView1.Rows(id).Cells(15).Value
-        _yield.fuzeyewuyuan = DataGridView1.Rows(id).Cells(16).Value
-        _yield.yuejiekuanzhangdanhaoma = DataGridView1.Rows(id).Cells(18).Value
-        Return _yield
+        Dim yuejiekuan As New KeHuYueJieKuan
+        yuejiekuan.IntLoad()
+        yuejiekuan.xuhao = DataGridView1.Rows(id).Cells(0).Value
+        yuejiekuan.zhangmuyuefen = DataGridView1.Rows(id).Cells(1).Value
+        yuejiekuan.kuhumingcheng = DataGridView1.Rows(id).Cells(2).Value
+        yuejiekuan.qishiriqi = DataGridView1.Rows(id).Cells(3).Value
+        yuejiekuan.jieshuriqi = DataGridView1.Rows(id).Cells(4).Value
+        yuejiekuan.zhifuleixing = DataGridView1.Rows(id).Cells(5).Value
+        yuejiekuan.zhangmianjine = DataGridView1.Rows(id).Cells(6).Value
+        yuejiekuan.heduijinge = DataGridView1.Rows(id).Cells(7).Value
+        yuejiekuan.dayinfapiaoshijian = DataGridView1.Rows(id).Cells(8).Value
+        yuejiekuan.fapiaosongchuren = DataGridView1.Rows(id).Cells(9).Value
+        yuejiekuan.fapiaoquerenjieshou = DataGridView1.Rows(id).Cells(10).Value
+        yuejiekuan.yujizhifushijian = DataGridView1.Rows(id).Cells(11).Value
+        yuejiekuan.kehuzhifujine = DataGridView1.Rows(id).Cells(12).Value
+        yuejiekuan.kehuzhifushijian = DataGridView1.Rows(id).Cells(13).Value
+        yuejiekuan.shifouwanjie = DataGridView1.Rows(id).Cells(14).Value
+        yuejiekuan.beizhu = DataGridView1.Rows(id).Cells(15).Value
+        yuejiekuan.fuzeyewuyuan = DataGridView1.Rows(id).Cells(16).Value
+        yuejiekuan.yuejiekuanzhangdanhaoma = DataGridView1.Rows(id).Cells(18).Value
+        Return yuejiekuan
     End Function
     Private Sub 修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 修改ToolStripMenuItem.Click
         On Error Resume Next
