@@ -241,8 +241,7 @@ Public Class YunFeiJiSuanDBO
 
         '检索重量是否属于措施区间，如果属于，就提取该措施区间的客户指定参数
         If mykehuxinxi.zhongliangqujian <> "" Then
-            Dim myanzhongliangjijia As New anzhongliangjijia
-            myanzhongliangjijia = anzhongliangjijiaDBO.GetOneData(mykehuxinxi.zhongliangqujian, zhongliang)
+            Dim myanzhongliangjijia As anzhongliangjijia = anzhongliangjijiaDBO.GetOneData(mykehuxinxi.zhongliangqujian, zhongliang)
             If myanzhongliangjijia.kehuming <> "" Then
                 mykehuxinxi.jijialeixing = myanzhongliangjijia.jijialeixing
                 mykehuxinxi.jijiamoban = myanzhongliangjijia.jijiamoban

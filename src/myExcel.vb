@@ -7,11 +7,9 @@ Public Class myExcel
     ''' 将DataGridView中数据导出到EXCEL
     ''' </summary>
     Public Shared Function DaoChuExcel(ByVal datagrid As DataGridView, Optional ByVal wenjianname As String = "导出数据") As Boolean
-        ' DataSource is expected to be a DataTable (or Nothing); the New DataTable made here is
-        ' replaced at once.
-        Dim dttemp As New DataTable
+        ' DataSource is expected to be a DataTable (or Nothing).
+        Dim dttemp As DataTable = datagrid.DataSource
         Dim saveDialog As New SaveFileDialog()
-        dttemp = datagrid.DataSource
         If dttemp Is Nothing Then
             Dim tishi As New 提示("没有数据需要导出", "提示")
             tishi.ShowDialog()

@@ -123,8 +123,7 @@ Public Class 账单单号编辑
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        Dim duixiang As New ShouJianJiLu
-        duixiang = 得到一个ShouJianJiLu对象()
+        Dim duixiang As ShouJianJiLu = 得到一个ShouJianJiLu对象()
 
         If YunFeiJiSuanDBO.Editonedata1(duixiang) = True Then
 
