@@ -287,7 +287,6 @@ Partial Public Class 账单核对
         ' Stays -1 when there is no current cell. Rows(-1) then throws and leaves danhao empty, so
         ' nothing is copied.
         Dim xuhao As Long = -1
-        Dim s1 As New ShouJianJiLu
         If Me.DataGridView1.CurrentCell IsNot Nothing Then
             xuhao = Me.DataGridView1.CurrentCell.RowIndex
         End If

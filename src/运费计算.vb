@@ -181,7 +181,6 @@ Public Class 运费计算
     Private Sub 复制单号ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 复制单号ToolStripMenuItem.Click
         Dim num As Long = -1
         Dim danhao As String
-        Dim shoujianjilu As New ShouJianJiLu
         num = Me.DataGridView1.CurrentCell.RowIndex
         Try
             danhao = DataGridView1.Rows(num).Cells(2).Value
