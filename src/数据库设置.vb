@@ -14,24 +14,24 @@ Public Class 数据库设置
             Button1.Enabled = False
             ' Unchecking replaces the custom path in the box. The stored MdbPath stays as it was,
             ' because saving writes the path only when the box is checked.
-            TextBox1.Text = (Application.StartupPath + "\data\快递出账易数据库.mdb")
+            TextBox1.Text = Application.StartupPath + "\data\快递出账易数据库.mdb"
         End If
 
     End Sub
 
     Private Sub 数据库设置_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Psw As String = (Ini.GetINI("Database", "Password", ""))
+        Dim Psw As String = Ini.GetINI("Database", "Password", "")
         TextBox2.Text = Decrypt(Psw, "Password")
         Dim MdbPhysicsAddress As String
-        Dim MdbState As String = (Ini.GetINI("Database", "MdbEn", ""))
-        If MdbState = ("Enable") Then
-            MdbPhysicsAddress = (Application.StartupPath + "\data\快递出账易数据库.mdb")
+        Dim MdbState As String = Ini.GetINI("Database", "MdbEn", "")
+        If MdbState = "Enable" Then
+            MdbPhysicsAddress = Application.StartupPath + "\data\快递出账易数据库.mdb"
         Else
-            MdbPhysicsAddress = (Ini.GetINI("Database", "MdbPath", ""))
+            MdbPhysicsAddress = Ini.GetINI("Database", "MdbPath", "")
             ' Any value other than "Enable", including a missing key, counts as a custom file.
             CheckBox1.Checked = True
         End If
-        TextBox1.Text = (MdbPhysicsAddress)
+        TextBox1.Text = MdbPhysicsAddress
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -68,7 +68,7 @@ Public Class 数据库设置
         dialog.FilterIndex = 2
         dialog.RestoreDirectory = True
         If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            TextBox1.Text = (dialog.FileName)
+            TextBox1.Text = dialog.FileName
         End If
     End Sub
 
